@@ -1,0 +1,11 @@
+Imports Melsabex.RALDERIA.DA
+
+Public Class UserOption
+    ''' <summary>
+    ''' Hands the value to the data layer as given, with no checks here.
+    ''' </summary>
+    Public Function Update(ByVal UserID As Integer, ByVal OptionID As Integer, ByVal OptionValue As String) As Boolean
+        DA.UserOption.Update(UserID, OptionID, OptionValue)
+    End Function
+
+End Class

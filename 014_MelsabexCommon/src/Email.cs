@@ -1,0 +1,153 @@
+using System;
+using System.Net.Mail;
+using Melsabex.Configuration;
+
+namespace Melsabex.Common
+{
+
+    public class Email
+    {
+
+        //Message Code is a string that can aid in categorizing the types of email messages being sent with
+        //the application and environment
+        public MailMessage Message { get; set; }
+        protected string MessageFooter { get; set; }
+        public string HTMLWrapper { get; set; }
+        public string MessageCode { get; set; }
+        public string CompanyCode { get; set; }
+        public string AdditionalFooterText { get; set; }
+        public string HostEnvironment { get; set; }
+        public string ApplicationCode { get; set; } 
+        public string FooterCssHtml { get; set; }
+
+        public Email(string applicationCode)
+        {
+
+            Message = new MailMessage();
+            FooterCssHtml = "color: gray; font-size: .7em;";
+            // The braces are doubled so String.Format emits literal CSS braces; the wrapper opens
+            // body and html, which the footer closes on send.
+            HTMLWrapper = String.Format(@"<html><head><style type=""text/css"">.footer{{ {0} }} td{{number-format: ""0,00""}}</style></head><body id=""MainBody"">", FooterCssHtml);
+            ApplicationCode = applicationCode;
+
+        }
+
+        public Email(string applicationCode, string subject, string body, string to) : this(applicationCode)
+        {
+            Message.Subject = subject;
+            Message.Body = body;
+
+            // Commas, semicolons and pipes all separate recipients; empty entries from doubled
+            // separators are skipped.
+            to = to.Replace(',', '|');
+            to = to.Replace(';', '|');
+
+            string[] addresses = to.Split('|');
+
+            foreach (string address in addresses)
+            {
+                if (address != "")
+                {
+                    Message.To.Add(new MailAddress(address.Trim()));
+                }
+            }
+
+
+        }
+
+        public Email(string applicationCode,  string subject, string body, string to, string messageCode, string from, string replyTo)
+            : this(applicationCode, subject, body, to)
+        {
+
+            if (from != null && from != "")
+            {
+                Message.From = new MailAddress(from);
+            }
+
+            if (replyTo != null && replyTo != "")
+            {
+                Message.ReplyTo = new MailAddress(replyTo);
+
+                // Return-Path is set to the reply-to address alongside the ReplyTo header.
+                Message.Headers.Add("Return-Path", replyTo);
+            }
+
+            MessageCode = messageCode;
+
+
+        }
+
+
+        /// <summary>
+        /// Each call rewraps the body and, outside production, prefixes the subject again, so
+        /// calling it twice nests the wrapper and tags.
+        /// </summary>
+        public void Send()
+        {
+
+            PrepareMessageForSend();
+
+            SmtpClient client = new SmtpClient();
+
+            client.Send(Message);
+
+        }
+
+        private void PrepareMessageForSend()
+        {
+            
+            // MailMessage.To is never null, so a message without recipients passes this check and
+            // fails when sent.
+            if (Message.To == null) {
+                throw new ArgumentNullException(
+                    "Melsabex.Common.Email must have a recipient.");
+            }
+
+            if (String.IsNullOrEmpty(ApplicationCode)) {
+                throw new ArgumentNullException(
+                    "ApplicationCode is required in Melsabex.Common.Email.");
+            }
+
+            if (String.IsNullOrEmpty(CompanyCode)) {
+                CompanyCode = ConfigurationManager.AppSettingsEx("MailFooterCompanyText", true);
+            }
+
+            if (Message.From == null) {
+
+                Message.From = 
+                    new MailAddress(
+                            ConfigurationManager.AppSettingsEx("DefaultMailFrom", false));    
+            }
+            
+            if (String.IsNullOrEmpty(HostEnvironment)) {
+                HostEnvironment = ConfigurationManager.AppSettingsEx("HostEnvironment", true);
+            }
+
+     
+            // Any environment other than PRODUCTION, compared case-insensitively, tags the subject
+            // as "[TEST]* subject" and appends a warning to the body.
+            if (!String.IsNullOrEmpty(HostEnvironment) && HostEnvironment.ToUpper() != "PRODUCTION") {
+
+                Message.Subject = String.Format("[{0}]* {1}", HostEnvironment.ToUpper(), Message.Subject);
+
+                Message.Body = String.Format("{0}{1} *THE CONTENT OF THIS MESSAGE DOES NOT REFLECT PRODUCTION DATA. Originated by the {2} environment on {3}.",
+                    Message.Body, 
+                    System.Environment.NewLine,
+                    HostEnvironment.ToUpper(),
+                    System.Environment.MachineName);
+            
+            }
+
+            MessageFooter = String.Format("Message generated by {0} on {1} <br/>Message Code: {2}<br />{3}<br/>{4}",
+                ApplicationCode, DateTime.Now, MessageCode,  AdditionalFooterText, CompanyCode
+                );
+                        
+            // The body is placed inside the HTML wrapper without encoding, so a plain-text body
+            // loses its line breaks when rendered.
+            Message.Body = String.Format("{0}{1}<p class=\"footer\">{2}</p></body></html>",
+                HTMLWrapper, Message.Body, MessageFooter);
+        
+        }
+
+    }
+}

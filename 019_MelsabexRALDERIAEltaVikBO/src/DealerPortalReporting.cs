@@ -1,0 +1,24 @@
+using Melsabex.Library;
+
+namespace Melsabex.RALDERIA.EltaVik.BO
+{
+    /// <summary>
+    /// Shape of a vehicle-on-load record: PREBAY, CLASSIC or SINGLE.
+    /// </summary>
+    public enum LoadVehicleType
+    {
+        PREBAY,
+        CLASSIC,
+        SINGLE
+    }
+
+    /// <summary>
+    /// Explicit values start at 1, so 0 is not a valid report type.
+    /// </summary>
+    public enum DealerPortalReportType
+    {
+        ETASummaryInTransit = 1,
+        ETASummaryArrived = 2,
+        ETASummaryVIN = 3
+    }
+}

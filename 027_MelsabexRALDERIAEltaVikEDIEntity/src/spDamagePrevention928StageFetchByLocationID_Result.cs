@@ -1,0 +1,76 @@
+using System;
+
+namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
+{
+    /// <summary>
+    /// One row returned by the spDamagePrevention928StageFetchByLocationID stored procedure, with
+    /// columns mapped to properties by name. A renamed property no longer receives its column's
+    /// value, so names must match the procedure's result set.
+    /// </summary>
+    public class spDamagePrevention928StageFetchByLocationID_Result
+    {
+        /// <summary>
+        /// Only this and fdStageID are non-nullable, so a null in either column fails
+        /// materialization instead of yielding a default.
+        /// </summary>
+        public int fdDqcID { get; set; }
+        public int fdStageID { get; set; }
+        /// <summary>
+        /// Nullable even though the procedure is fetched by location, so a row may come back
+        /// without one.
+        /// </summary>
+        public Nullable<int> fdLocationID { get; set; }
+        public Nullable<int> fdAuthorizationRequestID { get; set; }
+        public Nullable<int> fdCorrectedStageID { get; set; }
+        public Nullable<int> fdDQCEventID { get; set; }
+        public string fdDQCExplanation { get; set; }
+        public Nullable<System.DateTime> fdCreateDate { get; set; }
+        public Nullable<int> fdParentID { get; set; }
+        public Nullable<int> fdAuthorizationID { get; set; }
+        public Nullable<bool> fdMarkForDelete { get; set; }
+        public Nullable<bool> fdIsModified { get; set; }
+        public Nullable<int> fdReasonCategoryID { get; set; }
+        public string fdErrorMsg { get; set; }
+        public Nullable<int> fdDQCReprocessCount { get; set; }
+        public Nullable<int> fdEDIPartnerID { get; set; }
+        public string fdInterchangeSenderID { get; set; }
+        public string fdInterchangeControlNumber { get; set; }
+        public string fdInspectionAgency { get; set; }
+        public Nullable<System.DateTime> fdInspectionDate { get; set; }
+        public string fdSurveyType { get; set; }
+        public string fdRampCode { get; set; }
+        public string fdCityName { get; set; }
+        public string fdState { get; set; }
+        public string fdInspectorIdentityCode { get; set; }
+        public string fdIdentificationCodeQualifier { get; set; }
+        public string fdInspectionLocationCode { get; set; }
+        public string fdDeckPositionCode { get; set; }
+        public string fdSenderCode { get; set; }
+        public string fdSCAC { get; set; }
+        public string fdEquipmentInitial { get; set; }
+        public string fdEquipmentNumber { get; set; }
+        public Nullable<System.DateTime> fdRailroadWaybillDate { get; set; }
+        public string fdSealStatusCode { get; set; }
+        public string fdCarTypeCode { get; set; }
+        public string fdVIN { get; set; }
+        public string fdDealerCode { get; set; }
+        public string fdRouteCode { get; set; }
+        public string fdBayLocation { get; set; }
+        public string fdAutomotiveManufacturersCode { get; set; }
+        public string fdFactoryCarOrderNumber { get; set; }
+        public string fdVesselStowageLocation { get; set; }
+        public string fdApplicationReceiverCode { get; set; }
+        /// <summary>
+        /// Interchange date and time are kept as strings, unlike fdInspectionDate, so they are not
+        /// parsed or validated as dates here.
+        /// </summary>
+        public string fdInterchangeDate { get; set; }
+        public string fdInterchangeTime { get; set; }
+        public string fdTransactionSetControlNumber { get; set; }
+        public string fdApplicationSenderCode { get; set; }
+        public string fdDataInterchangeControlNumber { get; set; }
+        public string fdDamageAreaCode { get; set; }
+        public string fdDamageAreaType { get; set; }
+        public string fdDamageSeverityCode { get; set; }
+    }
+}

@@ -1,0 +1,118 @@
+using System;
+
+namespace Melsabex.RALDERIA.EltaVik.Entity
+{
+    /// <summary>
+    /// FILE: Melsabex.RALDERIA.EltaVik.Entity.spRPTVehicleProofOfDelivery_Result.cs
+    /// </summary>
+    public class spRPTVehicleProofOfDelivery_Result
+    {
+        #region Properties
+
+        public int fdVehicleProofOfDeliveryID
+        {
+            get;
+            set;
+        }
+        public int fdVehicleID
+        {
+            get;
+            set;
+        }
+        public string fdWholeVIN
+        {
+            get;
+            set;
+        }
+        public int fdVehicleEventID
+        {
+            get;
+            set;
+        }
+        /// <summary>
+        /// Raw bytes held by reference; assigning shares the array rather than copying it.
+        /// </summary>
+        public byte[] fdSignature
+        {
+            get;
+            set;
+        }
+        public string fdRecipientName
+        {
+            get;
+            set;
+        }
+        public System.Nullable<int> fdLocationID
+        {
+            get;
+            set;
+        }
+        public System.Nullable<int> fdDestinationLocationID
+        {
+            get;
+            set;
+        }
+        public System.Nullable<int> fdCarrierID
+        {
+            get;
+            set;
+        }
+        public string fdSCAC
+        {
+            get;
+            set;
+        }
+        public System.Nullable<DateTime> fdScanDate
+        {
+            get;
+            set;
+        }
+        /// <summary>
+        /// Lowercase name must stay as is to match the result column.
+        /// </summary>
+        public System.Nullable<DateTime> fdcreatedate
+        {
+            get;
+            set;
+        }
+        public System.Nullable<int> fdOriginLocationID
+        {
+            get;
+            set;
+        }
+        public string fdOriginLocationName
+        {
+            get;
+            set;
+        }
+        public string fdDestinationLocationName
+        {
+            get;
+            set;
+        }
+        public string fdOriginSPLC
+        {
+            get;
+            set;
+        }
+        public string fdDestinationSPLC
+        {
+            get;
+            set;
+        }
+        /// <summary>
+        /// Nullable; a missing source id comes through as null, not zero.
+        /// </summary>
+        public System.Nullable<int> fdCasperSourceID
+        {
+            get;
+            set;
+        }
+        public string fdReceiptEmailAddress
+        {
+            get;
+            set;
+        }
+        #endregion
+    }
+}
