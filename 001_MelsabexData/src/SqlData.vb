@@ -70,7 +70,7 @@ As Hashtable
         Return R
     End Function
     Private Shared Function GetManagedConnection(ByVal App As String) As Connection
-        Return Connection.Open(Transactions.ConnectionType.SqlClient, ConfigCache.GetConStr(App))
+        Return Connection.Open(Transactions.ConnectionType.SqlConnection, ConfigCache.GetConStr(App))
     End Function
 
     Public Shared Function GetDataSet( _

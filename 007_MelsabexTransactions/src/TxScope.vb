@@ -240,6 +240,10 @@ Public NotInheritable Class TxScope
     ''' <summary>
     ''' A timeout of -1 means the minutes are read from the TransactionScopeTimeout app setting.
     ''' </summary>
+    Public Sub New()
+        Me.New(TransactionScopeOption.Required)
+    End Sub
+
     Public Sub New(ByVal objScopeOption As TransactionScopeOption)
 
         ' Creates a new TxScope using the defaults

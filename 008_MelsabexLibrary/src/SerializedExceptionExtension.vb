@@ -79,3 +79,70 @@ Public Class SerializedExceptionExtensionAttribute
     End Property
 
 End Class
+
+''' <summary>
+''' On a fault, adds Message, Type, StackTrace and Serialized (the exception, binary serialized and
+''' Base64 encoded) to the detail element of the response; MelsabexSoapException reads them back.
+''' </summary>
+Public Class SerializedExceptionExtension
+    Inherits SoapExtension
+
+    Private m_stmOld As Stream
+    Private m_stmNew As Stream
+
+    Public Overloads Overrides Function GetInitializer(ByVal objMethodInfo As LogicalMethodInfo, ByVal objAttribute As SoapExtensionAttribute) As Object
+        Return Nothing
+    End Function
+
+    Public Overloads Overrides Function GetInitializer(ByVal objServiceType As Type) As Object
+        Return Nothing
+    End Function
+
+    Public Overrides Sub Initialize(ByVal objInitializer As Object)
+    End Sub
+
+    Public Overrides Function ChainStream(ByVal stream As Stream) As Stream
+        m_stmOld = stream
+        m_stmNew = New MemoryStream
+        Return m_stmNew
+    End Function
+
+    Public Overrides Sub ProcessMessage(ByVal objMessage As SoapMessage)
+        Select Case objMessage.Stage
+            Case SoapMessageStage.BeforeDeserialize
+                m_stmOld.CopyTo(m_stmNew)
+                m_stmNew.Position = 0
+            Case SoapMessageStage.AfterSerialize
+                m_stmNew.Position = 0
+                If objMessage.Exception Is Nothing Then
+                    m_stmNew.CopyTo(m_stmOld)
+                Else
+                    Dim objDoc As New XmlDocument
+                    objDoc.Load(m_stmNew)
+                    AddDetail(objDoc, objMessage.Exception)
+                    objDoc.Save(m_stmOld)
+                End If
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The web service wraps the thrown exception in a SoapException, so its inner exception is
+    ''' the one described.
+    ''' </summary>
+    Public Shared Sub AddDetail(ByVal objDoc As XmlDocument, ByVal objException As Exception)
+        Dim ex As Exception = If(objException.InnerException, objException)
+        Dim objDetail As XmlNode = objDoc.SelectSingleNode("//*[local-name()='detail' or local-name()='Detail']")
+        If objDetail Is Nothing Then
+            objDetail = objDoc.SelectSingleNode("//*[local-name()='Fault']").AppendChild(objDoc.CreateElement("detail"))
+        End If
+        objDetail.AppendChild(objDoc.CreateElement("Message")).InnerText = ex.Message
+        objDetail.AppendChild(objDoc.CreateElement("Type")).InnerText = ex.GetType.FullName
+        objDetail.AppendChild(objDoc.CreateElement("StackTrace")).InnerText = ex.StackTrace
+        If ex.GetType.IsSerializable Then
+            Dim stm As New MemoryStream
+            Dim f As New BinaryFormatter
+            f.Serialize(stm, ex)
+            objDetail.AppendChild(objDoc.CreateElement("Serialized")).InnerText = Convert.ToBase64String(stm.ToArray)
+        End If
+    End Sub
+End Class

@@ -434,7 +434,7 @@ Public Class Utility
     End Function
 
     Public Shared Function SafeParseLong(ByVal str As String, _
-                                  Optional ByVal lngDefault As Long = 0) As Integer
+                                  Optional ByVal lngDefault As Long = 0) As Long
         If str Is Nothing Then
             Return lngDefault
         Else
@@ -447,7 +447,7 @@ Public Class Utility
     End Function
 
     Public Shared Function SafeParseSingle(ByVal str As String, _
-                                    Optional ByVal sngDefault As Single = 0) As Integer
+                                    Optional ByVal sngDefault As Single = 0) As Single
         If str Is Nothing Then
             Return sngDefault
         Else
@@ -460,7 +460,7 @@ Public Class Utility
     End Function
 
     Public Shared Function SafeParseDouble(ByVal str As String, _
-                                    Optional ByVal dblDefault As Double = 0) As Integer
+                                    Optional ByVal dblDefault As Double = 0) As Double
         If str Is Nothing Then
             Return dblDefault
         Else

@@ -141,8 +141,8 @@ Public Module mObj
                     ' Entries without "=" are dropped, and intEQ marks the first "=" only.
                     If intEQ >= 0 Then
 
-                        Dim strKey As String = SubStr(keyValue, 0, intEQ)
-                        Dim strValue As String = SubStr(keyValue, intEQ + 1, keyValue.Length)
+                        Dim strKey As String = uObj.SubStr(keyValue, 0, intEQ)
+                        Dim strValue As String = uObj.SubStr(keyValue, intEQ + 1, keyValue.Length)
                         ' Add throws on a repeated key, leaving the already cleared table partly
                         ' refilled.
                         htb.Add(strKey, strValue)
@@ -265,7 +265,7 @@ Public Module mObj
             'loop
             For i As Integer = 0 To aryStrings.Length - 1
 
-                aryStrings(i) = ToStr(ary(i))
+                aryStrings(i) = uObj.ToStr(ary(i))
 
             Next
 
@@ -361,11 +361,11 @@ Public Module mObj
         If obj IsNot Nothing Then
             If obj.Keys.Count > 0 Then
                 'first entry
-                strArg = strArg & String.Format("{0}={1}", obj.Keys(0), SqlStr(obj(obj.Keys(0))))
+                strArg = strArg & String.Format("{0}={1}", obj.Keys(0), uDB.SqlStr(obj(obj.Keys(0))))
             End If
             ' Starts at 1 because entry 0 was written above without a leading comma.
             For i As Integer = 1 To obj.Keys.Count - 1
-                strArg = strArg & "," & String.Format("{0}={1}", obj.Keys(i), SqlStr(obj(obj.Keys(i))))
+                strArg = strArg & "," & String.Format("{0}={1}", obj.Keys(i), uDB.SqlStr(obj(obj.Keys(i))))
             Next
         End If
 

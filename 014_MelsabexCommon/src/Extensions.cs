@@ -87,7 +87,7 @@ namespace Melsabex.Common
             }
 
             //Conver both objects to a same type
-            if (objA.GetType().IsValueType || objA.GetType().IsValueType || objA is string || objB is string)
+            if (objA.GetType().IsValueType || objB.GetType().IsValueType || objA is string || objB is string)
             {   
                 //Make both objects string and uppercase and trim trailing and leading whitespaces
                 string strA = objA.ToString().ToUpper().Trim();

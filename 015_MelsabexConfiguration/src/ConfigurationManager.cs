@@ -102,7 +102,7 @@ namespace Melsabex.Configuration
         /// <returns></returns>
         public static string AppSettingsEx(string key, bool isOptional)
         {
-            string value = string.Empty;
+            string value = AppSettings(key, true);
 
             if (value == string.Empty || value == null)
             {

@@ -253,7 +253,7 @@ ThrowError:
             strRecipients = drwMatchingErrorDefinition.Item("fdRecipients")
         End If
 
-        Call WriteLogEntry(strCallerName, strMsg, LogEntryType.Error_, "", strRecipients, 0)
+        Call MelsabexLibrary.Utility.WriteLogEntry(strCallerName, strMsg, LogEntryType.Error_, "", strRecipients, 0)
 
         objRetryableError = New DA.RetryableError()
 

@@ -354,7 +354,7 @@ Public Class LoadVehicle
     ''' ResultSetType, so callers must cast to match it. "tbLoadVehicle" is handed to GetData as the
     ''' table name.
     ''' </summary>
-    Public Shared Function [Select](intLoadVehicleID As Integer, ResultSetType As Melsabex.Data.ResultSetType) As Object
+    Public Shared Function [Select](intLoadVehicleID As Integer, ResultSetType As ResultSetType) As Object
         Dim hshParmList As New Hashtable
 
         With hshParmList

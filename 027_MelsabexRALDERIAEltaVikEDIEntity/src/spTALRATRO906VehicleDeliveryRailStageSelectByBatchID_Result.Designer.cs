@@ -1,6 +1,6 @@
 namespace Melsabex.RALDERIA.EltaVik.EDI.Entity {
     
-    public class spTALRATRO906VehicleDeliveryRailStageSelectByBatchID_Result {
+    public class export_spTALRATRO906VehicleDeliveryRailStageSelectByBatchID_Result {
         
         [global::System.Diagnostics.DebuggerBrowsableAttribute(global::System.Diagnostics.DebuggerBrowsableState.Never)]
         private int _fdStageID;

@@ -1,6 +1,6 @@
 namespace Melsabex.RALDERIA.EltaVik.EDI.Entity {
     
-    public class spTALRATRO907ReturnToPlantStageSelectByBatchID_Result {
+    public class export_spTALRATRO907ReturnToPlantStageSelectByBatchID_Result {
         
         [global::System.Diagnostics.DebuggerBrowsableAttribute(global::System.Diagnostics.DebuggerBrowsableState.Never)]
         private int _fdStageID;

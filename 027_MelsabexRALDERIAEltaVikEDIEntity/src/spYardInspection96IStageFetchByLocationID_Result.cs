@@ -8,7 +8,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
     /// stores and returns its backing field, with no validation or conversion, so any rule on the
     /// values sits with whatever fills or reads the row.
     /// </summary>
-    public class spYardInspection96IStageFetchByLocationID_Result
+    public class dqc_spYardInspection96IStageFetchByLocationID_Result
     {
         /// <summary>
         /// Backing fields are hidden from the debugger so each value shows once, under its public

@@ -8,7 +8,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
     /// It shares many column names with the location fetch row, but it is a separate type with no
     /// conversion between the two.
     /// </summary>
-    public class spYardInspection96IStageSelectUnprocessedRecords_Result
+    public class import_spYardInspection96IStageSelectUnprocessedRecords_Result
     {
         [DebuggerBrowsable(DebuggerBrowsableState.Never)]
         private int _fdStageID;

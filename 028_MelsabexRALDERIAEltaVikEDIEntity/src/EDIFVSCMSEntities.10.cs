@@ -162,7 +162,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spLANRERIA127VehicleBayingOrderStageInsert(Nullable<int> vehicleID, string vIN, Nullable<int> locationID, Nullable<int> vehicleLocationID, string originSPLCQualifier, string originSPLC, string destinationSPLCQualifier, string destinationSPLC, string yardCode, string vesselStowageLocation, string zone, string bayLocation, string row, string bay, Nullable<bool> prebay, string routeCode, Nullable<System.DateTime> eventDate, string productionStatusCode)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIA127VehicleBayingOrderStageInsert(vehicleID, vIN, locationID, vehicleLocationID, originSPLCQualifier, originSPLC, destinationSPLCQualifier, destinationSPLC, yardCode, vesselStowageLocation, zone, bayLocation, row, bay, prebay, routeCode, eventDate, productionStatusCode);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCA127VehicleBayingOrderStageInsert(vehicleID, vIN, locationID, vehicleLocationID, originSPLCQualifier, originSPLC, destinationSPLCQualifier, destinationSPLC, yardCode, vesselStowageLocation, zone, bayLocation, row, bay, prebay, routeCode, eventDate, productionStatusCode);
         }
         /// <summary>
         /// This takes both a yard-departure pre-stage ID and a yard-arrival stage ID. Callers are
@@ -170,11 +170,11 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spLANRERIAYardDeparture3RStageInsert(Nullable<int> lanreRiaYardDeparture3RPreStageID, Nullable<int> vehicleID, string vIN, string dealerCode, Nullable<int> vehicleEventID, Nullable<int> locationID, string sPLC, string rampCode, Nullable<System.DateTime> eventDate, string bayLocation, Nullable<int> carrierID, string sCAC, Nullable<int> loadID, string type, Nullable<int> eDIPartnerID, Nullable<int> lanreRiaYardArrival2VStageID, string locationCode, string productionStatusCode)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIAYardDeparture3RStageInsert(lanreRiaYardDeparture3RPreStageID, vehicleID, vIN, dealerCode, vehicleEventID, locationID, sPLC, rampCode, eventDate, bayLocation, carrierID, sCAC, loadID, type, eDIPartnerID, lanreRiaYardArrival2VStageID, locationCode, productionStatusCode);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCAYardDeparture3RStageInsert(lanreRiaYardDeparture3RPreStageID, vehicleID, vIN, dealerCode, vehicleEventID, locationID, sPLC, rampCode, eventDate, bayLocation, carrierID, sCAC, loadID, type, eDIPartnerID, lanreRiaYardArrival2VStageID, locationCode, productionStatusCode);
         }
-        public ObjectResult<export_spBradeto306VehicleETAStageSelectUnbatchedCount_Result> export_spBradeto306VehicleETAStageSelectUnbatchedCount(Nullable<int> eDIPartnerID)
+        public ObjectResult<export_spMercedes306VehicleETAStageSelectUnbatchedCount_Result> export_spBradeto306VehicleETAStageSelectUnbatchedCount(Nullable<int> eDIPartnerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spBradeto306VehicleETAStageSelectUnbatchedCount(eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spMercedes306VehicleETAStageSelectUnbatchedCount(eDIPartnerID);
         }
         /// <summary>
         /// The int? returned here is what the yard-departure stage insert above takes as its
@@ -182,15 +182,15 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spLANRERIAYardDeparture3RPreStageInsert(Nullable<int> vehicleID, Nullable<int> vehicleEventID, Nullable<int> loadID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIAYardDeparture3RPreStageInsert(vehicleID, vehicleEventID, loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCAYardDeparture3RPreStageInsert(vehicleID, vehicleEventID, loadID);
         }
-        public ObjectResult<export_spLANRERIAGroupYardArrivalStageSelectByBatchID_Result> export_spLANRERIAGroupYardArrivalStageSelectByBatchID(Nullable<int> eDIBatchID)
+        public ObjectResult<export_spFCAGroupYardArrivalStageSelectByBatchID_Result> export_spLANRERIAGroupYardArrivalStageSelectByBatchID(Nullable<int> eDIBatchID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIAGroupYardArrivalStageSelectByBatchID(eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCAGroupYardArrivalStageSelectByBatchID(eDIBatchID);
         }
-        public ObjectResult<export_spLANRERIAYardArrival2VStageSelectByEDIBatchID_Result> export_spLANRERIAYardArrival2VStageSelectByEDIBatchID(Nullable<int> eDIBatchID)
+        public ObjectResult<export_spFCAYardArrival2VStageSelectByEDIBatchID_Result> export_spLANRERIAYardArrival2VStageSelectByEDIBatchID(Nullable<int> eDIBatchID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIAYardArrival2VStageSelectByEDIBatchID(eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCAYardArrival2VStageSelectByEDIBatchID(eDIBatchID);
         }
         /// <summary>
         /// The delete is keyed only by load ID, so every shipper stage row the procedure ties to

@@ -331,7 +331,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<int?> import_spGarlaTro3RInsert(int? eDIImportBatchID, string vIN, string actionIndicator, string sCAC, string railOrConvoy, string destination, DateTime? actionDate, string railcar)
         {
-            return EDIFVSCMS_Import_Entities_Instance.import_spGarlaTro3RInsert(eDIImportBatchID, vIN, actionIndicator, sCAC, railOrConvoy, destination, actionDate, railcar);
+            return EDIFVSCMS_Import_Entities_Instance.import_spNorfolkSouthern3RInsert(eDIImportBatchID, vIN, actionIndicator, sCAC, railOrConvoy, destination, actionDate, railcar);
         }
 
         public ObjectResult<decimal?> import_spBelviriaNetUserStageInsert(string belviriaUserName, string firstName, string lastName, string emailAddress, string dealerCode, string phoneNumber, string address, string dealerName)

@@ -46,19 +46,19 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
             // passed on as raw strings. Any parsing or validation is left to the procedure, so
             // this method does none of it. sold is a nullable bool, so a missing value reaches the
             // procedure as null rather than false.
-            return EDIFVSCMS_Import_Entities_Instance.import_spLANRERIA660ASNStageInsert(eDIImportBatchID, vIN, productionStatusCode, originSPLC, destinationSPLC, dealerCode, originRouteCode, destinationRouteCode, productionStatusDateTime, sold, salesColorCode, vehicleOrderNumber, estimatedShipDate, bodyModel, city, state, shippingInstruction, sANumber, specialAuthorization, sCAC, specialServicesCode, merlCode, weightUnitQualifier, weight);
+            return EDIFVSCMS_Import_Entities_Instance.import_spFCA660ASNStageInsert(eDIImportBatchID, vIN, productionStatusCode, originSPLC, destinationSPLC, dealerCode, originRouteCode, destinationRouteCode, productionStatusDateTime, sold, salesColorCode, vehicleOrderNumber, estimatedShipDate, bodyModel, city, state, shippingInstruction, sANumber, specialAuthorization, sCAC, specialServicesCode, merlCode, weightUnitQualifier, weight);
         }
-        public ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.import_spLANRERIA660ASNStageSelectUnprocessed_Result> import_spLANRERIA660ASNStageSelectUnprocessed(Nullable<int> maxRetyCount)
+        public ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.import_spFCA660ASNStageSelectUnprocessed_Result> import_spLANRERIA660ASNStageSelectUnprocessed(Nullable<int> maxRetyCount)
         {
             // Each stage select takes a retry ceiling. Which rows count as unprocessed, and how
             // the ceiling applies, is decided entirely by the procedure.
-            return EDIFVSCMS_Import_Entities_Instance.import_spLANRERIA660ASNStageSelectUnprocessed(maxRetyCount);
+            return EDIFVSCMS_Import_Entities_Instance.import_spFCA660ASNStageSelectUnprocessed(maxRetyCount);
         }
         public ObjectResult<Nullable<int>> import_spLANRERIA660ASNStageSelectEDIImportBatchIDByStageID(Nullable<int> lanreRia660ASNStageID)
         {
             // This looks up the import batch that a staged 660 row belongs to. A null result is
             // returned unchanged.
-            return EDIFVSCMS_Import_Entities_Instance.import_spLANRERIA660ASNStageSelectEDIImportBatchIDByStageID(lanreRia660ASNStageID);
+            return EDIFVSCMS_Import_Entities_Instance.import_spFCA660ASNStageSelectEDIImportBatchIDByStageID(lanreRia660ASNStageID);
         }
 
 
@@ -71,15 +71,15 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         {
             // This carries the same kind of identifying and status fields as the 660 insert, plus
             // holdReleaseCode, and productionStatusDateTime is again a string.
-            return EDIFVSCMS_Import_Entities_Instance.import_spLANRERIA680PlantHoldStageInsert(eDIImportBatchID, vIN, productionStatusCode, originSPLC, destinationSPLC, holdReleaseCode, productionStatusDateTime, sold, sCAC);
+            return EDIFVSCMS_Import_Entities_Instance.import_spFCA680PlantHoldStageInsert(eDIImportBatchID, vIN, productionStatusCode, originSPLC, destinationSPLC, holdReleaseCode, productionStatusDateTime, sold, sCAC);
         }
-        public ObjectResult<import_spLANRERIA680PlantHoldStageSelectUnprocessed_Result> import_spLANRERIA680PlantHoldStageSelectUnprocessed(Nullable<int> maxRetyCount)
+        public ObjectResult<import_spFCA680PlantHoldStageSelectUnprocessed_Result> import_spLANRERIA680PlantHoldStageSelectUnprocessed(Nullable<int> maxRetyCount)
         {
-            return EDIFVSCMS_Import_Entities_Instance.import_spLANRERIA680PlantHoldStageSelectUnprocessed(maxRetyCount);
+            return EDIFVSCMS_Import_Entities_Instance.import_spFCA680PlantHoldStageSelectUnprocessed(maxRetyCount);
         }
         public ObjectResult<Nullable<int>> import_spLANRERIA680PlantHoldStageSelectEDIImportBatchIDByStageID(Nullable<int> lanreRia680PlantHoldStageID)
         {
-            return EDIFVSCMS_Import_Entities_Instance.import_spLANRERIA680PlantHoldStageSelectEDIImportBatchIDByStageID(lanreRia680PlantHoldStageID);
+            return EDIFVSCMS_Import_Entities_Instance.import_spFCA680PlantHoldStageSelectEDIImportBatchIDByStageID(lanreRia680PlantHoldStageID);
         }
 
 

@@ -3,7 +3,6 @@ using System.Data.SqlClient;
 
 using System.Data.Entity;
 using System.Data.Objects;
-using System.Data.Entity.Infrastructure;
 
 using Melsabex.RALDERIA.EltaVik.EDI.Entity;
 
@@ -617,9 +616,9 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         #region export_spNorfolkSouthern2RStageSelectUnprocessed
 
-        public ObjectResult<export_spNorfolkSouthern2RStageSelectUnprocessed_Result> export_spNorfolkSouthern2RStageSelectUnprocessed()
+        public ObjectResult<export_spGarlaTro2RStageSelectUnprocessed_Result> export_spNorfolkSouthern2RStageSelectUnprocessed()
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spNorfolkSouthern2RStageSelectUnprocessed();
+            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spGarlaTro2RStageSelectUnprocessed();
         }
 
         #endregion
@@ -646,7 +645,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spYardArrivalStageUpdateNorfolkSouthern2RBatch(Nullable<int> eDIBatchID, Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spYardArrivalStageUpdateNorfolkSouthern2RBatch(eDIBatchID, loadID);
+            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spYardArrivalStageUpdateGarlaTro2RBatch(eDIBatchID, loadID);
         }
 
         #endregion

@@ -135,7 +135,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spCalvodexStorageBillingStageBatchUnbatchedRecords(Nullable<int> eDIBatchID, Nullable<int> locationID, Nullable<int> manufacturerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spCalvodexStorageBillingStageBatchUnbatchedRecords(eDIBatchID, locationID, manufacturerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spGlovisStorageBillingStageBatchUnbatchedRecords(eDIBatchID, locationID, manufacturerID);
         }
 
         /// <summary>
@@ -145,17 +145,17 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spCalvodexStorageBillingStageInsert(string vendorInvoiceNumber, string invoiceDate, string invoicePeriod, string vIN, string mainPort, string storagePort, Nullable<int> sequence, string mainPortArrivalDate, string mainPortArrivalTime, string mainPortShipOutDate, string mainPortShipOutTime, string portInDate, string portOutDate, string periodStartDate, string periodEndDate, Nullable<int> daysToBeCharged, Nullable<decimal> invoiceAmount, Nullable<int> locationID, Nullable<int> manufacturerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spCalvodexStorageBillingStageInsert(vendorInvoiceNumber, invoiceDate, invoicePeriod, vIN, mainPort, storagePort, sequence, mainPortArrivalDate, mainPortArrivalTime, mainPortShipOutDate, mainPortShipOutTime, portInDate, portOutDate, periodStartDate, periodEndDate, daysToBeCharged, invoiceAmount, locationID, manufacturerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spGlovisStorageBillingStageInsert(vendorInvoiceNumber, invoiceDate, invoicePeriod, vIN, mainPort, storagePort, sequence, mainPortArrivalDate, mainPortArrivalTime, mainPortShipOutDate, mainPortShipOutTime, portInDate, portOutDate, periodStartDate, periodEndDate, daysToBeCharged, invoiceAmount, locationID, manufacturerID);
         }
 
-        public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_spCalvodexStorageBillingStageSelectByEDIBatchID_Result> export_spCalvodexStorageBillingStageSelectByEDIBatchID(Nullable<int> eDIBatchID)
+        public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_spGlovisStorageBillingStageSelectByEDIBatchID_Result> export_spCalvodexStorageBillingStageSelectByEDIBatchID(Nullable<int> eDIBatchID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spCalvodexStorageBillingStageSelectByEDIBatchID(eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spGlovisStorageBillingStageSelectByEDIBatchID(eDIBatchID);
         }
 
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spCalvodexStorageBillingCountUnbatched(Nullable<int> locationID, Nullable<int> manufacturerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spCalvodexStorageBillingCountUnbatched(locationID, manufacturerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spGlovisStorageBillingCountUnbatched(locationID, manufacturerID);
         }
 
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spDamagePreventionInspectionStageUnbatchedCountByMatrixID(Nullable<int> damagePreventionRoutingMatrixID, Nullable<int> eDIPartnerID)
@@ -187,14 +187,14 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
             return EDIFVSCMS_Export_Entities_Instance.export_spIndiaAutoDumpLoadStageSelectUnprocessed();
         }
 
-        public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_spLANRERIA127VehicleBayingOrderStageSelectByBatchID_Result> export_spLANRERIA127VehicleBayingOrderStageSelectByBatchID(Nullable<int> eDIBatchID, Nullable<int> eDIPartnerID)
+        public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_spFCA127VehicleBayingOrderStageSelectByBatchID_Result> export_spLANRERIA127VehicleBayingOrderStageSelectByBatchID(Nullable<int> eDIBatchID, Nullable<int> eDIPartnerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIA127VehicleBayingOrderStageSelectByBatchID(eDIBatchID, eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCA127VehicleBayingOrderStageSelectByBatchID(eDIBatchID, eDIPartnerID);
         }
 
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spLANRERIA127VehicleBayingOrderStageSelectUnbatchedCountByEDIPartnerID(Nullable<int> eDIPartnerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIA127VehicleBayingOrderStageSelectUnbatchedCountByEDIPartnerID(eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCA127VehicleBayingOrderStageSelectUnbatchedCountByEDIPartnerID(eDIPartnerID);
         }
 
         /// <summary>
@@ -206,7 +206,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spLANRERIA127VehicleBayingOrderStageUpdateUnbatched(Nullable<int> eDIPartnerID, Nullable<int> eDIBatchID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIA127VehicleBayingOrderStageUpdateUnbatched(eDIPartnerID, eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCA127VehicleBayingOrderStageUpdateUnbatched(eDIPartnerID, eDIBatchID);
         }
 
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spR30EDIBatchLocationIDXRefFetchLocationIDbyEDIBatchID(Nullable<int> eDIBatchID)
@@ -226,12 +226,12 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spLANRERIABackProductionStatusNotificationStageInsert(string vIN, string originalProductionStatus, Nullable<System.DateTime> originalProductionStatusDate, string newProductionStatus, Nullable<System.DateTime> newProductionStatusDate, Nullable<int> currentLocationID, string currentLocation)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIABackProductionStatusNotificationStageInsert(vIN, originalProductionStatus, originalProductionStatusDate, newProductionStatus, newProductionStatusDate, currentLocationID, currentLocation);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCABackProductionStatusNotificationStageInsert(vIN, originalProductionStatus, originalProductionStatusDate, newProductionStatus, newProductionStatusDate, currentLocationID, currentLocation);
         }
 
         public System.Data.Objects.ObjectResult<Nullable<int>> export_spLANRERIA127VehicleBayingOrderStageInsertFrom680(string originSPLC, string destinationSPLC, string vIN, Nullable<int> vehicleID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spLANRERIA127VehicleBayingOrderStageInsertFrom680(originSPLC, destinationSPLC, vIN, vehicleID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spFCA127VehicleBayingOrderStageInsertFrom680(originSPLC, destinationSPLC, vIN, vehicleID);
         }
 
         public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_sp926HeaderFetchByBatchID_Result> export_sp926HeaderFetchByBatchID(Nullable<int> eDIBatchID)
@@ -297,9 +297,9 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
             return EDIFVSCMS_Export_Entities_Instance.export_spGarvatixVFOStageSelectByEDIBatchID(eDIBatchid);
         }
 
-        public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_spCalvodexStorageBillingLocationIDFetchUnbatched_Result> export_spCalvodexStorageBillingLocationIDFetchUnbatched(Nullable<int> eDIPartnerID)
+        public System.Data.Objects.ObjectResult<Melsabex.RALDERIA.EltaVik.EDI.Entity.export_spGlovisStorageBillingLocationIDFetchUnbatched_Result> export_spCalvodexStorageBillingLocationIDFetchUnbatched(Nullable<int> eDIPartnerID)
         {
-            return EDIFVSCMS_Export_Entities_Instance.export_spCalvodexStorageBillingLocationIDFetchUnbatched(eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spGlovisStorageBillingLocationIDFetchUnbatched(eDIPartnerID);
         }
 
         /// <summary>

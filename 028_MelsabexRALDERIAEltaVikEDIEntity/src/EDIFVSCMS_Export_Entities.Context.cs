@@ -13,7 +13,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
     /// valued parameter or a typed null parameter, then runs the function import of the same name
     /// through ExecuteFunction.
     /// </summary>
-    public class EDIFVSCMS_Export_Entities : BaseContext
+    public partial class EDIFVSCMS_Export_Entities : BaseContext
     {
         /// <summary>
         /// The constructors below pass the literal text rather than these constants, so editing a

@@ -189,7 +189,7 @@ public class FixupCollection<T> : System.Collections.ObjectModel.ObservableColle
     }
 }
 
-public class spCurrencySelectByCode_Result {
+public class dbo_spCurrencySelectByCode_Result {
     public int fdCurrencyID { get; set; }
     public string fdCountry { get; set; }
     public string fdPluralDescription { get; set; }
@@ -208,19 +208,19 @@ public class spCustomerInfoByLoadId_Result {
     public string fdModeIdentifier { get; set; }
 }
 
-public class spDVOVehicleFilePathFetchByDVOVehicleIDAndFilePathID_Result {
+public class dvo_spDVOVehicleFilePathFetchByDVOVehicleIDAndFilePathID_Result {
     public int fdDVOVehicleID { get; set; }
     public int fdFilepathID { get; set; }
     public string fdFullPath { get; set; }
     public string fdDescription { get; set; }
 }
 
-public class spGetColorByID_Result {
+public class remarketing_spGetColorByID_Result {
     public int fdColorID { get; set; }
     public string fdColor { get; set; }
 }
 
-public class spGetCustomerByName_Result {
+public class dvo_spGetCustomerByName_Result {
     public int fdCustomerID { get; set; }
     public string fdCustomerName { get; set; }
     public string fdDescription { get; set; }
@@ -238,7 +238,7 @@ public class spGetCustomerByName_Result {
 /// This type and the ramp-code lookup result share identical columns and must be changed together.
 /// fdAutoYardArrive is nullable, so a null value has to be handled separately from false.
 /// </summary>
-public class spGetCustomerLocationByCustomerIDAndLocationID_Result {
+public class dbo_spGetCustomerLocationByCustomerIDAndLocationID_Result {
     public int fdCustomerLocationID { get; set; }
     public int fdCustomerID { get; set; }
     public int fdLocationID { get; set; }
@@ -250,7 +250,7 @@ public class spGetCustomerLocationByCustomerIDAndLocationID_Result {
     public System.Nullable<bool> fdAutoYardArrive { get; set; }
 }
 
-public class spGetCustomerLocationFromCustomerIDAndRampCode_Result {
+public class dbo_spGetCustomerLocationFromCustomerIDAndRampCode_Result {
     public int fdCustomerLocationID { get; set; }
     public int fdCustomerID { get; set; }
     public int fdLocationID { get; set; }
@@ -266,7 +266,7 @@ public class spGetCustomerLocationFromCustomerIDAndRampCode_Result {
 /// Same columns as the customer-by-name result; changing one type without the other makes them stop
 /// matching.
 /// </summary>
-public class spGetCustomerRecord_Result {
+public class dbo_spGetCustomerRecord_Result {
     public int fdCustomerID { get; set; }
     public string fdCustomerName { get; set; }
     public string fdDescription { get; set; }
@@ -283,7 +283,7 @@ public class spGetCustomerRecord_Result {
 /// <summary>
 /// This type and the damage-category lookup have identical columns and are kept as separate types.
 /// </summary>
-public class spGetDVOCategoryFromCategoryID_Result {
+public class dvo_spGetDVOCategoryFromCategoryID_Result {
     public int fdCategoryID { get; set; }
     public string fdDescription { get; set; }
     public int fdManufacturerID { get; set; }
@@ -291,7 +291,7 @@ public class spGetDVOCategoryFromCategoryID_Result {
     public System.DateTime fdCreateDate { get; set; }
 }
 
-public class spGetDVOCategoryFromDamageCategory_Result {
+public class dvo_spGetDVOCategoryFromDamageCategory_Result {
     public int fdCategoryID { get; set; }
     public string fdDescription { get; set; }
     public int fdManufacturerID { get; set; }
@@ -305,7 +305,7 @@ public class spGetDVOCategoryFromDamageCategory_Result {
 /// each paired with its own nullable currency id, so any arithmetic needs parsing and a currency
 /// check first.
 /// </summary>
-public class spGetDVOVehicleMatch_Result {
+public class dvo_spGetDVOVehicleMatch_Result {
     public int fdDVOVehicleID { get; set; }
     /// <summary>
     /// fdSequence is required alongside fdDVOVehicleID and fdVehicleID, so several claim rows can
@@ -377,7 +377,7 @@ public class spGetDVOVehicleMatch_Result {
 /// <summary>
 /// Identical to the vehicle-match result; keep both in step when columns change.
 /// </summary>
-public class spGetDVOVehiclesFromDVOVehicleIDs_Result {
+public class dvo_spGetDVOVehiclesFromDVOVehicleIDs_Result {
     public int fdDVOVehicleID { get; set; }
     public int fdSequence { get; set; }
     public int fdVehicleID { get; set; }
@@ -442,7 +442,7 @@ public class spGetDVOVehiclesFromDVOVehicleIDs_Result {
 /// This type and the SPLC lookup share the same columns. Longitude and latitude are nullable
 /// decimals, so a location may have no coordinates and a null value must not be treated as zero.
 /// </summary>
-public class spGetLocationByID_Result {
+public class dbo_spGetLocationByID_Result {
     public int fdLocationID { get; set; }
     public string fdLocationName { get; set; }
     public string fdDescription { get; set; }
@@ -481,7 +481,7 @@ public class spGetLocationByID_Result {
     public System.Nullable<decimal> fdLatitude { get; set; }
 }
 
-public class spGetLocationByMelsabexSPLC_Result {
+public class dbo_spGetLocationByMelsabexSPLC_Result {
     public int fdLocationID { get; set; }
     public string fdLocationName { get; set; }
     public string fdDescription { get; set; }
@@ -517,12 +517,12 @@ public class spGetLocationByMelsabexSPLC_Result {
     public System.Nullable<decimal> fdLatitude { get; set; }
 }
 
-public class spGetManufacturerByCustomerID_Result {
+public class dbo_spGetManufacturerByCustomerID_Result {
     public string fdManufacturerName { get; set; }
     public int fdManufacturerID { get; set; }
 }
 
-public class spGetManufacturerByID_Result {
+public class dbo_spGetManufacturerByID_Result {
     public int fdManufacturerID { get; set; }
     public string fdManufacturerName { get; set; }
     public bool fdActive { get; set; }
@@ -535,7 +535,7 @@ public class spGetManufacturerByID_Result {
 /// One placement of a vehicle at a location, tied to the event that placed it. fdEndDate and
 /// fdEndLoadID are nullable, so a row may have no end recorded.
 /// </summary>
-public class spGetVehicleLocationByVehicleID_Result {
+public class dbo_spGetVehicleLocationByVehicleID_Result {
     public int fdVehicleLocationID { get; set; }
     public int fdVehicleID { get; set; }
     public int fdVehicleEventID { get; set; }
@@ -556,7 +556,7 @@ public class spGetVehicleLocationByVehicleID_Result {
 /// separate check, year, plant and serial parts. Code that edits one form has to keep the other in
 /// agreement.
 /// </summary>
-public class spGetVehicleRecordByVehicleID_Result {
+public class dbo_spGetVehicleRecordByVehicleID_Result {
     public int fdVehicleID { get; set; }
     public System.Nullable<int> fdIDMVINHeaderID { get; set; }
     public string fdWholeVIN { get; set; }

@@ -2,7 +2,7 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
 {
     using System;
     
-    public partial class spRPTInboundVINs_Result
+    public partial class routeReports_spRPTInboundVINs_Result
     {
         /// <summary>
         /// Inbound VIN row. Origin, ship-to and dealer ids are nullable, so the name columns may be

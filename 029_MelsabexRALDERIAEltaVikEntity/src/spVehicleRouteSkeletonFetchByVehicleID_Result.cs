@@ -5,7 +5,7 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
     /// <summary>
     /// FILE: Melsabex.RALDERIA.EltaVik.Entity.spVehicleRouteSkeletonFetchByVehicleID_Result.cs
     /// </summary>
-    public class spVehicleRouteSkeletonFetchByVehicleID_Result
+    public class routeReports_spVehicleRouteSkeletonFetchByVehicleID_Result
     {
         #region Properties
 

@@ -6,11 +6,6 @@ namespace Melsabex.RALDERIA.EltaVik.EntityDataModel
 {
     public partial class RALDERIAEntities : IDisposable
     {
-        /// <summary>
-        /// Every public method forwards to this instance, so it must be set before any call. A call
-        /// made while it is null throws NullReferenceException, and nothing here checks for that.
-        /// </summary>
-        private RALDERIA_dbo_Entities RALDERIA_dbo_Entities_Instance { get; set; }
 
            
         /// <summary>

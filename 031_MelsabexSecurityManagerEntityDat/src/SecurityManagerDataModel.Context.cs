@@ -8,6 +8,33 @@ namespace Melsabex.SecurityManager.EntityDataModel
     public partial class SecurityManagerEntities : ObjectContext
     {
         /// <summary>
+        /// The connection string found in the 'SecurityManagerEntities' section of the application configuration file.
+        /// </summary>
+        public const string ConnectionString = "name=SecurityManagerEntities";
+        /// <summary>
+        /// The name of the entity container.
+        /// </summary>
+        public const string ContainerName = "SecurityManagerEntities";
+
+        public SecurityManagerEntities()
+            : base(ConnectionString, ContainerName)
+        {
+            this.ContextOptions.LazyLoadingEnabled = true;
+        }
+
+        public SecurityManagerEntities(string connectionString)
+            : base(connectionString, ContainerName)
+        {
+            this.ContextOptions.LazyLoadingEnabled = true;
+        }
+
+        public SecurityManagerEntities(EntityConnection connection)
+            : base(connection, ContainerName)
+        {
+            this.ContextOptions.LazyLoadingEnabled = true;
+        }
+
+        /// <summary>
         /// Inserts a menu entry through the MenuInsertCommand function import. Any combination of
         /// arguments may be null; each one reaches the procedure as a typed NULL.
         /// </summary>

@@ -76,6 +76,20 @@ namespace Melsabex.SecurityManager.EntityDataModel
             ObjectParameter[] userParameters = {  };
             return ExecuteFunction<Melsabex.SecurityManager.Entity.spUserGetAllListActive_Result>("spUserGetAllListActive", userParameters);
         }
+        public ObjectResult<Melsabex.SecurityManager.Entity.spUserGetByID_Result> spUserGetByID(Nullable<int> userID)
+        {
+            ObjectParameter userIDParameter;
+            if (userID.HasValue)
+            {
+                userIDParameter = new ObjectParameter("UserID", userID);
+            }
+            else
+            {
+                userIDParameter = new ObjectParameter("UserID", typeof(global::System.Int32));
+            }
+    
+            return ExecuteFunction<Melsabex.SecurityManager.Entity.spUserGetByID_Result>("spUserGetByID", userIDParameter);
+        }
         /// <summary>
         /// Each null string is sent as a typed database null rather than an empty string, so the
         /// procedure sees NULL for an omitted login, password, app or version. The rows come back

@@ -49,12 +49,10 @@ namespace Melsabex.SecurityManager.EntityDataModel
                 new ObjectParameter("securitysysroleid", securitysysroleid) :
                 new ObjectParameter("securitysysroleid", 0);
 
-            // Both branches build the parameter from the same userName, so a null name gives a
-            // parameter with a null value and no declared type, unlike the methods that pass
-            // typeof(string).
+            // A null name is sent as a typed string null.
             var userNameParameter = userName != null ?
                 new ObjectParameter("UserName", userName) :
-                new ObjectParameter("UserName", userName);
+                new ObjectParameter("UserName", typeof(string));
 
 
             // The procedure's result, if any, is not read; success is judged only by the absence
@@ -157,17 +155,17 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="plant">if set to <c>true</c> [plant].</param>
         public void spLocationGetByLoginRightCodeTemp(string loginName, string rightCode, int? companyID, bool? yard, bool? plant)
         {
-            // This variable holds the login name despite its name; a null login is passed through
-            // as a null value with no declared type.
+            // This variable holds the login name despite its name; a null login is sent as a
+            // typed string null.
             var sysroleIDParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
-            // This variable holds the right code despite its name; a null right code is passed as
-            // an untyped null.
+            // This variable holds the right code despite its name; a null right code is sent as
+            // a typed string null.
             var userNameParameter = rightCode != null ?
                 new ObjectParameter("RightCode", rightCode) :
-                new ObjectParameter("RightCode", rightCode);
+                new ObjectParameter("RightCode", typeof(string));
 
             // Unlike spLocationGetByLoginRightCode, a missing company ID is sent as 0 here, not as
             // a typed null.
@@ -694,14 +692,14 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="applicationCode">The application code.</param>
         public void spPageIDSelectByPageCodeAndApplicationCode(string pageCode, string applicationCode)
         {
-            // Both branches pass pageCode, so a null code yields an untyped null parameter.
+            // A null code is sent as a typed string null.
             var pageCodeParameter = pageCode != null ?
                 new ObjectParameter("PageCode", pageCode) :
-                new ObjectParameter("PageCode", pageCode);
+                new ObjectParameter("PageCode", typeof(string));
 
             var applicationCodeParameter = applicationCode != null ?
                 new ObjectParameter("ApplicationCode", applicationCode) :
-                new ObjectParameter("ApplicationCode", applicationCode);
+                new ObjectParameter("ApplicationCode", typeof(string));
 
 
             // The page ID this procedure selects is not returned to the caller, since the void
@@ -968,14 +966,14 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="companyID">The company ID.</param>
         public void spSiteGetByLoginRightCodeCompanyID(string loginName, string rightCode, int? companyID)
         {
-            // A null login name is passed through as an untyped null.
+            // A null login name is sent as a typed string null.
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
             var rightCodeParameter = rightCode != null ?
                 new ObjectParameter("RightCode", rightCode) :
-                new ObjectParameter("RightCode", rightCode);
+                new ObjectParameter("RightCode", typeof(string));
 
             // A missing company ID is sent as 0, unlike spLocationGetByLoginRightCode, which sends
             // a typed null.
@@ -1018,10 +1016,10 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="userName">Name of the user.</param>
         public void spSynchUserPasswordWithOldSecurity(string userName)
         {
-            // A null user name gives an untyped null parameter.
+            // A null user name is sent as a typed string null.
             var userNameParameter = userName != null ?
                 new ObjectParameter("UserName", userName) :
-                new ObjectParameter("UserName", userName);
+                new ObjectParameter("UserName", typeof(string));
 
 
             // Nothing is returned, so the caller learns only of failure through an exception.
@@ -1072,14 +1070,14 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="rightCode">The right code.</param>
         public void spSysRightGetByLoginRightCode(string loginName, string rightCode)
         {
-            // Both branches use the same value, so null passes through as an untyped null.
+            // A null value is sent as a typed string null.
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
             var rightCodeParameter = rightCode != null ?
                 new ObjectParameter("RightCode", rightCode) :
-                new ObjectParameter("RightCode", rightCode);
+                new ObjectParameter("RightCode", typeof(string));
 
 
             // Any rights the procedure selects are discarded by this void call.
@@ -1103,15 +1101,15 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="loginName">Name of the login.</param>
         public void spUpdateEmailByLoginName(string emailAddress, string loginName)
         {
-            // A null email address gives an untyped null parameter.
+            // A null email address is sent as a typed string null.
             var emailAddressParameter = emailAddress != null ?
                 new ObjectParameter("EmailAddress", emailAddress) :
-                new ObjectParameter("EmailAddress", emailAddress);
+                new ObjectParameter("EmailAddress", typeof(string));
 
-            // A null login name gives an untyped null parameter.
+            // A null login name is sent as a typed string null.
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
 
             base.ExecuteFunction("spUpdateEmailByLoginName", emailAddressParameter, loginNameParameter);
@@ -1125,18 +1123,18 @@ namespace Melsabex.SecurityManager.EntityDataModel
         /// <param name="newPassword">The new password.</param>
         public void spUserChangePassword(string loginName, string oldPassword, string newPassword)
         {
-            // The three password-change arguments each pass null through as an untyped null.
+            // Each of the three password-change arguments sends null as a typed string null.
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
             var oldPasswordParameter = oldPassword != null ?
                 new ObjectParameter("OldPassword", oldPassword) :
-                new ObjectParameter("OldPassword", oldPassword);
+                new ObjectParameter("OldPassword", typeof(string));
 
             var newPasswordParameter = newPassword != null ?
                 new ObjectParameter("NewPassword", newPassword) :
-                new ObjectParameter("NewPassword", newPassword);
+                new ObjectParameter("NewPassword", typeof(string));
 
 
             // The procedure's outcome is not returned; a failed check is seen by the caller only
@@ -1152,7 +1150,7 @@ namespace Melsabex.SecurityManager.EntityDataModel
         {
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
 
             // Whatever the procedure decides about admin rights is discarded by this void call.
@@ -1167,7 +1165,7 @@ namespace Melsabex.SecurityManager.EntityDataModel
         {
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
 
             // The expiry result is discarded, so this call reports nothing to the caller.
@@ -1183,7 +1181,7 @@ namespace Melsabex.SecurityManager.EntityDataModel
         {
             var loginNameParameter = loginName != null ?
                 new ObjectParameter("LoginName", loginName) :
-                new ObjectParameter("LoginName", loginName);
+                new ObjectParameter("LoginName", typeof(string));
 
             // A missing company ID is sent as 0 rather than as a null.
             var companyIDParameter = companyID.HasValue ?

@@ -9,6 +9,28 @@ using Melsabex.SecurityManager.Entity;
  
 public partial class SecurityManagerEntities : ObjectContext
 {
+  public ObjectResult<GetAllUsers_Result> GetAllUsers(Nullable<bool> showInactive)
+  {
+
+  ObjectParameter showInactiveParameter;
+
+
+      if (showInactive.HasValue)
+      {
+          showInactiveParameter = new ObjectParameter("ShowInactive", showInactive);
+      }
+      else
+      {
+          showInactiveParameter = new ObjectParameter("ShowInactive", typeof(bool));
+      }
+
+
+
+
+
+      return base.ExecuteFunction<GetAllUsers_Result>("GetAllUsers", showInactiveParameter);
+  }
+
   /// <summary>
   /// Runs the GetAppsAndPrivileges function import and returns its rows. The ObjectResult can be
   /// enumerated only once, so callers that need the rows twice must copy them into a list first.

@@ -1,0 +1,49 @@
+Imports Melsabex.Data
+
+''' <summary>
+''' The retryable error definitions of an application and the log of the distinct messages that
+''' matched them.
+''' </summary>
+Public Class RetryableError
+    Inherits MarshalByRefObject
+
+#Region " GetByApplicationCode "
+
+    ''' <summary>
+    ''' The first table holds one row a definition: fdRetryableErrorID, fdApplicationID,
+    ''' fdErrorMsgTokenString, fdRetryAttempts, fdRetryLimit, fdRetryDelay, fdSendMail, fdRecipients.
+    ''' </summary>
+    Public Function GetByApplicationCode(ByVal strApplicationCode As String) As DataSet
+        Dim ht As New Hashtable()
+
+        ht.Add("@ApplicationCode", strApplicationCode)
+
+        Return SqlData.GetDataSet(Constants.SQL_APP_EO, _
+                                    "spRetryableErrorSelectByApplicationCode", _
+                                    ht, _
+                                    CommandType.StoredProcedure, _
+                                    "")
+    End Function
+
+#End Region
+
+#Region " LogDistinctErrorMessage "
+
+    Public Function LogDistinctErrorMessage(ByVal intApplicationID As Integer, _
+                                            ByVal intRetryableErrorID As Integer, _
+                                            ByVal strErrorMessage As String) As Integer
+        Dim ht As New Hashtable()
+
+        ht.Add("@ApplicationID", intApplicationID)
+        ht.Add("@RetryableErrorID", intRetryableErrorID)
+        ht.Add("@ErrorMessage", strErrorMessage)
+
+        Return CInt(SqlData.RunSql(Constants.SQL_APP_EO, _
+                                    "spRetryableErrorLogInsertDistinct", _
+                                    ht, _
+                                    CommandType.StoredProcedure).Item("@RETURN_VALUE"))
+    End Function
+
+#End Region
+
+End Class

@@ -1,0 +1,34 @@
+Imports Melsabex.Data
+
+''' <summary>
+''' Stores an exception together with the session and request it happened in.
+''' </summary>
+Public Class SessionException
+
+#Region " LogException "
+
+    Public Shared Sub LogException(ByVal strSessionID As String, _
+                                   ByVal strException As String, _
+                                   ByVal strReferer As String, _
+                                   ByVal strIP As String, _
+                                   ByVal strLoginName As String, _
+                                   ByVal strHTTPUserAgent As String, _
+                                   ByVal strUrl As String, _
+                                   ByVal strScreenWidth As String)
+        Dim ht As New Hashtable()
+
+        ht.Add("@SessionID", strSessionID)
+        ht.Add("@Exception", strException)
+        ht.Add("@Referer", strReferer)
+        ht.Add("@IP", strIP)
+        ht.Add("@LoginName", strLoginName)
+        ht.Add("@HTTPUserAgent", strHTTPUserAgent)
+        ht.Add("@Url", strUrl)
+        ht.Add("@ScreenWidth", strScreenWidth)
+
+        SqlData.RunSql(Constants.SQL_APP_EO, "spSessionExceptionInsert", ht, CommandType.StoredProcedure)
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,5 @@
+Namespace Logging
+Public Interface ILogListener
+    Sub WriteEntry(ByVal objLogEntry As LogEntry)
+End Interface
+End Namespace

@@ -1,0 +1,8 @@
+Namespace Logging
+Public Enum LogEntryType
+    DEBUG
+    INFO
+    WARNING
+    [ERROR]
+End Enum
+End Namespace

@@ -1,0 +1,4 @@
+Public Enum PropertyComparerDirection
+    ASC
+    DESC
+End Enum

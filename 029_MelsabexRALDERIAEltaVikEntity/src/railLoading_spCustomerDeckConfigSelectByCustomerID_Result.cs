@@ -1,0 +1,9 @@
+namespace Melsabex.RALDERIA.EltaVik.Entity
+{
+    using System;
+    
+    public partial class railLoading_spCustomerDeckConfigSelectByCustomerID_Result
+    {
+        public int fdDeckNumber { get; set; }
+    }
+}

@@ -1,0 +1,9 @@
+namespace Melsabex.RALDERIA.EltaVik.Entity
+{
+    using System;
+    
+    public partial class railLoading_spRakeWagonDeckFetchByRakeWagonID_Result
+    {
+        public string fdDeckLetter { get; set; }
+    }
+}

@@ -1,0 +1,11 @@
+namespace Melsabex.RALDERIA.EltaVik.Entity
+{
+    using System;
+    
+    public partial class railLoading_spRakeWagonFetchByRakeID_Result
+    {
+        public string fdRailCarNumber { get; set; }
+        public int fdLoadingPosition { get; set; }
+        public int fdDeckCount { get; set; }
+    }
+}

@@ -1,0 +1,9 @@
+namespace Melsabex.RALDERIA.EltaVik.Entity
+{
+    using System;
+    
+    public partial class routeReports_spDealerPortalReportUsageFetch_Result
+    {
+        public Nullable<int> fdUserID { get; set; }
+    }
+}

@@ -1,0 +1,15 @@
+namespace Melsabex.RALDERIA.EltaVik.Entity
+{
+    using System;
+    
+    public partial class spLocationDealerManufacturerSelectByID_Result
+    {
+        public int fdLocationID { get; set; }
+        public int fdManufacturerID { get; set; }
+        public string fdDealerCode { get; set; }
+        public System.DateTime fdCreateDate { get; set; }
+        public string fdMarket { get; set; }
+        public string fdRegion { get; set; }
+        public string fdSellingCode { get; set; }
+    }
+}
