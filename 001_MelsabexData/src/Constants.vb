@@ -44,3 +44,21 @@ Public Module Constants
 
 
 End Module
+
+''' <summary>
+''' GetData's result-set option for a connection opened now and handed on as an open SqlDataReader.
+''' </summary>
+Public Class OpenConnection
+    Public Const Now As Integer = 2
+End Class
+
+Namespace Configuration
+
+    ''' <summary>
+    ''' The App names of the databases, as SqlData looks them up.
+    ''' </summary>
+    Public Class Databases
+        Public Const RALDERIA As String = SQLDATA_RALDERIA
+    End Class
+
+End Namespace

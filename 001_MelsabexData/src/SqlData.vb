@@ -8,6 +8,18 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class SqlData
 
+    ''' <summary>
+    ''' The name under which RunSql returns a stored procedure's return value.
+    ''' </summary>
+    Public Const RETURN_VALUE As String = "@RETURN_VALUE"
+
+    ''' <summary>
+    ''' GetData's result-set options: RETURN_DR returns an open SqlDataReader.
+    ''' </summary>
+    Public Enum ACTION_OPTIONS
+        RETURN_DR = 2
+    End Enum
+
 #Region "ExecuteSql..."
 
     Public Shared Function RunSql( _

@@ -4,6 +4,10 @@ Imports Melsabex.Library.Extensions
 Public Class DVOVehicle
     Private Const App_RALDERIA As String = "RALDERIA"
 
+    Private Shared Function ToDBNull(Of T)(ByVal tSource As T, Optional ByVal objNullComparisonValue As T = Nothing) As Object
+        Return Melsabex.Library.Extensions.ToDBNull(tSource, objNullComparisonValue)
+    End Function
+
 #Region "Insert"
     ''' <summary>
     ''' Every Date argument is a value type, so a caller passing Nothing sends Date.MinValue, not

@@ -225,7 +225,7 @@ Public Class Reports
 
         ' The square brackets are SQL Server identifier quoting, so the name resolves the same as
         ' it would without them.
-        Return GetDataSet("RALDERIAReports", "[spRPTVinDaysTwelveWeekRolling]", Nothing)
+        Return GetDataSet("RALDERIAReports", "[spRPTVinDaysTwelveWeekRolling]")
 
     End Function
 
@@ -672,7 +672,7 @@ Public Class Reports
     ''' </summary>
     Public Shared Function StoredProcedureUsageReport()
 
-        Return GetDataSet("RALDERIA", "spStoredProcedureUsageSelect", Nothing)
+        Return GetDataSet("RALDERIA", "spStoredProcedureUsageSelect")
 
     End Function
 
@@ -701,13 +701,13 @@ Public Class Reports
 
     Public Shared Function EDIQueueCount() As DataSet
 
-        Return GetDataSet("EDI", "spRPTEDIQueueCount", Nothing)
+        Return GetDataSet("EDI", "spRPTEDIQueueCount")
 
     End Function
 
     Public Shared Function CasperLongestQueue() As DataSet
 
-        Return GetDataSet("Casper", "spRPTCasperLongestQueue", Nothing)
+        Return GetDataSet("Casper", "spRPTCasperLongestQueue")
 
     End Function
 
@@ -1199,7 +1199,7 @@ Public Class Reports
 
     Public Shared Function CurrentHolds() As DataSet
 
-        Return GetDataSet("RALDERIA", "spRptVehicleHoldCodeCurrent", Nothing)
+        Return GetDataSet("RALDERIA", "spRptVehicleHoldCodeCurrent")
 
     End Function
 
@@ -1327,13 +1327,13 @@ Public Class Reports
 
     Public Shared Function PDTRejects() As DataSet
 
-        Return GetDataSet("RALDERIA", "spRPTPDTRejectSummary", Nothing)
+        Return GetDataSet("RALDERIA", "spRPTPDTRejectSummary")
 
     End Function
 
     Public Shared Function JediTracking() As DataSet
 
-        Return GetDataSet("EDI", "spRPTJediTracking", Nothing)
+        Return GetDataSet("EDI", "spRPTJediTracking")
 
     End Function
 

@@ -1,0 +1,8 @@
+namespace Melsabex.Enterprise.ECM.Entity
+{
+    using System;
+    
+    public partial class spFilesAndFileSourceDetailsFetchALLByVIN_Result
+    {
+    }
+}
