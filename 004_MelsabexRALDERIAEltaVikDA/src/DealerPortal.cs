@@ -127,5 +127,26 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     CommandType.StoredProcedure, "");
         }
 
+        /// <summary>
+        /// Returns the transit legs of one vehicle as visible to the given user.
+        /// </summary>
+        /// <returns>An IDataReader object containing the legs of the vehicle.</returns>
+        public static IDataReader ETASummaryVehicleLegs(int userID, int vehicleID)
+        {
+            Hashtable parameters = new Hashtable();
+
+            parameters.Add("@UserID", userID.ToDBNull());
+            parameters.Add("@VehicleID", vehicleID.ToDBNull());
+
+            return (IDataReader)
+                    SqlData.GetData(
+                    "RALDERIA",
+                    "[routeReports].[spVehicleETASummaryVehicleLegs]",
+                    parameters,
+                    2,
+                    CommandType.StoredProcedure,
+                    String.Empty);
+        }
+
     }
 }

@@ -260,7 +260,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         /// <summary>
         /// Removes one vehicle from the load, matched by the load id and the vehicle id.
         /// </summary>
-        public void DeleteLoadVehicleFromLoad(BusinessEntity.Load objLoad, LoadVehicle objLV)
+        public void DeleteLoadVehicleFromLoad(BusinessEntity.Load objLoad, BusinessEntity.LoadVehicle objLV)
         {
             m_htbRemoveParams.Add("@LoadID", objLoad.LoadID);
             m_htbRemoveParams.Add("@VehicleID", objLV.VehicleID);

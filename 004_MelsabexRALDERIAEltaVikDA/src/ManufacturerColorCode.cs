@@ -141,7 +141,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@ManufacturerColorCodeID"))
             {
-                return SqlData.GetData(
+                return (IDataReader)SqlData.GetData(
                     Melsabex.Data.Configuration.Databases.RALDERIA,
                     "[dbo].[spManufacturerColorCodeSelectByManufacturerColorCodeID]", m_htbSelectParams,
                     Data.OpenConnection.Now,

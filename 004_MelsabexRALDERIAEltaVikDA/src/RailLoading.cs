@@ -534,5 +534,18 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 
             return Melsabex.Data.SqlData.GetDataReader("RALDERIA", "[railLoading].[spRailStringFetchIntransitStrings]", htbParams, System.Data.CommandType.StoredProcedure);
         }
+
+        /// <summary>
+        /// Lists the reserved vehicles of a rail string for unloading; the VIN narrows the list
+        /// to one vehicle.
+        /// </summary>
+        public System.Data.IDataReader RailStringLoading_UnloadVehicleSelect(int railStringID, String VIN)
+        {
+            Hashtable htbParams = new Hashtable();
+            htbParams.Add("@RailStringID", railStringID);
+            htbParams.Add("@VIN", VIN);
+
+            return Melsabex.Data.SqlData.GetDataReader("RALDERIA", "[railLoading].[spRailStringLoadingUnloadVehicleSelect]", htbParams, System.Data.CommandType.StoredProcedure);
+        }
     }
 }

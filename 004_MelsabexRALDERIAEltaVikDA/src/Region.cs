@@ -110,7 +110,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             if (m_htbSelectParams.ContainsKey("@RegionID"))
             {
                 // The table name passed is "tbLocation", even though the fetch is by region.
-                return SqlData.GetData(
+                return (IDataReader)SqlData.GetData(
                     Melsabex.Data.Configuration.Databases.RALDERIA, 
                     "[dbo].[spRegionFetch]", m_htbSelectParams,
                     Data.OpenConnection.Now,

@@ -5,5 +5,6 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
     public partial class railLoading_spCustomerDeckConfigSelectByCustomerID_Result
     {
         public int fdDeckNumber { get; set; }
+        public string fdDeckLetter { get; set; }
     }
 }

@@ -5,5 +5,6 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
     public partial class railLoading_spRakeWagonDeckFetchByRakeWagonID_Result
     {
         public string fdDeckLetter { get; set; }
+        public Nullable<int> fdRakeWagonDeckID { get; set; }
     }
 }

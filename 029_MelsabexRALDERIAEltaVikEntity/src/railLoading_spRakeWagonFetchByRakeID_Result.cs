@@ -7,5 +7,7 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
         public string fdRailCarNumber { get; set; }
         public int fdLoadingPosition { get; set; }
         public int fdDeckCount { get; set; }
+        public int fdRakeWagonID { get; set; }
+        public int fdEquipmentID { get; set; }
     }
 }

@@ -8,5 +8,6 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
         public string fdObjectFieldName { get; set; }
         public string fdTableFieldName { get; set; }
         public string fdFieldDisplayName { get; set; }
+        public string fdEventCode { get; set; }
     }
 }

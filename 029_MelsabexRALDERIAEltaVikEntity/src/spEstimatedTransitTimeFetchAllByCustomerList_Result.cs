@@ -5,5 +5,6 @@ namespace Melsabex.RALDERIA.EltaVik.Entity
     public partial class spEstimatedTransitTimeFetchAllByCustomerList_Result
     {
         public Nullable<int> fdUserID { get; set; }
+        public Nullable<int> fdModifiedLastByUserID { get; set; }
     }
 }

@@ -442,5 +442,41 @@ namespace Melsabex.RALDERIA.EltaVik.EntityDataModel
         {
             return this.RALDERIA_SCA_Entities_Instance.SCA_spRPTAPLLBillableTransportationTransaction(customerID, originLocationID, destinationLocationID, dateRangeStart, dateRangeEnd, transactionType, dateMode, andTripComplete, andPOD);
         }
+        public ObjectResult<dmgprev_spAreaFetchAll_Result> dmgprev_spAreaFetchAll()
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spAreaFetchAll();
+        }
+        public ObjectResult<dmgprev_spAreaFetchByID_Result> dmgprev_spAreaFetchByID(int? areaID)
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spAreaFetchByID(areaID);
+        }
+        public ObjectResult<decimal?> dmgprev_spAreaInsert(string area, string name, string shortName, string side, bool? active, DateTime? endEffectiveDate, int? endEffectiveUserID, int? userID)
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spAreaInsert(area, name, shortName, side, active, endEffectiveDate, endEffectiveUserID, userID);
+        }
+        public ObjectResult<int?> dmgprev_spAreaUpdateByID(int? areaID, string area, string name, string shortName, string side, bool? active, DateTime? endEffectiveDate, int? endEffectiveUserID)
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spAreaUpdateByID(areaID, area, name, shortName, side, active, endEffectiveDate, endEffectiveUserID);
+        }
+        public ObjectResult<dmgprev_spManufacturerAreaFetchAll_Result> dmgprev_spManufacturerAreaFetchAll()
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spManufacturerAreaFetchAll();
+        }
+        public ObjectResult<dmgprev_spManufacturerAreaFetchByID_Result> dmgprev_spManufacturerAreaFetchByID(int? manufacturerAreaXRefID)
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spManufacturerAreaFetchByID(manufacturerAreaXRefID);
+        }
+        public ObjectResult<decimal?> dmgprev_spManufacturerAreaInsert(int? manufacturerID, int? areaID, int? userID, DateTime? endEffectiveDate, int? endEffectiveUserID)
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spManufacturerAreaInsert(manufacturerID, areaID, userID, endEffectiveDate, endEffectiveUserID);
+        }
+        public ObjectResult<int?> dmgprev_spManufacturerAreaUpdateByID(int? manufacturerAreaXRefID, int? manufacturerID, int? areaID, DateTime? endEffectiveDate, int? endEffectiveUserID)
+        {
+            return this.RALDERIA_dbo_Entities_Instance.dmgprev_spManufacturerAreaUpdateByID(manufacturerAreaXRefID, manufacturerID, areaID, endEffectiveDate, endEffectiveUserID);
+        }
+        public ObjectResult<int?> tdm_spEDIPODCertificateCountSelect(int? vesselVoyageID)
+        {
+            return this.RALDERIA_TdM_Entities_Instance.tdm_spEDIPODCertificateCountSelect(vesselVoyageID);
+        }
     }
 }

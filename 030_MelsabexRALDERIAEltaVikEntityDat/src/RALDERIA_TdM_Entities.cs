@@ -946,6 +946,21 @@ namespace Melsabex.RALDERIA.EltaVik.EntityDataModel
 
             return base.ExecuteFunction<Nullable<int>>("tdm_spVehicleRouteDeactivateByVehicleID", vehicleIDParameter);
         }
+
+        public ObjectResult<Nullable<int>> tdm_spEDIPODCertificateCountSelect(Nullable<int> vesselVoyageID)
+        {
+            ObjectParameter vesselVoyageIDParameter;
+            if (vesselVoyageID.HasValue)
+            {
+                vesselVoyageIDParameter = new ObjectParameter("VesselVoyageID", vesselVoyageID);
+            }
+            else
+            {
+                vesselVoyageIDParameter = new ObjectParameter("VesselVoyageID", typeof(int));
+            }
+
+            return base.ExecuteFunction<Nullable<int>>("tdm_spEDIPODCertificateCountSelect", vesselVoyageIDParameter);
+        }
         #endregion
     }
 }
