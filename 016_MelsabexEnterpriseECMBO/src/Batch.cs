@@ -553,7 +553,7 @@ namespace Melsabex.Enterprise.ECM.BO
 
                 file.BatchID = this.ID;
 
-                file.ImageURL = String.Format(@"{0}\{1}\{2}", this.CacheURL, this.ID, file.FileName);
+                file.ImageURL = String.Format("{0}/{1}/{2}", this.CacheURL, this.ID, file.FileName);
 
                 // Tag 306 is the EXIF DateTime value, in the form "yyyy:MM:dd HH:mm:ss". The date
                 // colons are replaced with dashes so DateTime.Parse accepts it.

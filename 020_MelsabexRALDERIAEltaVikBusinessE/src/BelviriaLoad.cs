@@ -1,7 +1,7 @@
 namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
 {
     /// <summary>
-    /// Load subtype that adds its own InvoiceException field, which hides the base property with
+    /// Load subtype that keeps InvoiceException in its own field, overriding the base property with
     /// the same name.
     /// </summary>
     public class BelviriaLoad : Load
@@ -13,10 +13,10 @@ namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
         #region Properties
 
         /// <summary>
-        /// Declared without "new", so a reference of type Load reads the base field and a
-        /// BelviriaLoad reference reads this one.
+        /// Overrides the base property, so a Load reference and a BelviriaLoad reference read and
+        /// write the same field.
         /// </summary>
-        public string InvoiceException
+        public override string InvoiceException
         {
             get
             {

@@ -328,7 +328,7 @@ namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
             }
         }
 
-        public string InvoiceException
+        public virtual string InvoiceException
         {
             get
             {
