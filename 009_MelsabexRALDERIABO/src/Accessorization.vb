@@ -210,7 +210,7 @@ Public Class Accessorization
                         ' no AH hold.
                         For Each drwVehicleHoldDetails In dstVehicleHoldDetails.Tables(1).Rows
                             If drwVehicleHoldDetails("fdHoldCode") = "AH" Then
-                                objVehicle.PutVehicleOnOneHold(CInt(drwVehicleHoldDetails("fdHoldCodeID")), Now, "1/1/2010", 0, intVehicleID, intUserID, 0, 0)
+                                objVehicle.PutVehicleOnOneHold(CInt(drwVehicleHoldDetails("fdHoldCodeID")), Now, #1/1/2010#, 0, intVehicleID, intUserID, 0, 0)
                                 Exit For
                             End If
                         Next

@@ -55,7 +55,7 @@ Public Class ClaimsEDI
             sngExchangeRate = Me.PrepareSingle(drHeaderRow("fdExchangeRate")) / 100
             ' The vehicle lookup runs before the scope opens, so it is outside the header's
             ' transaction.
-            intVehicleID = Vehicle.VehicleIDSelectByWholeVIN(drHeaderRow("fdVIN"))
+            intVehicleID = DA.Vehicle.VehicleIDSelectByWholeVIN(drHeaderRow("fdVIN"))
 
             Dim intClaimDeclinationID As Integer = 0
             Dim intStatus As Integer = 1

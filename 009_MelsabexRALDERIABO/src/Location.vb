@@ -113,7 +113,7 @@ Partial Public Class Location
             ' so its ID links every hold change from this call.
             If releaseCodesTable.Rows.Count > 0 Or lockDownCodesTable.Rows.Count > 0 Then
                 objBulletin = New Melsabex.RALDERIA.BO.Bulletin()
-                customerRequestID = CustomerRequest.Insert(customerID, requestDate, requestor, userID, requestCode, description, "", "")
+                customerRequestID = DA.CustomerRequest.Insert(customerID, requestDate, requestor, userID, requestCode, description, "", "")
             End If
 
             ' One location event covers every released code, and each release row needs
@@ -217,15 +217,26 @@ Partial Public Class Location
         End Using
     End Sub
 
+    Public Function NewLocation(ByVal strLocationName As String, ByVal strDescription As String, ByVal lngRegionID As Long, _
+                          ByVal strCapacity As String, ByVal strRampCode As String, ByVal strSPLC As String, ByVal strMelsabexLocationCode As String, ByVal strMelsabexLocationCodeShortcut As String, _
+                          ByVal strAddress As String, ByVal strCity As String, ByVal strState As String, ByVal strZipCode As String, ByVal strCountry As String, _
+                          ByVal enmLocationType As EnumLocationType, ByVal blnActive As Boolean, ByVal blnSendEDI As Boolean, ByVal blnMelsabexSite As Boolean, ByVal strPhone As String, ByVal strFax As String, ByVal strContact As String, ByVal blnRailEDI As Boolean, ByVal blnUsePrebay As Boolean, Optional ByVal intPDTDestinationApplicationID As Integer = 0, Optional ByVal intTimeZoneID As Integer = 0, Optional ByVal strAddress2 As String = "", Optional ByVal intCountryID As Integer = 0, Optional ByVal blnExcludeArrivalInspection As Boolean = True, Optional ByVal dblLongitude As Double = 0.0, Optional ByVal dblLatitude As Double = 0.0) As Long
+        Using o = New TxScope
+            NewLocation = DA.Location.NewLocation(strLocationName, strDescription, lngRegionID, strCapacity, strRampCode, strSPLC, strMelsabexLocationCode, strMelsabexLocationCodeShortcut, strAddress, strCity, strState, strZipCode, strCountry, enmLocationType, blnActive, blnSendEDI, blnMelsabexSite, strPhone, strFax, strContact, intPDTDestinationApplicationID, blnUsePrebay, intTimeZoneID, strAddress2, intCountryID, blnExcludeArrivalInspection, dblLongitude, dblLatitude)
+            MirrorUpdateToIDM(NewLocation, enmLocationType, blnRailEDI)
+            o.Complete()
+        End Using
+    End Function
+
     ''' <summary>
     ''' At most one of the three flags is true. Any other type, such as None, sends all three as
     ''' False.
     ''' </summary>
     Private Sub MirrorUpdateToIDM(ByVal intLocationID As Integer, ByVal enmLocationType As EnumLocationType, ByVal blnRailEDI As Boolean)
         IDMLocation.UpdateByRalderiaLocation( _
-             intLocationID, enmLocationType = EnumLocationType.Consignee, _
-             enmLocationType = EnumLocationType.Dealer, _
-             enmLocationType = EnumLocationType.Shipper, blnRailEDI)
+             intLocationID, enmLocationType = EnumLocationType.Dealer, _
+             enmLocationType = EnumLocationType.Yard, _
+             enmLocationType = EnumLocationType.Plant, blnRailEDI)
     End Sub
 
     Public Sub DeleteLocation(ByVal lngLocationID As Long)
@@ -267,11 +278,11 @@ Partial Public Class Location
         Dim drdCustomerLocation As SqlClient.SqlDataReader
 
         Try
-            drdCustomerLocation = CustomerLocation.Fetch(intCustomerID, intLocationID, ResultSetType.DataReader)
+            drdCustomerLocation = DA.CustomerLocation.Fetch(intCustomerID, intLocationID, ResultSetType.DataReader)
             If drdCustomerLocation.Read Then
-                CustomerLocation.Update(drdCustomerLocation.Item("fdCustomerLocationID"), strCustomerLocationCode, strCustomerSPLC)
+                DA.CustomerLocation.Update(drdCustomerLocation.Item("fdCustomerLocationID"), strCustomerLocationCode, strCustomerSPLC)
             Else
-                CustomerLocation.Insert(intCustomerID, intLocationID, strCustomerLocationCode, strCustomerSPLC)
+                DA.CustomerLocation.Insert(intCustomerID, intLocationID, strCustomerLocationCode, strCustomerSPLC)
             End If
         Finally
             If drdCustomerLocation IsNot Nothing AndAlso Not drdCustomerLocation.IsClosed Then
@@ -397,9 +408,9 @@ Partial Public Class Location
                 With dtbParkZones.Rows(i)
                     Dim intParkZoneID As Integer = .Item("fdParkZoneID")
                     If intParkZoneID > 0 Then
-                        ParkZone.Update(intParkZoneID, .Item("fdDescription"), .Item("fdActive"))
+                        DA.ParkZone.Update(intParkZoneID, .Item("fdDescription"), .Item("fdActive"))
                     Else
-                        .Item("fdParkZoneID") = ParkZone.Insert(intLocationID, .Item("fdZoneID"), .Item("fdDescription"))
+                        .Item("fdParkZoneID") = DA.ParkZone.Insert(intLocationID, .Item("fdZoneID"), .Item("fdDescription"))
                     End If
                 End With
             Next

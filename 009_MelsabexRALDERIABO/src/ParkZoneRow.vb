@@ -147,6 +147,9 @@ Partial Public Class ParkZoneRow
 		m_objParkZoneRowBays = New BO.ParkZoneRowBays
 
 	End Sub
+	Public Sub New(ByRef dstSource As DataSet)
+		Me.New(Nothing, dstSource, 0)
+	End Sub
 	'this is a child object - should only be instantiated by calling object
 	Public Sub New(ByRef objParkZone As BO.ParkZone, ByRef dstSource As DataSet, ByVal intRowIndex As Integer)
 		Me.New() 'must include constructor of default lightweight object if a param constructor is implemented

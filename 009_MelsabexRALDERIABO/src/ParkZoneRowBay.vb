@@ -176,6 +176,12 @@ Partial Public Class ParkZoneRowBay
 		' This stored location overrides the name-built one in BayLocation.
 		m_strParkZoneBayLocation = strBayLocation
 	End Sub
+	Public Sub New(ByRef dstSource As DataSet)
+		Me.New(Nothing, dstSource, 0)
+	End Sub
+	Public Sub New(ByRef dstSource As DataSet, ByVal intRowIndex As Integer)
+		Me.New(Nothing, dstSource, intRowIndex)
+	End Sub
 	Public Sub New(ByRef objParkZoneRow As ParkZoneRow, _
 	  ByRef dstSource As DataSet, ByVal intRowIndex As Integer)
 		Me.New()

@@ -156,6 +156,10 @@ Partial Public Class PrebayRule
     End Sub
 
 
+    Public Sub New(ByRef dstSource As DataSet)
+        Me.New(Nothing, dstSource, 0)
+    End Sub
+
     Public Sub New(ByRef objPrebayRuleGroup As PrebayRuleGroup, ByRef dstSource As DataSet)
         Me.New(objPrebayRuleGroup, dstSource, 0)
     End Sub

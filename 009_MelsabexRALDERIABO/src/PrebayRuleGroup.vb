@@ -92,14 +92,15 @@ Public Class PrebayRuleGroup
 		If Not dstSource.Tables.Contains("PrebayRuleGroup") Then
 			Throw New InvalidOperationException("Incorrect Table configuration.")
 		End If
-		With dstSource.Tables("PrebayRuleGroup").Rows.Item(0)
+		Dim drwGroup As DataRow = dstSource.Tables("PrebayRuleGroup").Rows.Item(0)
+		With drwGroup
 
 			'Initialize Properties
 			m_intPrebayRuleGroupID = CType(.Item("fdPrebayRuleGroupID"), Integer)
 			m_strName = .Item("fdName").ToString
 			m_strDescription = .Item("fdDescription").ToString.Trim
-			m_objLocation = New Location() With {.ID = CType(.Item("fdLocationID"), Integer), .Name = .Item("fdLocationName").ToString.Trim}
-			m_objCarrier = New Carrier() With {.ID = CType(.Item("fdCarrierID"), Integer), .Name = .Item("fdCarrierName").ToString.Trim, .SCAC = .Item("fdSCAC").ToString.Trim}
+			m_objLocation = New Location() With {.ID = CType(drwGroup.Item("fdLocationID"), Integer), .Name = drwGroup.Item("fdLocationName").ToString.Trim}
+			m_objCarrier = New Carrier() With {.ID = CType(drwGroup.Item("fdCarrierID"), Integer), .Name = drwGroup.Item("fdCarrierName").ToString.Trim, .SCAC = drwGroup.Item("fdSCAC").ToString.Trim}
 
 			'Initialize Collection Objects
 			If Not IsNothing(dstSource) AndAlso dstSource.Tables.Contains("PrebayRule") Then

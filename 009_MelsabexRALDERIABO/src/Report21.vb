@@ -45,7 +45,7 @@ Public Class Report21
             Using html_writer As New HtmlTextWriter(writer)
                 ' Only the first row is read. An unknown location leaves strLocation empty, so
                 ' the Ramp cell and the subject show a blank.
-                Using dtrLocation As SqlDataReader = Location.FetchWithoutPrivilege(intRampLocationID, ResultSetType.SingleResult)
+                Using dtrLocation As SqlDataReader = DA.Location.FetchWithoutPrivilege(intRampLocationID, ResultSetType.SingleResult)
                     If dtrLocation.HasRows = True Then
                         If dtrLocation.Read Then
                             strLocation = dtrLocation.ReplaceNull("fdLocationName", "")
@@ -102,9 +102,9 @@ Public Class Report21
 
     ''' <summary>
     ''' Same body and subject layout as the new-report alert, but worded as ready for review and
-    ''' sent with the pending event. Only MelsabexSignOff calls this, inside its scope.
+    ''' sent with the pending event. MelsabexSignOff calls this inside its scope.
     ''' </summary>
-    Private Shared Sub SendPendingReport21Notification(ByVal intVehicleID As Integer, _
+    Public Shared Sub SendPendingReport21Notification(ByVal intVehicleID As Integer, _
                                              ByVal strVIN As String, _
                                              ByVal intInspectionID As Integer, _
                                              ByVal intReport21ID As Integer, _
@@ -121,7 +121,7 @@ Public Class Report21
 
         Using writer As New StringWriter
             Using html_writer As New HtmlTextWriter(writer)
-                Using dtrLocation As SqlDataReader = Location.FetchWithoutPrivilege(intRampLocationID, ResultSetType.SingleResult)
+                Using dtrLocation As SqlDataReader = DA.Location.FetchWithoutPrivilege(intRampLocationID, ResultSetType.SingleResult)
                     If dtrLocation.HasRows = True Then
                         If dtrLocation.Read Then
                             strLocation = dtrLocation.ReplaceNull("fdLocationName", "")
@@ -193,13 +193,13 @@ Public Class Report21
         Dim dstVehicle As DataSet
 
         intLocationID = GetLocationIDforLocationOffloadCompanyID(objReport21Master.intLocationOffLoadCompanyID)
-        dstVehicle = Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
+        dstVehicle = DA.Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
         strWholeVIN = dstVehicle.Tables(0).Rows(0).Item("fdWholeVIN").ToString
 
         ' The event and work timestamps are both the server's current time. The location is
         ' the one mapped from the report's offload company.
         VehicleEvent.Insert(objReport21Master.intVehicleID, EnumEvent.RI21_TDSISignoff, Now, 0, intUserID, "", "", 0, Now, 1, strTDSIComments, intLocationID, "")
-        Return Melsabex.RALDERIA.DA.Report21.TDSISignOff(strSignOffName, intReportID, strTDSIComments)
+        Return Melsabex.RALDERIA.DA.Report21.EVBERASignOff(strSignOffName, intReportID, strTDSIComments)
 
     End Function
 
@@ -221,7 +221,7 @@ Public Class Report21
             Dim dstVehicle As DataSet
 
             intLocationID = GetLocationIDforLocationOffloadCompanyID(objReport21Master.intLocationOffLoadCompanyID)
-            dstVehicle = Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
+            dstVehicle = DA.Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
             strWholeVIN = dstVehicle.Tables(0).Rows(0).Item("fdWholeVIN").ToString
 
             ' The alert uses the report's intUserID, not the signing user's. strReportDate is
@@ -255,7 +255,7 @@ Public Class Report21
             Dim dstVehicle As DataSet
 
             intLocationID = GetLocationIDforLocationOffloadCompanyID(objReport21Master.intLocationOffLoadCompanyID)
-            dstVehicle = Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
+            dstVehicle = DA.Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
             strWholeVIN = dstVehicle.Tables(0).Rows(0).Item("fdWholeVIN").ToString
 
             VehicleEvent.Insert(objReport21Master.intVehicleID, EnumEvent.RI21_MelsabexReject, Now, 0, intUserID, "", "", 0, Now, 1, strComments, intLocationID, "")
@@ -295,7 +295,7 @@ Public Class Report21
                 Dim dstVehicle As DataSet
 
                 intLocationID = GetLocationIDforLocationOffloadCompanyID(objReport21Master.intLocationOffLoadCompanyID)
-                dstVehicle = Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
+                dstVehicle = DA.Vehicle.FetchByVehicleID(objReport21Master.intVehicleID, ResultSetType.Complete)
                 strWholeVIN = dstVehicle.Tables(0).Rows(0).Item("fdWholeVIN").ToString
 
                 ' The alert goes out only on insert, never on update. An empty report date is
@@ -417,7 +417,7 @@ Public Class Report21
     ''' Stages a survey type 21 copy of the inspection. No result set, no rows, or an fdError
     ''' other than "0" all throw, which leaves the caller's scope incomplete.
     ''' </summary>
-    Private Shared Sub Send21EDI(ByVal intInspectionID As Integer, ByVal intVehicleID As Integer)
+    Public Shared Sub Send21EDI(ByVal intInspectionID As Integer, ByVal intVehicleID As Integer)
         Try
             Using ds As DataSet = Inspection.Stage21ReportCreate(intInspectionID, ResultSetType.Complete)
                 If ds.Tables.Count = 0 OrElse _

@@ -323,7 +323,7 @@ Public Class Vehicle
             ' The calls go to a new Vehicle, so overrides on a derived instance that calls this
             ' method are not used.
             Dim objVehicle As New Vehicle
-            Dim intCustomerRequestID As Integer = CustomerRequest.Insert(intCustomerID, strRequestDate, strRequestor, intUserID, strRequestCode, strDescription, "", "")
+            Dim intCustomerRequestID As Integer = DA.CustomerRequest.Insert(intCustomerID, strRequestDate, strRequestor, intUserID, strRequestCode, strDescription, "", "")
 
             If dstHoldCodes.Tables(0).Rows.Count > 0 Then
                 For Each dr As DataRow In dstHoldCodes.Tables(0).Rows
@@ -371,7 +371,7 @@ Public Class Vehicle
         Using scope As New TxScope(TransactionScopeOption.Required)
             Dim objVehicle As New Vehicle
             Dim drScheduled As DataRow
-            Dim intCustomerRequestID As Integer = CustomerRequest.Insert(intCustomerID, strRequestDate, strRequestor, intUserID, strRequestCode, strDescription, "", "")
+            Dim intCustomerRequestID As Integer = DA.CustomerRequest.Insert(intCustomerID, strRequestDate, strRequestor, intUserID, strRequestCode, strDescription, "", "")
             ' One VHoldRls event and one customer request cover all rows. Both are written even
             ' when the table is empty.
             Dim intEventID As Integer = LogEvent(EnumEvent.VHoldRls, intVehicleID, intUserID)
@@ -1532,7 +1532,7 @@ Public Class Vehicle
         End With
 
         ' The request is written before the loop, so it exists even when the VIN table is empty.
-        intCustomerRequestID = CustomerRequest.Insert(intCustomerID, strRequestDate, strRequestor, intUserID, strRequestCode, strDescription, "", "")
+        intCustomerRequestID = DA.CustomerRequest.Insert(intCustomerID, strRequestDate, strRequestor, intUserID, strRequestCode, strDescription, "", "")
 
         If intActionID = 1 Then        ' Hold VIN 
 

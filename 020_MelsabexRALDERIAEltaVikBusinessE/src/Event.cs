@@ -13,5 +13,13 @@ namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
         public int EventTypeID { get; set; }
         public bool Active { get; set; }
         #endregion
+
+        /// <summary>
+        /// Event IDs of the CdM shipper document events; they continue the event numbering.
+        /// </summary>
+        public enum CDMEventInstanceTypes
+        {
+            CreateStandardShippingDocument = 132
+        }
     }
 }

@@ -301,6 +301,7 @@ Private objConnectionScope As Melsabex.Transactions.CnScope
 Private m_CurrentUser As MelsabexIdentity
 Protected Overrides Sub OnInit(ByVal e As System.EventArgs)
     Try
+        MyBase.OnInit(e)
         If Not Context.Items.Contains("BeginTime") Then
             Context.Items.Add("BeginTime", DateTime.Now)
         End If

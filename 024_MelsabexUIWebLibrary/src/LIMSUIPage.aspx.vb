@@ -10,17 +10,17 @@ Public Class LIMSUIPage : Inherits SecurePage
     Private m_strAppConfig As String = "MELSABEX/Melsabex.LIMSWEB"
 #End Region
 #Region "Properties"
-    Protected Overridable ReadOnly Property ApplicationCode() As String
+    Protected Overrides ReadOnly Property ApplicationCode() As String
         Get
             Return Config.GetConfigEx(Me.m_strAppConfig, "ApplicationCode", True)
         End Get
     End Property
-    Protected Overridable ReadOnly Property ErrorLogPath() As String
+    Protected Overrides ReadOnly Property LogPath() As String
         Get
             Return Config.GetConfigEx(Me.m_strAppConfig, "ErrorLogPath", False)
         End Get
     End Property
-    Protected Overridable ReadOnly Property ErrorNotificationList() As String
+    Protected Overrides ReadOnly Property ErrorNotificationList() As String
         Get
             Return Config.GetConfigEx(Me.m_strAppConfig, "ErrorNotificationList", False)
         End Get

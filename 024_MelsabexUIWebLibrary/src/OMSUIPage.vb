@@ -20,7 +20,7 @@ Partial Public Class OMSUIPage
         End Get
     End Property
 
-    Protected Overridable ReadOnly Property ErrorLogPath() As String
+    Protected Overrides ReadOnly Property LogPath() As String
         Get
             Return Config.GetConfigEx(m_strAppConfig, "ErrorLogPath", False)
         End Get

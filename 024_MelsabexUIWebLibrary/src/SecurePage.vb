@@ -20,7 +20,7 @@ Public Class SecurePage : Inherits ViewStatePage
 
     Const ViewStatePrefix As String = "Melsabex.EnterpriseOptions.UI.Web.SecurePage."
     Private objConnectionScope As CnScope
-    Private m_strAppConfig As String = "MELSABEX/"
+    Private m_strAppConfig As String = "MELSABEX/" & Config.AppSettings("Machine.Config.SectionName", True)
     Private m_PageCode As String = ""
     Private m_PageID As Integer = 0
 
@@ -148,7 +148,7 @@ Public Class SecurePage : Inherits ViewStatePage
 
 
             If Not IsNothing(Context.User) And TypeOf Context.User Is MelsabexPrincipal Then
-                muserAccount = CType(CType(Context.User, Security.MelsabexPrincipal).Identity, Security.MelsabexIdentity)
+                muserAccount = CType(CType(Context.User, MelsabexPrincipal).Identity, MelsabexIdentity)
             End If
         Catch fex As FormatException
             ' The user has session info from a previous version, so
@@ -241,7 +241,7 @@ Public Class SecurePage : Inherits ViewStatePage
             Dim userSessionId As New Guid(strString)
             Context.User = New MelsabexPrincipal(MelsabexIdentity.FromSession(userSessionId, "Login", Me.Server.MachineName))
             If Not IsNothing(Context.User) And TypeOf Context.User Is MelsabexPrincipal Then
-                muserAccount = CType(CType(Context.User, Security.MelsabexPrincipal).Identity, Security.MelsabexIdentity)
+                muserAccount = CType(CType(Context.User, MelsabexPrincipal).Identity, MelsabexIdentity)
                 Return (True)
             Else
                 Return (False)
@@ -384,7 +384,7 @@ Public Class SecurePage : Inherits ViewStatePage
 
     Public Overridable Overloads Sub HandleException(ByRef ex As Exception, ByVal SendMail As Boolean, ByVal strErrorNotificationList As String)
         'Objects
-        Dim error1 As New SysError(ex)
+        Dim error1 As New Melsabex.EnterpriseOptions.Library.SysError(ex)
         Dim strEmployeeName As String
 
         'First, get the login information such as the username.

@@ -126,7 +126,7 @@ Public Class ViewStatePage
                         Session(ViewStatePage.SESSION_KEY) = objFilesArray
                     End If
 
-                    objFilesArray.Add(m_strViewStateFileName)
+                    objFilesArray.Add(viewStateFilePath & m_strViewStateFileName)
                 Else
                     'Get file name from hidden input when we are in postbacks...
                     Dim postedFileName As String = Request.Form(ViewStatePage.FILE_HIDDEN_ELEMENT)

@@ -55,7 +55,7 @@ Public Class WebService
 
 
     Public Sub HandleException(ByRef ex As Exception, ByVal SendMail As Boolean, Optional ByVal strErrorNotificationList As String = "")
-        Dim lvar_error As New SysError(ex)
+        Dim lvar_error As New Melsabex.EnterpriseOptions.Library.SysError(ex)
         lvar_error.Log(ApplicationCode, Context.Request, LogPath, ErrorNotificationList, SendMail, "")
     End Sub
 

@@ -145,4 +145,97 @@ namespace Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService
         [System.Runtime.Serialization.EnumMemberAttribute()]
         ASSIGNMENTGUID_NOT_FOUND = -250,
     }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0")]
+    [System.Runtime.Serialization.DataContractAttribute(Name="VINInfo", Namespace="http://schemas.datacontract.org/2004/07/")]
+    public partial class VINInfo
+    {
+        [DataMember] public string UserName { get; set; }
+        [DataMember] public string Password { get; set; }
+        [DataMember] public int DVOVehicleID { get; set; }
+        [DataMember] public System.DateTime InitialInspectionRequested { get; set; }
+        [DataMember] public string DamageCategory { get; set; }
+        [DataMember] public string RepairsAuthorizedBy { get; set; }
+        [DataMember] public System.DateTime InspectedDate { get; set; }
+        [DataMember] public double InitialTotalEstimate { get; set; }
+        [DataMember] public double InitialDisclosableDamage { get; set; }
+        [DataMember] public string RepairingDealer { get; set; }
+        [DataMember] public string RailRampCode { get; set; }
+        [DataMember] public string RailRampLocation { get; set; }
+        [DataMember] public string RailRampState { get; set; }
+        [DataMember] public string VIN { get; set; }
+        [DataMember] public string Year { get; set; }
+        [DataMember] public string Make { get; set; }
+        [DataMember] public string Model { get; set; }
+        [DataMember] public string Color { get; set; }
+        [DataMember] public string VehicleLocationName { get; set; }
+        [DataMember] public string VehicleLocationAddress1 { get; set; }
+        [DataMember] public string VehicleLocationAddress2 { get; set; }
+        [DataMember] public string VehicleLocationCity { get; set; }
+        [DataMember] public string VehicleLocationState { get; set; }
+        [DataMember] public string VehicleLocationZip { get; set; }
+        [DataMember] public string MelsabexClaimNumber { get; set; }
+        [DataMember] public System.DateTime DateOfLoss { get; set; }
+        [DataMember] public string DamageDescriptionApparentCause { get; set; }
+        [DataMember] public string PostRepairSignOffPerson { get; set; }
+        [DataMember] public System.DateTime CompletedDate { get; set; }
+        [DataMember] public string RepairInspectionNotes { get; set; }
+        [DataMember] public System.Guid ClaimHubAssignmentGUID { get; set; }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0")]
+    [System.Runtime.Serialization.DataContractAttribute(Name="stringPayload", Namespace="http://schemas.datacontract.org/2004/07/")]
+    public partial class stringPayload
+    {
+        [DataMember] public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.ReturnCode Status { get; set; }
+        [DataMember] public string Message { get; set; }
+        [DataMember] public string Value { get; set; }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0")]
+    [System.Runtime.Serialization.DataContractAttribute(Name="guidPayload", Namespace="http://schemas.datacontract.org/2004/07/")]
+    public partial class guidPayload
+    {
+        [DataMember] public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.ReturnCode Status { get; set; }
+        [DataMember] public string Message { get; set; }
+        [DataMember] public System.Guid Value { get; set; }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0")]
+    [System.Runtime.Serialization.DataContractAttribute(Name="VINInfoPayload", Namespace="http://schemas.datacontract.org/2004/07/")]
+    public partial class VINInfoPayload
+    {
+        [DataMember] public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.ReturnCode Status { get; set; }
+        [DataMember] public string Message { get; set; }
+        [DataMember] public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo Value { get; set; }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
+    public partial class FordServiceClient : System.ServiceModel.ClientBase<Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.IFordService>, Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.IFordService
+    {
+        // The endpoint comes from the <client> entry for contract ClaimHubFordService.IFordService in the configuration.
+        public FordServiceClient()
+        {
+        }
+        
+        public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.stringPayload Echo(string s) { return base.Channel.Echo(s); }
+        
+        public System.Threading.Tasks.Task<Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.stringPayload> EchoAsync(string s) { return base.Channel.EchoAsync(s); }
+        
+        public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.guidPayload AddVIN(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.AddVIN(v); }
+        
+        public System.Threading.Tasks.Task<Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.guidPayload> AddVINAsync(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.AddVINAsync(v); }
+        
+        public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.guidPayload UpdateVIN(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.UpdateVIN(v); }
+        
+        public System.Threading.Tasks.Task<Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.guidPayload> UpdateVINAsync(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.UpdateVINAsync(v); }
+        
+        public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.stringPayload CloseVIN(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.CloseVIN(v); }
+        
+        public System.Threading.Tasks.Task<Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.stringPayload> CloseVINAsync(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.CloseVINAsync(v); }
+        
+        public Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfoPayload PollVIN(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.PollVIN(v); }
+        
+        public System.Threading.Tasks.Task<Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfoPayload> PollVINAsync(Melsabex.RALDERIA.EltaVik.ICMS.ClaimHubFordService.VINInfo v) { return base.Channel.PollVINAsync(v); }
+    }
 }

@@ -94,7 +94,7 @@ namespace Melsabex.RALDERIA.EltaVik.ICMS.ICMSExternalCommands.ClaimHubFord
                 envelope.VehicleLocationState = VehicleLocationState;
                 envelope.MelsabexClaimNumber = "0";
                 envelope.VehicleLocationZip = VehicleLocationZip;
-                envelope.DateOfLoss = InitialInspectionRequested ?? DateTime.MinValue;
+                envelope.DateOfLoss = DateOfLoss ?? DateTime.MinValue;
                 envelope.DamageDescriptionApparentCause = DamageDescriptionApparentCause;
                 envelope.PostRepairSignOffPerson= PostRepairSignOffPerson;
                 envelope.CompletedDate = CompletedDate ?? DateTime.MinValue;

@@ -75,9 +75,7 @@ namespace Melsabex.RALDERIA.EltaVik.ICMS.ICMSExternalCommands.ClaimHubFord
                 theVinInfo.MelsabexClaimNumber = "0";
                 theVinInfo.VehicleLocationState = VehicleLocationState;
                 theVinInfo.VehicleLocationZip = VehicleLocationZip;
-                // DateOfLoss is filled from InitialInspectionRequested, not from the DateOfLoss
-                // argument.
-                theVinInfo.DateOfLoss = InitialInspectionRequested ?? DateTime.MinValue;
+                theVinInfo.DateOfLoss = DateOfLoss ?? DateTime.MinValue;
                 theVinInfo.DamageDescriptionApparentCause = DamageDescriptionApparentCause;
                 theVinInfo.PostRepairSignOffPerson = PostRepairSignOffPerson;
                 theVinInfo.CompletedDate = CompletedDate ?? DateTime.MinValue;

@@ -75,9 +75,9 @@ namespace Melsabex.RALDERIA.EltaVik.ICMS.ICMSExternalCommands.ClaimHubFord
                 theVinInfo.VehicleLocationState = VehicleLocationState;
                 theVinInfo.MelsabexClaimNumber = "0";
                 theVinInfo.VehicleLocationZip = VehicleLocationZip;
-                // DateOfLoss comes from InitialInspectionRequested. GetValueOrDefault yields
-                // DateTime.MinValue on null, the same as the ?? fallbacks above.
-                theVinInfo.DateOfLoss = InitialInspectionRequested.GetValueOrDefault();
+                // GetValueOrDefault yields DateTime.MinValue on null, the same as the ?? fallbacks
+                // above.
+                theVinInfo.DateOfLoss = DateOfLoss.GetValueOrDefault();
                 theVinInfo.DamageDescriptionApparentCause = DamageDescriptionApparentCause;
                 theVinInfo.PostRepairSignOffPerson = PostRepairSignOffPerson;
                 theVinInfo.CompletedDate = CompletedDate ?? DateTime.MinValue;
