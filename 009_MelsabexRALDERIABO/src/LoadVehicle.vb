@@ -422,7 +422,7 @@ Public Class LoadVehicle
                             ' The old load is bound elsewhere, so the vehicle is unloaded from it
                             ' and then moved onto a load created at this location, and that load
                             ' is arrived here.
-                            Vehicle.LogEvent(EnumEvent.UnloadVehicle, intVehicleID, intUserID, EnumEventTypeVisibility.Internal, CStr(drwList("fdWorkDate")), CStr(drwList("fdOperator")), "", "", 0, 0, 0, CStr(drwList("fdWorkDate")))
+                            Vehicle.LogEvent(EnumEvent.UnloadVehicle, intVehicleID, intUserID, 1, CStr(drwList("fdWorkDate")), CStr(drwList("fdOperator")), "", "", 0, 0, 0, CStr(drwList("fdWorkDate")))
                             objLoad.RemoveVehicleFromLoad(intVehicleID, CLng(dstCheck.Tables(0).Rows(0)("fdLoadID")), intUserID, CStr(drwList("fdWorkDate")), CStr(drwList("fdOperator")), strNowDate)
                             ' Only one load is created per call. Every later row whose old load is
                             ' destined elsewhere is added to that same load.
@@ -641,7 +641,7 @@ Public Class LoadVehicle
                         intTempLoad = dstCheck.Tables(0).Rows(0)("fdLoadID")
                     Else
                         objLCER.LoadChangedVehicleEventID = Vehicle.LogEvent(EnumEvent.UnloadVehicle, objLCER.VehicleID,
-                                                                  intUserID, EnumEventTypeVisibility.External, CStr(dtmWorkDate),
+                                                                  intUserID, 1, CStr(dtmWorkDate),
                                                                   strOperator, "", strComments, 0, 0, 0, CStr(dtmEventDate))
                         objLoad.RemoveVehicleFromLoad(objLCER.VehicleID, CLng(dstCheck.Tables(0).Rows(0)("fdLoadID")), intUserID,
                                                       CStr(If(dtmWorkDate = Nothing, Date.Now, dtmWorkDate)), strOperator, Date.Now.ToString())
@@ -781,7 +781,7 @@ Public Class LoadVehicle
                             objLoad.DepartLoad(intDepartLoad, intUserID, intLocationID, CStr(drwList("fdWorkDate")), strOperator, CInt(drwList("fdEventSourceID")), CInt(drwList("fdEventSourceRecordID")), "", False, CStr(drwList("fdEventDate")), CInt(drwList("fdVehicleID")))
 
                         Else
-                            Vehicle.LogEvent(EnumEvent.UnloadVehicle, CInt(longVehicleID), intUserID, EnumEventTypeVisibility.Internal, CStr(drwList("fdWorkDate")), CStr(drwList("fdOperator")), "", "", 0, 0, 0, CStr(drwList("fdWorkDate")))
+                            Vehicle.LogEvent(EnumEvent.UnloadVehicle, CInt(longVehicleID), intUserID, 1, CStr(drwList("fdWorkDate")), CStr(drwList("fdOperator")), "", "", 0, 0, 0, CStr(drwList("fdWorkDate")))
                             objLoad.RemoveVehicleFromLoad(CLng(drwList("fdVehicleID")), CLng(dstVehicles2.Tables(0).Rows(0)("fdLoadID")), intUserID, CStr(drwList("fdWorkDate")), CStr(drwList("fdOperator")), strNowDate)
                             ' Only one new load is created per call and shared by every row that
                             ' needs it.
@@ -914,7 +914,7 @@ Public Class LoadVehicle
 
             ' The load event is logged first so its ID can be stored on the new load-vehicle row.
             ' A work date of Nothing is sent as "".
-            intEventID = Vehicle.LogEvent(EnumEvent.LoadVehicle, intVehicleID, intUserID, EnumEventTypeVisibility.Internal, If(dtmWorkDate = Nothing, "", dtmWorkDate.ToString), strOperator, strDriver, strComment,
+            intEventID = Vehicle.LogEvent(EnumEvent.LoadVehicle, intVehicleID, intUserID, 1, If(dtmWorkDate = Nothing, "", dtmWorkDate.ToString), strOperator, strDriver, strComment,
                                           0, intEventSourceID, intEventSourceRecordID, CStr(dtmSysDate))
             Melsabex.RALDERIA.DA.LoadVehicle.Insert(intLoadID, intVehicleID, strUnitPosition, strSecurement, intOriginID, intDestinationID, dtmEstimatedDepartureDate, dtmActualArrivalDate, dtmEstimatedArrivalDate, dtmActualDepartureDate, intDealerID, intRouteID, strComment, intEventID,
                                dtmSysDate, 0, Nothing, strAccessories)
@@ -967,7 +967,7 @@ Public Class LoadVehicle
                     If dtCheckData.Rows.Count > 1 Then
                         ' Arrival = Depart - Time Delta, to maintain order.
                         Dim dtmCalculateDate As Date = dtmEventDate.AddSeconds(-1)
-                        Vehicle.LogEvent(EnumEvent.UnloadVehicle, mintVehicleID, intUserID, EnumEventTypeVisibility.External, CStr(dtmWorkDate), strOperator, "", strComments, 0, 0, 0, CStr(dtmCalculateDate))
+                        Vehicle.LogEvent(EnumEvent.UnloadVehicle, mintVehicleID, intUserID, 1, CStr(dtmWorkDate), strOperator, "", strComments, 0, 0, 0, CStr(dtmCalculateDate))
                         mobjLoad.RemoveVehicleFromLoad(mintVehicleID, CLng(dstCheck.Tables(0).Rows(0)("fdLoadID")), intUserID, CStr(If(dtmWorkDate = Nothing, Date.Now, dtmWorkDate)), strOperator, CStr(dtmCalculateDate))
                     End If
                 End Using

@@ -331,7 +331,7 @@ Partial Public Class Location
     Public Sub InsertCarriers(ByVal intLocationID As Integer, ByVal aryCarrierIDs() As Integer)
         Using o = New TxScope
             For i As Integer = 0 To aryCarrierIDs.Length - 1
-                CarrierLocation.Insert(aryCarrierIDs(i), intLocationID)
+                DA.CarrierLocation.Insert(aryCarrierIDs(i), intLocationID)
             Next
             o.Complete()
         End Using
@@ -343,7 +343,7 @@ Partial Public Class Location
     Public Sub DeleteCarriers(ByVal intLocationID As Integer, ByVal aryCarrierIDs() As Integer)
         Using o = New TxScope
             For i As Integer = 0 To aryCarrierIDs.Length - 1
-                CarrierLocation.Delete(aryCarrierIDs(i), intLocationID)
+                DA.CarrierLocation.Delete(aryCarrierIDs(i), intLocationID)
             Next
             o.Complete()
         End Using

@@ -18,9 +18,9 @@ Public Class LocationAlert
     ''' event is logged.
     ''' </summary>
     Public Shared Sub SendNotification(ByVal strSubject As String, ByVal objMessage As System.IO.StringWriter, ByVal intVehicleID As Integer, ByVal intLocationID As Integer, ByVal strAlertTypeCode As String, ByVal intUserID As Integer, ByVal intEventSourceID As Integer, ByVal EnumEventEventID As DA.EnumEvent, ByVal strEventComment As String)
-        Dim strDistributionList As String = DA.LocationAlert.FetchDistributionList(intLocationID, DataDictionary.LocationAlertDistributionTypes.Location, strAlertTypeCode)
+        Dim strDistributionList As String = DA.LocationAlert.FetchDistributionList(intLocationID, 0, strAlertTypeCode)
         ' Only the first options row is used.
-        Dim alertds As DataSet = DA.AlertNotificationOptions.Fetch(DataDictionary.NotificationAlertTypes.Location, strAlertTypeCode, ResultSetType.DataSet)
+        Dim alertds As DataSet = DA.AlertNotificationOptions.Fetch(0, strAlertTypeCode, ResultSetType.DataSet)
         Dim strFromAddress As String
         Dim strReplyToAddress As String
 

@@ -60,7 +60,7 @@ namespace ICMSInterfaceLib
             // rows are read.
             using (Melsabex.Transactions.TxScope Tx = new Melsabex.Transactions.TxScope(TransactionScopeOption.Required))
             {
-                ds = (System.Data.DataSet)Melsabex.RALDERIA.DA.DVOLocation.SelectChildLocations(LocationID, Melsabex.RALDERIA.DA.ResultSetType.DataSet);
+                ds = (System.Data.DataSet)Melsabex.RALDERIA.DA.DVOLocation.SelectChildLocations(LocationID, ResultSetType: Melsabex.RALDERIA.DA.ResultSetType.DataSet);
                 Tx.Complete();
             }
             foreach (System.Data.DataRow dr in ds.Tables[0].Rows)
@@ -524,8 +524,8 @@ namespace ICMSInterfaceLib
             }
             catch (Exception ex)
             {
-                writeExceptionDetailsToLog(logID, "An exception occurred while attempting to add the record", ex);
-                throw generateFault("An exception occurred while attempting to add the record", ex);
+                writeExceptionDetailsToLog(logID, "An exception occurred while attempting to update the record", ex);
+                throw generateFault("An exception occurred while attempting to update the record", ex);
             }
         }
 
@@ -741,8 +741,8 @@ namespace ICMSInterfaceLib
 
             if (vehicle.DVOVehicleID == -1 || vehicle.DVOVehicleID == -1)
             {
-                writeExceptionDetailsToLog(logID, "File upload was denied because the specified record was not found. Please recheck the DVOVehicleID and try again.", null);
-                return new GenericPayload<bool> { Value = false, Status = ReturnCode.COULD_NOT_LOCATE_RECORD, Message = "File upload was denied because the specified record was not found. Please recheck the DVOVehicleID and try again." };
+                writeExceptionDetailsToLog(logID, "Close was denied because the specified record was not found. Please recheck the DVOVehicleID and try again.", null);
+                return new GenericPayload<bool> { Value = false, Status = ReturnCode.COULD_NOT_LOCATE_RECORD, Message = "Close was denied because the specified record was not found. Please recheck the DVOVehicleID and try again." };
             }
 
             Melsabex.RALDERIA.BO.DVOVehicle v = new Melsabex.RALDERIA.BO.DVOVehicle();
@@ -842,8 +842,8 @@ namespace ICMSInterfaceLib
 
             if (!activeUser.HasPrivilege(UserData.UserPrivileges.FVS_ICWS_PollData))
             {
-                writeExceptionDetailsToLog(logID, "Echo was denied because the user does not have the required privileges to call PollData.", null);
-                return new GenericPayload<VinData> { Status = ReturnCode.USER_DOES_NOT_HAVE_PRIVILEGE, Message = "Echo was denied because the user does not have the required privileges to call PollData." };
+                writeExceptionDetailsToLog(logID, "Poll was denied because the user does not have the required privileges to call PollData.", null);
+                return new GenericPayload<VinData> { Status = ReturnCode.USER_DOES_NOT_HAVE_PRIVILEGE, Message = "Poll was denied because the user does not have the required privileges to call PollData." };
             }
 
             VinData result = new VinData();

@@ -9,7 +9,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO
     {
         PREBAY,
         CLASSIC,
-        SINGLE
+        SINGLE,
+        Inbound,
+        DefaultRail
     }
 
     /// <summary>

@@ -19,6 +19,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
         public int m_Shift;
 
+        public bool m_UpdateWorkOrderItemWithCompletionVehicleEventID;
+
         public string Comments { get; set; }
 
         /// <summary>
@@ -65,6 +67,20 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             this.m_intEventSourceRecordID = EventSourceRecordID;
             this.Comments = strComments;
             this.m_dtmWorkDate = workDate;
+        }
+
+        /// <summary>
+        /// Constructor.
+        /// </summary>
+        /// <param name="UserID">User ID</param>
+        /// <param name="EventSourceID">Event Source ID</param>
+        /// <param name="EventSourceRecordID">Event Source Record ID</param>
+        /// <param name="strComments">The comments describing the event</param>
+        /// <param name="updateWorkOrderItemWithCompletionVehicleEventID">Write the completion event's ID back onto the work order item</param>
+        public EventLogItem(int UserID, int EventSourceID, int EventSourceRecordID, string strComments, DateTime workDate, bool updateWorkOrderItemWithCompletionVehicleEventID)
+            : this(UserID, EventSourceID, EventSourceRecordID, strComments, workDate)
+        {
+            this.m_UpdateWorkOrderItemWithCompletionVehicleEventID = updateWorkOrderItemWithCompletionVehicleEventID;
         }
 
         /// <summary>

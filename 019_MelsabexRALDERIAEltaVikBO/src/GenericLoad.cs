@@ -64,7 +64,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         {
             using (RALDERIAEntities db = new RALDERIAEntities())
             {
-                var currNumber = db.spBOLCurrentNumberSelectByDescription(description).FirstOrDefault();
+                var currNumber = db.dbo_spBOLCurrentNumberSelectByDescription(description, null, null).FirstOrDefault();
                 // Value throws when no number comes back for the description.
                 return currNumber.Value;
             }

@@ -66,6 +66,18 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         }
 
         /// <summary>
+        /// When lazy, the vehicle list is left empty; callers that read List must populate it themselves.
+        /// </summary>
+        public Load(int intLoadID, bool loadVehiclesLazy):this()
+        {
+            Melsabex.RALDERIA.EltaVik.DA.Load objLoadDA = new Melsabex.RALDERIA.EltaVik.DA.Load();
+            this.m_objProperties.setLoadID(intLoadID);
+            objLoadDA.getObjectInfo(intLoadID, this.m_objProperties);
+            if (!loadVehiclesLazy)
+                this.populateLoadVehicleCollection();
+        }
+
+        /// <summary>
         /// Saves right away, so this constructor writes a new load row to the database.
         /// </summary>
         public Load(string transportationName1, int transportationModeID):this()
@@ -249,6 +261,17 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 throw;
             }
             
+        }
+        /// <summary>
+        /// Add under a lock on the list, so two threads adding to one load do not both pass the
+        /// already-on-load check.
+        /// </summary>
+        public virtual int AddThreadSafe(LoadVehicle item)
+        {
+            lock (this.List.SyncRoot)
+            {
+                return this.Add(item);
+            }
         }
         /// <summary>
         /// The one-argument Remove always throws, so callers must pass an EventLogItem and have the

@@ -592,7 +592,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 using (Melsabex.RALDERIA.EltaVik.EntityDataModel.RALDERIAEntities entity = new Melsabex.RALDERIA.EltaVik.EntityDataModel.RALDERIAEntities())
                 {
 
-                    var results = entity.spLoadVehicleUpdatePOD(this.Properties.LoadVehicleID, podDate, intVehicleEventID);
+                    var results = entity.spLoadVehicleUpdatePOD(this.Properties.LoadVehicleID, podDate, null, intVehicleEventID);
 
                 }
                 tx.Complete();
@@ -634,7 +634,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 AutoOutgate(dtmActualArrival.AddMinutes(-1), objEventLogItem);
             }
 
-            int intVehicleEventID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.ARRIVE, innerVehicle.Properties.VehicleID, objEventLogItem.m_intUserID, Properties.Shift, Properties.WorkDate.ToString(), Properties.Operator == null ? "" : Properties.Operator, Properties.Driver == null ? "" : Properties.Driver, objEventLogItem.Comments, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, objEventLogItem.m_intEventSourceID, objEventLogItem.m_intEventSourceRecordID, Properties.EventDate.ToString());
+            int intVehicleEventID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.Arrive, innerVehicle.Properties.VehicleID, objEventLogItem.m_intUserID, Properties.Shift, Properties.WorkDate.ToString(), Properties.Operator == null ? "" : Properties.Operator, Properties.Driver == null ? "" : Properties.Driver, objEventLogItem.Comments, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, objEventLogItem.m_intEventSourceID, objEventLogItem.m_intEventSourceRecordID, Properties.EventDate.ToString());
             Melsabex.RALDERIA.EltaVik.DA.LoadVehicle dalLoadVehicle = new Melsabex.RALDERIA.EltaVik.DA.LoadVehicle();
             // CloseVehicleOnLoad is expected to set EndDate on m_objLVBE. The check below treats a
             // still-empty EndDate as a failed close and stops before any location or status rows
@@ -741,7 +741,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                     Properties.Shift = objEventLogItem.m_Shift;
                 }
             }
-            int outgateEventID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.OUTGATE, innerVehicle.Properties.VehicleID, objEventLogItem.m_intUserID, Properties.Shift, Properties.WorkDate.ToString(), Properties.Operator, Properties.Driver, objEventLogItem.Comments, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, objEventLogItem.m_intEventSourceID, objEventLogItem.m_intEventSourceRecordID, Properties.EventDate.ToString());
+            int outgateEventID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.OutGate, innerVehicle.Properties.VehicleID, objEventLogItem.m_intUserID, Properties.Shift, Properties.WorkDate.ToString(), Properties.Operator, Properties.Driver, objEventLogItem.Comments, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, objEventLogItem.m_intEventSourceID, objEventLogItem.m_intEventSourceRecordID, Properties.EventDate.ToString());
             int locationEventId = Melsabex.RALDERIA.DA.VehicleLocation.Insert(innerVehicle.Properties.VehicleID, outgateEventID, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, Properties.EventDate.ToString(), 0, "", objEventLogItem.Comments, Properties.EventDate.ToString(), 0, Properties.LoadID);
             // The outgate status is written by ID, not looked up by code the way the arrival
             // status is.
@@ -772,7 +772,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 }
             }
             Melsabex.RALDERIA.DA.LoadVehicle.UpdateLoadVehicleArrivalDepartureDate(Properties.LoadID, innerVehicle.Properties.VehicleID, "", dtmActualDeparture.ToString("G"));
-            Melsabex.RALDERIA.DA.ParkZoneRowBay.SyncVehicleLocationWithPrebay(innerVehicle.Properties.VehicleID, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, (int)EnumEvent.OUTGATE, "", locationEventId, outgateEventID, objEventLogItem.m_intEventSourceID, objEventLogItem.m_intEventSourceRecordID);
+            Melsabex.RALDERIA.DA.ParkZoneRowBay.SyncVehicleLocationWithPrebay(innerVehicle.Properties.VehicleID, m_objParkZoneRowBay.ParkZoneRow.ParkZone.Location.ID, (int)EnumEvent.OutGate, "", locationEventId, outgateEventID, objEventLogItem.m_intEventSourceID, objEventLogItem.m_intEventSourceRecordID);
 
             //refresh object's bundled Business Entity from database so our objects are identical.
             Melsabex.RALDERIA.EltaVik.DA.LoadVehicle dal = new Melsabex.RALDERIA.EltaVik.DA.LoadVehicle();
@@ -824,6 +824,15 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 }
                 tx.Complete();
             }
+        }
+
+        /// <summary>
+        /// Saves with the given event log item as the current one.
+        /// </summary>
+        public virtual void Save(EventLogItem objEventLogItem)
+        {
+            m_objCurrentEventItem = objEventLogItem;
+            Save();
         }
 
         private void validateInsert()

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Net.Mail;
 using Melsabex.Library;
 using Melsabex.Common;
-using Melsabex.Common.XML;
 using System.Xml.Schema;
 using System.Xml.Serialization;
 using System.Transactions;
@@ -15,10 +14,9 @@ using Melsabex.RALDERIA.EltaVik.EntityDataModel;
 using Melsabex.RALDERIA.BO;
 
 using System.Data.SqlClient;
-using Melsabex.RALDERIA.Networking;
 using System.Data;
 using Melsabex.RALDERIA.DA;
-using MELSABEX.IDM.DA;
+using Melsabex.IDM.DA;
 using Melsabex.RALDERIA.EltaVik.BusinessEntity;
 
 
@@ -464,7 +462,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         {
             // The pedimento is recorded against the load this vehicle currently sits on, so LoadID
             // must be set before this is called.
-            VehicleClearCustoms.InsertPedimentoAssignment(objClearCustoms.m_strClearCustomsNumber, objClearCustoms.m_strInvoiceNumber,
+            Melsabex.RALDERIA.DA.VehicleClearCustoms.InsertPedimentoAssignment(objClearCustoms.m_strClearCustomsNumber, objClearCustoms.m_strInvoiceNumber,
                 objClearCustoms.m_dtmCrossingDate, objClearCustoms.m_intVehicleEventID, this.Properties.LoadID, objClearCustoms.m_dtmClearCustomsDate);
         }
         public DateTime ComputeEstimatedArrival(int intLoadTransportationModeID)

@@ -101,7 +101,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                     throw new Exception("Vehicle's Route Code does not match the valid routes for the rail car's destination.");
 
                 //check to see if the VIN is in JS. IF so, we cannot reroute it, and return.
-                using (IDataReader dr = Melsabex.RALDERIA.DA.VehicleProductionStatus.FetchCurrentByVIN(vehicle.Properties.VIN, Melsabex.RALDERIA.DA.ResultSetType.CLASSIC))
+                using (IDataReader dr = (IDataReader)Melsabex.RALDERIA.DA.VehicleProductionStatus.FetchCurrentByVIN(vehicle.Properties.VIN, Melsabex.RALDERIA.DA.ResultSetType.SqlDataReader))
                 {
                     // Only the first status row is checked; the loop breaks after any status other
                     // than JS. If there are no rows, the vehicle passes.
@@ -178,7 +178,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         /// </summary>
         public GenericLoadVehicle FetchLoadVehicle(int vehicleID)
         {
-            return new GenericLoad(this.LoadID).getByVehicleID(vehicleID);
+            return (GenericLoadVehicle)new GenericLoad(this.LoadID).getByVehicleID(vehicleID);
         }
         #endregion
         /// <summary>

@@ -74,7 +74,7 @@ Public Class WebService
         Dim lobjAssembly As [Assembly]
         Dim lobjAssemblyName As AssemblyName
 
-        lobjAssembly = [Assembly].GetAssembly(m_objInitializerAssemblyType)
+        If Not IsNothing(m_objInitializerAssemblyType) Then lobjAssembly = [Assembly].GetAssembly(m_objInitializerAssemblyType)
 
         If Not IsNothing(lobjAssembly) Then
             lobjAssemblyName = lobjAssembly.GetName()

@@ -10,7 +10,7 @@ Public Class ClaimPartNumber
     ''' "Bumper" gives "(No Part #) Bumper". Insert builds the same value, so a lookup can find the
     ''' row it stored.
     ''' </summary>
-    Public Shared Function FetchByCustomerID(intCustomerID As Integer, strPartNumber As String, strPartDescription As String) As DataSet
+    Public Shared Function FetchByCustomerID(intCustomerID As Integer, strPartNumber As String, Optional strPartDescription As String = Nothing) As DataSet
         Dim oParams As Hashtable
         oParams = New Hashtable()
         With oParams

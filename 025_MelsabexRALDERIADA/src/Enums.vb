@@ -7,6 +7,20 @@
 Public Enum ResultSetType
     DataSet = 1
     SqlDataReader = 2
+    DataSetODS = DataSet
+    Complete = DataSet
+    WithDetails = DataSet
+    MULTIPLE_RESULT_SETS = DataSet
+    Username = DataSet
+    DataReader = SqlDataReader
+    SharedDataReader = SqlDataReader
+    DataReaderCloseConnection = SqlDataReader
+    SingleResult = SqlDataReader
+    WithLookupFields = SqlDataReader
+    SINGLE_RESULT_SET = SqlDataReader
+    FirehoseReadOnly = SqlDataReader
+    OpenHolds = SqlDataReader
+    CLASSIC = SqlDataReader
 End Enum
 
 #End Region
@@ -28,7 +42,7 @@ End Enum
 ''' <summary>
 ''' From 37 up, each value equals the EnumEvent value of the same event. For example,
 ''' UndoInventoryCheck and InventoryCheck are both 37, and UndoPODReceived and PODReceived are
-''' both 94. Values 1 to 13 do not match: UndoOutGate is 1 while OutGate is 8. A cast between
+''' both 94. Values 1 to 26 do not match: UndoOutGate is 1 while OutGate is 8. A cast between
 ''' the two enums therefore holds only for the higher group.
 ''' </summary>
 Public Enum EnumUndoType
@@ -46,6 +60,19 @@ Public Enum EnumUndoType
     UndoArrivalInspection = 11
     UndoOutgateInspection = 12
     UndoYardInspection = 13
+    UndoProcessed = 14
+    UndoRevoked = 15
+    UndoDeclineTitle = 16
+    UndoReturnTitle = 17
+    UndoSendTitle = 18
+    UndoRevokedTake = 19
+    UndoPickupTitle = 20
+    UndoReturnFromStateTitle = 21
+    UndoTitlePrep = 22
+    UndoTitlePrepRevert = 23
+    UndoTitleDestruction = 24
+    UndoPrepared = 25
+    UndoPreparedReverted = 26
     UndoInventoryCheck = 37
     UndoInventoryReconciliation = 40
     UndoVehicleBuildComplete = 48
@@ -54,6 +81,22 @@ Public Enum EnumUndoType
     UndoPODReceived = 94
     UndoVehicleGPSCoordinates = 108
 
+End Enum
+
+Public Enum EnumVehicleEventType
+    Title_Checked_Out = 160
+    TitleApplicationPrepared = 161
+    Titled = 162
+    Title_Sign_off_by_LC = 163
+    DF_NT_Identified = 164
+    DF_NT_Destroyed = 165
+    Returned_from_State = 166
+    Title_Sent_to_State = 167
+    Title_Picked_up = 168
+    DFNT_RecordedToMoveToDestroy = 169
+    DFNT_Destroyed = 170
+    Title_Prepared_for_Clerk = 171
+    TitleApplicationPrepared_Reverted = 172
 End Enum
 #End Region
 
@@ -114,6 +157,11 @@ Public Enum EnumLocationType
     RailHead = 6
     TrainingLocation = 7
     BodyVendor = 8
+    Consignee = 9
+    Shipper = 10
+    DESTINATION = 11
+    CUSTOM_TRAIL_DELIVERY_ADDRESS = 12
+    RAMP_ONLY = 13
 End Enum
 
 #End Region
@@ -259,7 +307,118 @@ Public Enum EnumEvent As Integer
     VehicleRouteRegionLegAddition = 129
     VehicleRouteRegionLegRemoval = 130
     TripCompleteODUPdate = 131
+    Transfer = 132
+    Load97s = 133
+    ReturnToYardReCon = 134
+    MoveToYardStablization = 135
+    Load97YYardStablization = 136
+    Load97sYardStablization = 137
+    ChangeStatus = 138
+    VMv = 139
+    VOpSt = 140
+    VMast = 141
+    VShLCh = 142
+    Prerelease = 143
+    TALLERIX21Pending = 144
+    VEHICLE_ACCESSORIZATION_WO_ITEM_COMPLETE = 145
+    LOCATION = 146
+    ArriveAtCompoundFinalDestination = 147
+    BeginLoadOutbound = 148
+    CancelLoad = 149
+    VEHICLE_INSPECTED_PAPER = 150
+    ReceiveVehicleFromFileUpload = 151
+    UpdateVehicleVIN = 152
+    UploadVehicleDealerCode = 153
+    UploadVehicleDestRouteCode = 154
+    UploadVehicleOriginRouteCode = 155
+    VehicleAccessorizationItem = 156
+    VehicleInstallCompleted = 157
+    VehiclePositionHistorical = 158
+    eEventPODCorrection = 159
+    Arrive = ArrivedInYard
+    Arrival = ArrivedInYard
+    VArav = ArrivedInYard
+    Inbound_ArrivedYard = ArrivedInYard
+    VHoldCode = PutHoldOnVehicle
+    Vehicle_HoldCode_Added = PutHoldOnVehicle
+    VHoldRls = ReleaseHoldFromVehicle
+    Vehicle_HoldCodes_Released = ReleaseHoldFromVehicle
+    Location_HoldCodes_Released = ReleaseHoldFromYard
+    VHoldUpdate = UpdateVehicleHold
+    VMove = BillableMove
+    Move = BillableMove
+    VEHICLE_BILLABLE_MOVE = BillableMove
+    VEHICLE_NON_BILLABLE_MOVE = NonBillableMove
+    VAdd = InsertVehicle
+    VEHICLE_RECEIVED = InsertVehicle
+    VEHICLE_CHANGED = UpdateVehicle
+    AddLoad = PutVINonLoad
+    LoadVehicle = PutVINonLoad
+    RemoveLoad = RemoveVINfromLoad
+    UnloadVehicle = RemoveVINfromLoad
+    REMOVEDFROMLOAD = RemoveVINfromLoad
+    Correction = ZoneBayStatusCorrection
+    VEHICLE_ZONE_BAY_STATUS_CORRECTION = ZoneBayStatusCorrection
+    VCaCh = VehicleAllocationChange
+    VIP = PutVehicleInProcess
+    VIOp = RemoveVehicleInProcess
+    VCaDa = DeallocateCarrier
+    VChDe = DealerUpdate
+    DVONew = DVOOriginated
+    DVONotification = ITRNotificationSent
+    DVOStatusChanged = ITRStatusChange
+    DVOCategoryChanged = ITRCategoryChange
+    RI21_TDSISignoff = TALLERIX21SignOFF
+    RI21_MelsabexReject = TALLERIX21MelsabexReject
+    TALLERIX21ReportRejected = TALLERIX21MelsabexReject
+    VehiclePendingLoad = AddPendingLoadAssignment
+    Pre_VehicleRouteCodes = RouteCodeChange
+    ACCESSORIZATION_COMPLETED = VehicleWorkOrderComplete
+    Export_Shipment = LANRERIAShipperGenerated
+    VEHICLE_STAGED_FOR_SHIPMENT = StagedForShipment
+    POD = VehicleProofOfDelivery
+    Other_RouteUpdated = VehicleRouteUpdate
+    Check_Call = VehicleCheckCall
+    VehicleAddedToBooking = VesselBooking
+    Other_RouteChanged = VehicleRouteChange
+    VehicleRemovedFromBooking = VesselBookingVINRemoved
+    ADMINCHANGEDESTINATION = VehicleDestinationChange
+    ADMINCHANGEARRIVALDATE = ActualArrivalDateChange
+    ADMINCHANGEDEPARTUREDATE = ActualDepartureDateChange
+    Wholesale = VehicleWholeSale
+    eEventProductionStatusUpdate = AssignProductionStatus
 
 End Enum
+
+Public Enum EnumEventTypeVisibility
+    Internal = 0
+    External = 1
+End Enum
+
+Public Enum EnumEventSource
+    WEBSITE = 1
+    EDI_ACCESSORIZATION_IMPORTER = 2
+End Enum
+
+Public Enum EnumEventSourceTable
+    edtVehicleEvent = 1
+End Enum
+
+Public Enum EnumTransportationMode
+    Rail_Van = 1
+End Enum
+
+Public Enum EnumStatus
+    STAGED_FOR_SHIPMENT = 1
+End Enum
+
+Public Class DataDictionary
+    Public Enum LocationAlertDistributionTypes
+        Location = 0
+    End Enum
+    Public Enum NotificationAlertTypes
+        Location = 0
+    End Enum
+End Class
 
 #End Region

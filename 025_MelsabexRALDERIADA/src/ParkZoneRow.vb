@@ -19,7 +19,7 @@ Public Class ParkZoneRow
     Public Shared Function Insert(ByVal intParkZoneID As Integer, _
                                   ByVal intParkZoneRowTypeID As Integer, ByVal intLoadID As Integer, _
                                   ByVal strRow As String, ByVal intOrder As Integer, ByVal blnActive As Boolean,
-                                    ByVal fdAllowRuleFloat As Boolean, ByVal fdAllowMixedRuleFloat As Boolean) As Integer
+                                    Optional ByVal fdAllowRuleFloat As Boolean = False, Optional ByVal fdAllowMixedRuleFloat As Boolean = False) As Integer
         Dim ht As New Hashtable
         Dim intParkZoneRowID As Integer
 
@@ -76,7 +76,7 @@ Public Class ParkZoneRow
                                   ByVal intParkZoneRowTypeID As Integer, ByVal strRow As String, _
                                   ByVal intLoadID As Integer, _
                                   ByVal intOrder As Integer, ByVal blnActive As Boolean, _
-                                  ByVal fdAllowRuleFloat As Boolean, ByVal fdAllowMixedRuleFloat As Boolean) As Integer
+                                  Optional ByVal fdAllowRuleFloat As Boolean = False, Optional ByVal fdAllowMixedRuleFloat As Boolean = False) As Integer
 
         Dim ht As New Hashtable
         Dim intAffectedRows As Integer

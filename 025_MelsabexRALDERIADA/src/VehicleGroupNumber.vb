@@ -22,7 +22,7 @@ Public Class VehicleGroupNumber
     ''' <summary>
     ''' Returns the procedure's return value as an Integer.
     ''' </summary>
-    Public Shared Function Insert(ByVal intVehicleID As Integer, ByVal intGroupNumber As Integer, ByVal strAllocationNumber As String) As Integer
+    Public Shared Function Insert(ByVal intVehicleID As Integer, ByVal intGroupNumber As Integer, Optional ByVal strAllocationNumber As String = Nothing) As Integer
         '************************************************************************************
         '** Purpose: Calls a stored procedure to save the group number of a vehicle
         '**
@@ -38,7 +38,7 @@ Public Class VehicleGroupNumber
         End With
 
         '** Execute the stored procedure.
-        Insert = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleGroupNumberInsert", objParams, CommandType.StoredProcedure)("RETURN_VALUE"))
+        Insert = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleGroupNumberInsert", objParams, CommandType.StoredProcedure)("@RETURN_VALUE"))
     End Function
 
     ''' <summary>

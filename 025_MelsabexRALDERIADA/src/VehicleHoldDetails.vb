@@ -48,7 +48,7 @@ Public Class VehicleHoldDetails
             .Add("@LocationID", intLocationID)
             .Add("@ManufacturerID", intManfacturerID)
         End With
-        i = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeInsertCurrentHolds", htbParams, CommandType.StoredProcedure).Item("RETURN_VALUE"))
+        i = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeInsertCurrentHolds", htbParams, CommandType.StoredProcedure).Item("@RETURN_VALUE"))
 
         InsertHolds = i
 
@@ -98,7 +98,7 @@ Public Class VehicleHoldDetails
         End With
 
         ' The procedure's return value is taken as the new VehicleHoldCodeID.
-        intVehicleHoldCodeID = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeInsert", htbParams, CommandType.StoredProcedure).Item("RETURN_VALUE"))
+        intVehicleHoldCodeID = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeInsert", htbParams, CommandType.StoredProcedure).Item("@RETURN_VALUE"))
 
         Insert = intVehicleHoldCodeID
 
@@ -204,7 +204,7 @@ Public Class VehicleHoldDetails
         End With
 
         ' Returns the procedure's return value converted with CInt, not a result set.
-        VehicleHoldCodeIDGetByVehicleIDHoldCodeID = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeFetchOpenbyVehicleIDHoldCodeID", htbParams, CommandType.StoredProcedure).Item("RETURN_VALUE"))
+        VehicleHoldCodeIDGetByVehicleIDHoldCodeID = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeFetchOpenbyVehicleIDHoldCodeID", htbParams, CommandType.StoredProcedure).Item("@RETURN_VALUE"))
     End Function
 
 End Class

@@ -29,7 +29,7 @@ Public Class VehicleNotes
 
         Return RunSql(APP_RALDERIA, _
                     "spVehicleNotesInsertUpdate", _
-                    arParams, CommandType.StoredProcedure)("RETURN_VALUE")
+                    arParams, CommandType.StoredProcedure)("@RETURN_VALUE")
 
     End Function
 

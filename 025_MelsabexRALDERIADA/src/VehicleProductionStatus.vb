@@ -136,4 +136,66 @@ Public Class VehicleProductionStatus
                       CommandType.StoredProcedure)("@RETURN_VALUE")
 
     End Function
+
+    '-----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' Records the production status code for the vehicle. Returns the ID of the vehicle event
+    ''' logged for it; intVehicleProductionStatusID receives the new status row's ID.
+    ''' </summary>
+    Public Shared Function Save(ByVal intVehicleID As Integer, _
+                                ByVal strProductionStatus As String, _
+                                ByVal intManufacturerID As Integer, _
+                                ByVal dtmProductionStatusDate As Date, _
+                                ByVal intUserID As Integer, _
+                                ByVal intEventSourceID As Integer, _
+                                ByRef intVehicleProductionStatusID As Integer) As Integer
+
+        ' Parameters for stored procedure
+        Dim arParams As New Hashtable
+        Dim htReturn As Hashtable
+
+        With arParams
+            .Add("@VehicleID", intVehicleID)
+            .Add("@ProductionStatus", strProductionStatus)
+            .Add("@ManufacturerID", intManufacturerID)
+            .Add("@ProductionStatusDate", dtmProductionStatusDate)
+            .Add("@UserID", intUserID)
+            .Add("@EventSourceID", intEventSourceID)
+            .Add("@VehicleProductionStatusID", intVehicleProductionStatusID)
+        End With
+
+        htReturn = RunSql(APP_NAME, _
+                      "spVehicleProductionStatusSave", _
+                      arParams, _
+                      CommandType.StoredProcedure)
+
+        intVehicleProductionStatusID = htReturn("@VehicleProductionStatusID")
+        Return htReturn("@RETURN_VALUE")
+
+    End Function
+
+    '-----------------------------------------------------------------------------------
+    Public Shared Sub UpdateProductionStatus(ByVal intUserID As Integer, _
+                                             ByVal intEventSourceID As Integer, _
+                                             ByVal intVehicleID As Integer, _
+                                             ByVal intProductionStatusID As Integer, _
+                                             ByVal dtmProductionStatusDate As Date)
+
+        ' Parameters for stored procedure
+        Dim arParams As New Hashtable
+
+        With arParams
+            .Add("@UserID", intUserID)
+            .Add("@EventSourceID", intEventSourceID)
+            .Add("@VehicleID", intVehicleID)
+            .Add("@ProductionStatusID", intProductionStatusID)
+            .Add("@ProductionStatusDate", dtmProductionStatusDate)
+        End With
+
+        RunSql(APP_NAME, _
+               "spVehicleProductionStatusUpdate", _
+               arParams, _
+               CommandType.StoredProcedure)
+
+    End Sub
 End Class

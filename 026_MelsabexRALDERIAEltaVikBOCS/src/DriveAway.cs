@@ -98,7 +98,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             // reached.
             using (TxScope scope = new TxScope())
             {
-                Vehicle vehicle = new Vehicle(vin);
+                BO.Vehicle vehicle = new BO.Vehicle(vin);
                 // An unknown VIN gets a new vehicle record, so a drive-away scan can be the first
                 // sighting of a vehicle.
                 if (vehicle.Properties.VehicleID <= 0)
@@ -122,7 +122,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 
                     // When the reader returns several rows, the last row read wins for both the
                     // begin date and the location type.
-                    using (var reader = (IDataReader)DA.VehicleLocation.GetCurrentLocation(vehicle.Properties.VehicleID, Melsabex.RALDERIA.DA.ResultSetType.DataReader))
+                    using (var reader = (IDataReader)Melsabex.RALDERIA.DA.VehicleLocation.GetCurrentLocation(vehicle.Properties.VehicleID, Melsabex.RALDERIA.DA.ResultSetType.DataReader))
                     {
                         while (reader.Read())
                         {
@@ -145,7 +145,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                     int iDatedLocationTypeID = 0;
                     if (DatedLocationID > 0)
                     {
-                        var dLocation = new Location(DatedLocationID);
+                        var dLocation = new BO.Location(DatedLocationID);
                         strDatedLocationName = dLocation.Properties.LocationName;
                         iDatedLocationTypeID = dLocation.Properties.LocationTypeID;
                         // Location type 2 is treated as a company yard. If the vehicle was in such
@@ -154,7 +154,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                         if (iDatedLocationTypeID == 2 && (DatedLocationID != originLocationID))
                         {
                             string StrOriginLocationName = "";
-                            var oLocation = new Location(originLocationID);
+                            var oLocation = new BO.Location(originLocationID);
                             StrOriginLocationName = oLocation.Properties.LocationName;
                             throw new ValidationException(String.Format("At the event time of the Driveaway scan, the VIN {0} is at a Melsabex Location : {1} different that the Origin Location : {2}! Please contact Yard manager.", vin, strDatedLocationName, StrOriginLocationName));
                         }
@@ -537,15 +537,15 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                         this.CarrierID,
                         this.OriginLocationID,
                         this.DestinationLocationID,
-                        createDate: this.CreateDate == DateTime.MinValue ? DateTime.Now : this.CreateDate,
-                        exceptionCode: this.ExceptionCode,
-                        exceptionAuthorization: this.ExceptionAuthorization,
-                        chargeToCode: this.ChargeToCode,
-                        customNumber: this.CustomNumber,
-                        plateNumber: this.PlateNumber,
-                        comments: eventLogItem.Comments,
-                        correctionReasonID: correctionReasonID,
-                        scannerProfileID: this.ScannerProfileID
+                        originalCreateDate: this.CreateDate == DateTime.MinValue ? DateTime.Now : this.CreateDate,
+                        originalExceptionCode: this.ExceptionCode,
+                        originalExceptionAuthorization: this.ExceptionAuthorization,
+                        originalChargeToCode: this.ChargeToCode,
+                        originalCustomNumber: this.CustomNumber,
+                        originalPlateNumber: this.PlateNumber,
+                        comment: eventLogItem.Comments,
+                        driveAwayCorrectionReasonID: correctionReasonID,
+                        originalScannerProfileID: this.ScannerProfileID
                         ).FirstOrDefault();
                 }
                 scope.Complete();

@@ -12,6 +12,7 @@ using Melsabex.RALDERIA.EltaVik.EntityDataModel;
 using Melsabex.RALDERIA.EltaVik.Entity;
 using System.Linq;
 using System.ComponentModel.DataAnnotations;
+using ValidationException = Melsabex.Library.ValidationException;
 
 
 namespace Melsabex.RALDERIA.EltaVik.BO.CS

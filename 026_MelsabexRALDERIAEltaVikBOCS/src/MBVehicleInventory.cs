@@ -54,7 +54,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				vSelectParams.VehicleID = vehicleID;
 				// Buffered query (the true argument), so all rows are read before the connection
 				// is disposed at the end of the using block.
-				var vSelect = vSQL.Query<MBVehicleInventory>("MB.spVehicleInventorySelectByVehicleID", vSelectParams, null, true, null, CommandType.StoredProcedure);
+				var vSelect = vSQL.Query<MBVehicleInventory>("MB.spVehicleInventorySelectByVehicleID", (object)vSelectParams, null, true, null, CommandType.StoredProcedure);
 
 				if (vSelect != null)
 				{
@@ -145,7 +145,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				vInsertParams.OriginVPC = originVPC;
 
 
-				var vInsert = vSQL.Query<int>("MB.spVehicleInventoryInsert", vInsertParams, null, true, null, CommandType.StoredProcedure);
+				var vInsert = vSQL.Query<int>("MB.spVehicleInventoryInsert", (object)vInsertParams, null, true, null, CommandType.StoredProcedure);
 
 				// FirstOrDefault yields 0 when the procedure returns no row, so 0 means no ID was
 				// produced rather than a valid new ID.
@@ -177,7 +177,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				vInsertParams.Zone = zone;
 				vInsertParams.OriginVPC = originVPC;
 
-				var vInsert = vSQL.Query<int>("MB.spVehicleInventoryUpdate", vInsertParams, null, true, null, CommandType.StoredProcedure);
+				var vInsert = vSQL.Query<int>("MB.spVehicleInventoryUpdate", (object)vInsertParams, null, true, null, CommandType.StoredProcedure);
 
 				// Returns the procedure's first integer result, or 0 if it returns none.
 				return vInsert.FirstOrDefault();
@@ -195,7 +195,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				dynamic vUpdateParams = new System.Dynamic.ExpandoObject();
 				vUpdateParams.VehicleInventoryID = vehicleInventoryID;
 				vUpdateParams.SkeletonID = skeletonID;
-				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdateSkeletonID", vUpdateParams, null, true, null, CommandType.StoredProcedure);
+				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdateSkeletonID", (object)vUpdateParams, null, true, null, CommandType.StoredProcedure);
 
 				// The single-field updates below all return the first integer the procedure
 				// selects, or 0 when it selects nothing.
@@ -210,7 +210,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				dynamic vUpdateParams = new System.Dynamic.ExpandoObject();
 				vUpdateParams.VehicleInventoryID = vehicleInventoryID;
 				vUpdateParams.OriginVPC = originVPC;
-				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdateOriginVPC", vUpdateParams, null, true, null, CommandType.StoredProcedure);
+				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdateOriginVPC", (object)vUpdateParams, null, true, null, CommandType.StoredProcedure);
 
 				return vUpdate.FirstOrDefault();
 			}
@@ -223,7 +223,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				dynamic vUpdateParams = new System.Dynamic.ExpandoObject();
 				vUpdateParams.VehicleInventoryID = vehicleInventoryID;
 				vUpdateParams.LoadKey = loadKey;
-				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdateLoadKey", vUpdateParams, null, true, null, CommandType.StoredProcedure);
+				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdateLoadKey", (object)vUpdateParams, null, true, null, CommandType.StoredProcedure);
 
 				return vUpdate.FirstOrDefault();
 			}

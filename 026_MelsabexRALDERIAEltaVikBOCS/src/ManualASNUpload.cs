@@ -5,7 +5,6 @@ using System.Linq;
 using System.Reflection;
 using System.Threading.Tasks;
 using Melsabex.RALDERIA.EltaVik.BO;
-using Melsabex.RALDERIA.EltaVik.BO.ManualASN;
 using Melsabex.RALDERIA.EltaVik.Entity;
 using Melsabex.RALDERIA.EltaVik.EntityDataModel;
 using Melsabex.Library;
@@ -17,7 +16,6 @@ using MelsabexEntDM = Melsabex.RALDERIA.EltaVik.EntityDataModel;
 using MelsabexLib = Melsabex.Library;
 using MelsabexTxScope = Melsabex.Transactions.TxScope;
 
-using static Melsabex.Common.MelsabexCommon;
 using static Melsabex.Common.Extensions;
 using Melsabex.RALDERIA.EltaVik.Common;
 using Melsabex.RALDERIA.DA;
@@ -63,7 +61,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             {
                 using (MelsabexTxScope tx = new MelsabexTxScope(System.Transactions.TransactionScopeOption.Required))
                 {
-                    int fileId = To<int>(entities.spManualASNUserFileInsert(fileName, userID, customerID).FirstOrDefault().ToString());
+                    int fileId = entities.spManualASNUserFileInsert(fileName, userID, customerID).FirstOrDefault().ToString().To<int>();
                     // A zero id means the file record was not created. Throwing here inside the
                     // scope rolls everything back.
                     if (fileId == 0)
@@ -74,7 +72,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                     int? returnResult = entities.spManualASNPreUploadInitialBulkInsert(fileId, xmlFileData).FirstOrDefault();
                     // A null count from the procedure is treated as zero rows, which then fails
                     // the line-count check.
-                    rowsUploaded = returnResult.HasValue ? To<int>(returnResult) : 0;
+                    rowsUploaded = returnResult.HasValue ? returnResult.To<int>() : 0;
 
                     tx.Complete();
                 }
@@ -95,7 +93,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 ObjectResult<int?> returnResult = entities.spManualASNPreUploadUpdateColumnMappingsByUserFileID(fileID, col1FieldID, col2FieldID, col3FieldID, col4FieldID, col5FieldID, col6FieldID, col7FieldID);
                 // The procedure returns the number of staged rows whose column mappings were
                 // updated, or 0 when the result is null.
-                int rowsAffected = returnResult == null ? 0 : To<int>(returnResult.FirstOrDefault());
+                int rowsAffected = returnResult == null ? 0 : returnResult.FirstOrDefault().To<int>();
 
                 return rowsAffected;
             }
@@ -133,7 +131,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             var props = typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperties().AsParallel()
                         .Select(p => new { p, val = ((p.GetValue(actualRow, null) ?? "").ToString().ToUpper()) })
                         .Where(a => a.val == v.fdFieldCode.ToUpper())
-                        .Select(a => new { index = To<int>(a.p.Name.Substring(7, 1)), name = a.p.Name })
+                        .Select(a => new { index = a.p.Name.Substring(7, 1).To<int>(), name = a.p.Name })
                         .FirstOrDefault();
 
             // Zero means the field code was not found in any column. GetFieldValue then returns an
@@ -249,7 +247,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                         throw new ValidationException("Dealer code does not exist for the manufacturer.");
                                     }
 
-                                    shipTOLocationID = To<int>(locationResult.fdLocationID);
+                                    shipTOLocationID = locationResult.fdLocationID.To<int>();
                                     if (shipTOLocationID != 0)
                                     {
                                         vehPro.Properties.ShipToLocationID = shipTOLocationID;
@@ -278,7 +276,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                         throw new ValidationException("Dealer code does not exist for the manufacturer.");
                                     }
 
-                                    int shipTOLocationID2 = To<int>(locationResultshipTO.fdLocationID);
+                                    int shipTOLocationID2 = locationResultshipTO.fdLocationID.To<int>();
                                     if (shipTOLocationID2 != 0)
                                     {
                                         vehPro.Properties.ShipToLocationID = shipTOLocationID2;
@@ -383,7 +381,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                             {
                                 foreach (var df in this.DefaultHolds)
                                 {
-                                    Melsabex.RALDERIA.EltaVik.BO.VehicleHold.InsertVehicleHold(vehPro.Properties.VehicleID, veEventID, df.fdHoldCode, System.DateTime.Now);
+                                    Melsabex.RALDERIA.EltaVik.BO.CS.VehicleHold.InsertVehicleHold(vehPro.Properties.VehicleID, veEventID, df.fdHoldCode, System.DateTime.Now);
                                 }
                             }                            
 
@@ -460,9 +458,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             string fieldValue = GetFieldValue(stageRow, lookupKey);
 
-            // The && binds tighter than ||. A null value always fails, while an empty or
-            // whitespace value fails only when the field is required.
-            if(fieldValue == null || fieldValue.Trim() == "" && To<bool>(FileFields[lookupKey].fdRequired))
+            // A null, empty or whitespace value fails only when the field is required.
+            if((fieldValue == null || fieldValue.Trim() == "") && FileFields[lookupKey].fdRequired.To<bool>())
             {
                 throw new ValidationException(FileFields[lookupKey].fdFieldName + " is Required due to customer configurations.");
             }
@@ -491,29 +488,29 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                     // events, then VIN update. The VIN update is always written.
                     if (logAllocation)
                     {
-                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, To<int>(EnumEvent.ReceiveVehicleFromFileUpload), userID, null, null, null, null,
+                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, EnumEvent.ReceiveVehicleFromFileUpload.To<int>(), userID, null, null, null, null,
                                                                    null, DateTime.Now, 1, null, locationId, null, null, null).FirstOrDefault();
                     }
 
                     if (logDealer)
                     {
-                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, To<int>(EnumEvent.UploadVehicleDealerCode), userID, null, null, null, null, null, DateTime.Now, 1, null,
+                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, EnumEvent.UploadVehicleDealerCode.To<int>(), userID, null, null, null, null, null, DateTime.Now, 1, null,
                                                 locationId, null, null, null).FirstOrDefault();
                     }
 
                     if (logRoute)
                     {
-                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, To<int>(EnumEvent.UploadVehicleDestRouteCode), userID, null, null, null, null, null, DateTime.Now, 1, null,
+                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, EnumEvent.UploadVehicleDestRouteCode.To<int>(), userID, null, null, null, null, null, DateTime.Now, 1, null,
                                         locationId, null, null, null).FirstOrDefault();
 
-                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, To<int>(EnumEvent.UploadVehicleOriginRouteCode), userID, null, null, null, null, null, DateTime.Now, 1, null,
+                        vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, EnumEvent.UploadVehicleOriginRouteCode.To<int>(), userID, null, null, null, null, null, DateTime.Now, 1, null,
                                         locationId, null, null, null).FirstOrDefault();
                     }
 
-                    vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, To<int>(EnumEvent.UpdateVehicleVIN), userID, null, null, null, null, null, DateTime.Now, 1, null,
+                    vehicleEventID = fvs.spVehicleEventInsert_EF(VehicleId, EnumEvent.UpdateVehicleVIN.To<int>(), userID, null, null, null, null, null, DateTime.Now, 1, null,
                                                 locationId, null, null, null).FirstOrDefault();
 
-                    return To<int>(vehicleEventID);
+                    return vehicleEventID.To<int>();
                 }
             }
             catch (Exception e)
@@ -530,7 +527,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             var props = typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperties().AsParallel()
                         .Select(p => new { p, val = ((p.GetValue(stageRow, null) ?? "").ToString().ToUpper()) })
                         .Where(a => a.val == fieldCode.ToUpper())
-                        .Select(a => new { index = To<int>(a.p.Name.Substring(7, 1)), name = a.p.Name })
+                        .Select(a => new { index = a.p.Name.Substring(7, 1).To<int>(), name = a.p.Name })
                         .FirstOrDefault();
 
             return props == null ? 0 : props.index;
@@ -561,11 +558,11 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             {
                 // The file record is removed only when at least one staged row was deleted. A file
                 // with no staged rows keeps its record.
-                int recsDeleted = To<int>(entities.spManualASNPreUploadDeleteByFileID(FileID).FirstOrDefault());
+                int recsDeleted = entities.spManualASNPreUploadDeleteByFileID(FileID).FirstOrDefault().To<int>();
 
                 if (recsDeleted > 0)
                 {
-                    int recsfileDeleted = To<int>(entities.spManualASNFileDeleteByFileID(FileID).FirstOrDefault());
+                    int recsfileDeleted = entities.spManualASNFileDeleteByFileID(FileID).FirstOrDefault().To<int>();
                 }
             }
         }

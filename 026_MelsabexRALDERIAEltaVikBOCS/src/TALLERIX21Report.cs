@@ -5,6 +5,7 @@ using System.Transactions;
 using Melsabex.Common;
 using Melsabex.RALDERIA.BO;
 using Melsabex.RALDERIA.DA;
+using Report21 = Melsabex.RALDERIA.BO.Report21;
 using Melsabex.RALDERIA.EltaVik.Entity;
 using Melsabex.RALDERIA.EltaVik.EntityDataModel;
 using Melsabex.Transactions;
@@ -89,7 +90,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 // itself runs last.
                 Report21.Send21EDI(InspectionID.To<int>(), VehicleID.To<int>());
                 int locationID = Report21.GetLocationIDforLocationOffloadCompanyID(OffLoadCompanyID.To<int>());
-                Vehicle vehicle = new Vehicle(VehicleID.To<int>());
+                BO.Vehicle vehicle = new BO.Vehicle(VehicleID.To<int>());
                 // The notification needs the VIN, so the vehicle is loaded here.
                 string vinNumber = vehicle.Properties.VIN;
                 Report21.SendPendingReport21Notification(VehicleID.To<int>(), vinNumber, InspectionID.To<int>(),
@@ -122,7 +123,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 
                 int locationID = Report21.GetLocationIDforLocationOffloadCompanyID(OffLoadCompanyID.To<int>());
                 // This vehicle instance is not used below.
-                Vehicle vehicle = new Vehicle(VehicleID.To<int>());
+                BO.Vehicle vehicle = new BO.Vehicle(VehicleID.To<int>());
 
                 using (RALDERIAEntities entDB = new RALDERIAEntities())
                 {

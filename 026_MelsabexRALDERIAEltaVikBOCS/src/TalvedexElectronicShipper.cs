@@ -130,7 +130,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                     throw new ValidationException(String.Format(@"Shipper could not be created for VehicleID {0}, VehiclePriceID {1}, and LoadID {2}.", Vehicle.fdVehicleID.ToString(), Price.fdVehiclePriceID.ToString(), Vehicle.fdPlantID.ToString()));
 
                                 //Step 3: Log Shipper Exported event
-                                EventSource ESource = new EventSource();
+                                BO.EventSource ESource = new BO.EventSource();
                                 int EventSourceID = ESource.FetchID("EDI-LANRERIA Shipper Exporter");
                                 // The event ties the vehicle to the new shipper ID inside the same
                                 // transaction, so the log and the document are committed together.
@@ -248,7 +248,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                     throw new ValidationException(String.Format(@"Shipper could not be created for VehicleID {0}, VehiclePriceID {1}, and LoadID {2}.", Vehicle.fdVehicleID.ToString(), Price.fdVehiclePriceID.ToString(), Vehicle.fdLoadID.ToString()));
 
                                 //Step 3: Log Shipper Exported event
-                                EventSource ESource = new EventSource();
+                                BO.EventSource ESource = new BO.EventSource();
                                 int EventSourceID = ESource.FetchID("EDI-LANRERIA Shipper Exporter");
                                 int EventGroupID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(Melsabex.RALDERIA.DA.EnumEvent.Export_Shipment, Vehicle.fdVehicleID, 0, 0, "", "", "", "LANRERIA Export Shipper Generated", 0, EventSourceID, ShipperID, DateTime.Now.ToString());
 
@@ -330,7 +330,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                     throw new ValidationException(String.Format(@"Shipper could not be created for VehicleID {0}, VehiclePriceID {1}, and LoadID {2}.", Vehicle.fdVehicleID.ToString(), Price.fdVehiclePriceID.ToString(), Vehicle.fdLoadID.ToString()));
 
                                 //Step 3: Log Shipper Exported event
-                                EventSource ESource = new EventSource();
+                                BO.EventSource ESource = new BO.EventSource();
                                 int EventSourceID = ESource.FetchID("EDI-LANRERIA Shipper Exporter");
                                 int EventGroupID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(Melsabex.RALDERIA.DA.EnumEvent.Export_Shipment, Vehicle.fdVehicleID, 0, 0, "", "", "", "LANRERIA Export Shipper Generated", 0, EventSourceID, ShipperID, DateTime.Now.ToString());
 
@@ -407,7 +407,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                     throw new ValidationException(String.Format(@"Shipper could not be created for VehicleID {0}, VehiclePriceID {1}, and LoadID {2}.", Vehicle.fdVehicleID.ToString(), Price.fdVehiclePriceID.ToString(), Vehicle.fdLoadID.ToString()));
 
                                 //Step 3: Log Shipper Exported event
-                                EventSource ESource = new EventSource();
+                                BO.EventSource ESource = new BO.EventSource();
                                 int EventSourceID = ESource.FetchID("EDI-LANRERIA Shipper Exporter");
                                 int EventGroupID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(Melsabex.RALDERIA.DA.EnumEvent.Export_Shipment, Vehicle.fdVehicleID, 0, 0, "", "", "", "LANRERIA Export Shipper Generated", 0, EventSourceID, ShipperID, DateTime.Now.ToString());
 

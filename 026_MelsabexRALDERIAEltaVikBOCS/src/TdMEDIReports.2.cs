@@ -7,7 +7,7 @@ using Melsabex.RALDERIA.EltaVik.BIFVSReports.EntityDataModel;
 
 namespace Melsabex.RALDERIA.EltaVik.BO.CS
 {
-    public class TdMEDIReports
+    public partial class TdMEDIReports
     {
         /// <summary>
         /// Returns one row per distinct partner/location in the date range, with counts per delay

@@ -8,7 +8,7 @@ using Melsabex.RALDERIA.EltaVik.BIFVSReports.EntityDataModel;
 
 namespace Melsabex.RALDERIA.EltaVik.BO.CS
 {
-    public class TdMEDIReports
+    public partial class TdMEDIReports
     {
 
         /// <summary>

@@ -62,7 +62,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         /// </summary>
         public static int GenerateRailInvoices()
         {
-            EventSource eventSource = new EventSource();
+            BO.EventSource eventSource = new BO.EventSource();
             int eventSourceID = eventSource.FetchID(@"EDI-TdM Customs Documents Exporter");
             int max = 0;
 
@@ -176,7 +176,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         /// </summary>
         public static int GenerateVesselInvoices()
         {
-            EventSource eventSource = new EventSource();
+            BO.EventSource eventSource = new BO.EventSource();
             int eventSourceID = eventSource.FetchID(@"EDI-TdM Customs Documents Exporter");
             int max = 0;
 

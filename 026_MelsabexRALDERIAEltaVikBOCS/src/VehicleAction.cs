@@ -18,7 +18,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 		protected bool _isOutterValidated = false;
 		protected List<VehicleActionInputFields> inputFields = new List<VehicleActionInputFields>();
 		protected string _vin { get; set; }
-		protected Vehicle vehicle { get; set; }
+		protected BO.Vehicle vehicle { get; set; }
 		public VehicleEventLogItem EventData { get; set; }
 		protected int? CompletedVehicleEventID { get; set; }
 		public VehicleActionLogItem LogItemDetails { get; set; }
@@ -30,7 +30,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 			_vin = VIN;
 			EventData = eventInformation;
 			LogItemDetails = logDetails;
-			vehicle = new Vehicle(VIN);
+			vehicle = new BO.Vehicle(VIN);
 			// A VehicleID of 0 or less means the VIN is unknown; with both flags false the action
 			// goes on with no stored vehicle.
 			if (vehicle.Properties.VehicleID <= 0)
@@ -96,7 +96,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				if (fields.Length > 1)
 				{
 					PropertyInfo pi = this.GetType().GetProperty(fields[0]);
-					var objectValue = GetDefault(pi.GetType());
+					var objectValue = GetDefault(pi.PropertyType);
 					// For example a DateTime EventDate compares against DateTime.MinValue and an
 					// int LocationID against 0.
 					var nestedValue = GetDefault(pi.GetValue(this).GetType().GetProperty(fields[1]).PropertyType);
@@ -107,7 +107,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				}
 				else
 				{
-					if (this.GetType().GetProperty(field).GetValue(this) == GetDefault(this.GetType().GetProperty(field).GetType()))
+					if (this.GetType().GetProperty(field).GetValue(this).IsSameAs(GetDefault(this.GetType().GetProperty(field).PropertyType)))
 					{
 						throw new Exception(GetRequiredFieldErrorMsg(field));
 					}

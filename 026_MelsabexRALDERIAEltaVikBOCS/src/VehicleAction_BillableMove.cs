@@ -17,16 +17,16 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 		{
 			_isOutterValidated = true;
 			// The vehicle must currently be at the scanner location.
-			int curretnLocation = VehicleLocation.GetCurrentLocationID(_vin);
+			int curretnLocation = Melsabex.RALDERIA.DA.VehicleLocation.GetCurrentLocationID(_vin);
 			if (curretnLocation != EventData.LocationID)
 			{
 				throw new ValidationException("Move failed. Vehicle is currently not in the yard.");
 			}
 
-			int vehicleLocationID = VehicleLocation.FetchID(EventData.VehicleID, EventData.LocationID); //Fetch the most recent VehicleLocationID
+			int vehicleLocationID = Melsabex.RALDERIA.DA.VehicleLocation.FetchID(EventData.VehicleID, EventData.LocationID); //Fetch the most recent VehicleLocationID
 			// Without a stored location record the move is still allowed when the vehicle outgated
 			// from this location after the work date.
-			if (vehicleLocationID <= 0 && !VehicleLocation.VehicleOutgatedFromLocationAfterEventDate(EventData.VehicleID, EventData.LocationID, EventData.WorkDate)) 
+			if (vehicleLocationID <= 0 && !Melsabex.RALDERIA.DA.VehicleLocation.VehicleOutgatedFromLocationAfterEventDate(EventData.VehicleID, EventData.LocationID, EventData.WorkDate)) 
 			{
 				throw new ValidationException("VIN has not arrived in yard");
 			}

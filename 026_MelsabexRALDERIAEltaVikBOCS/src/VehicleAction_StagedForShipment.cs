@@ -14,7 +14,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 	{
 		public int? CarrierID { get; set; }
 		public int? DestinationLocationID { get; set; }
-		private Vehicle currentVehicle { get; set; }
+		private BO.Vehicle currentVehicle { get; set; }
 
 		public VehicleAction_StagedForShipment(string VIN, VehicleEventLogItem eventInformation, VehicleActionLogItem logDetails, bool createVehicle, bool validateVINExists)
 			: base(VIN, eventInformation, logDetails, createVehicle, validateVINExists)
@@ -27,14 +27,14 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 		protected override void ValidateAction()
 		{
 			_isOutterValidated = true;
-			currentVehicle = new Vehicle(EventData.VehicleID);
+			currentVehicle = new BO.Vehicle(EventData.VehicleID);
 			// At least one of carrier or destination is required.
 			if (!CarrierID.HasValue && !DestinationLocationID.HasValue) //both cannot be null
 			{
 				throw new Exception("CarrierID and DestinationLocationID cannot both be null for a staged for shipment event");
 			}
 
-			int curretnLocation = VehicleLocation.GetCurrentLocationID(this.EventData.VehicleID);
+			int curretnLocation = Melsabex.RALDERIA.DA.VehicleLocation.GetCurrentLocationID(this.EventData.VehicleID);
 			if (curretnLocation != EventData.LocationID)
 			{
 				throw new ValidationException("Staged For Shipment failed. Vehicle is currently not in the yard.");
@@ -48,7 +48,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 			}
 
 			// The given park zone must equal this location's "L" zone.
-			int parkZoneID = ParkZone.FetchIDByLocationIDParkZone(EventData.LocationID, "L"); //Make sure we are using the load zone
+			int parkZoneID = Melsabex.RALDERIA.DA.ParkZone.FetchIDByLocationIDParkZone(EventData.LocationID, "L"); //Make sure we are using the load zone
 			if (parkZoneID != LogItemDetails.ParkZoneID)
 			{
 				throw new ValidationException("Staged for Shipment must use Load zone");
@@ -60,7 +60,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				throw new Exception("For Event Source that is not the website, the vehicle event needs the event source record ID set on EventData.EventSourceRecordID property");
 			}
 
-			Location curLocation = new Location(currentVehicle.Properties.CurrentLocationID);
+			BO.Location curLocation = new BO.Location(currentVehicle.Properties.CurrentLocationID);
 			int vehicleRegionID = curLocation.Properties.RegionID;
 
 			if (DestinationLocationID.HasValue) //if next destination is set, check the location next desitnation valid list
@@ -84,14 +84,14 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 			}
 			// Saved before the move, using the vehicle loaded during validation.
 			currentVehicle.Save(new EventLogItem(0, EventData.EventSourceID, EventData.EventSourceRecordID));
-			int locationID = VehicleLocation.FetchID(EventData.VehicleID, EventData.LocationID);
+			int locationID = Melsabex.RALDERIA.DA.VehicleLocation.FetchID(EventData.VehicleID, EventData.LocationID);
 			if (locationID > 0)
 			{
 				// Moving to the same location applies the status change and works through holds.
 				CompletedVehicleEventID = currentVehicle.Move(EventData.EventSourceID, EventData.EventSourceRecordID, EventData.EventDate, EventData.WorkDate, EventData.LocationID, 0,
 													    LogItemDetails.ParkZoneID, LogItemDetails.BayLocation, EventData.UserID, (int)EnumStatus.STAGED_FOR_SHIPMENT, EventData.Operator, EventData.Operator,
 													    EventData.Shift.ToString(), EventData.Comment, EnumEvent.StagedForShipment); //Do the move so we shift through holds
-				Location curLocation = new Location(EventData.LocationID);
+				BO.Location curLocation = new BO.Location(EventData.LocationID);
 				bool usePrebay = curLocation.Properties.UsePrebay;
 				//We are going to use the CarrierID being passed in to update the carrier allocation
 				if (CarrierID.HasValue && !usePrebay) //carrier id is now being kept track of in a new table vehicleNextDestinationLocation
@@ -110,7 +110,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 			{
 				// With no location record this only throws when there was no later outgate;
 				// otherwise it continues with no event ID.
-				if (!VehicleLocation.VehicleOutgatedFromLocationAfterEventDate(EventData.VehicleID, EventData.LocationID, EventData.WorkDate))
+				if (!Melsabex.RALDERIA.DA.VehicleLocation.VehicleOutgatedFromLocationAfterEventDate(EventData.VehicleID, EventData.LocationID, EventData.WorkDate))
 				{
 					throw new ValidationException("VIN has not arrived in yard");
 				}

@@ -41,7 +41,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				base.ExecuteAction();
 				if (LogItemDetails.CarrierID.HasValue)
 				{
-					Carrier carrier = new Carrier(LogItemDetails.CarrierID.To<int>());
+					BO.Carrier carrier = new BO.Carrier(LogItemDetails.CarrierID.To<int>());
 
 					// Only this SCAC triggers the automatic departure; other carriers just log the
 					// event.
@@ -52,10 +52,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 						// current location of 0 or less is reported as in transit.
 						if (vehicle.Properties.CurrentLocationID != EventData.LocationID)
 						{
-							Location location = new Location(EventData.LocationID);
+							BO.Location location = new BO.Location(EventData.LocationID);
 							if (vehicle.Properties.CurrentLocationID > 0)
 							{
-								Location vehiclelocation = new Location(vehicle.Properties.CurrentLocationID);
+								BO.Location vehiclelocation = new BO.Location(vehicle.Properties.CurrentLocationID);
 								ErrorMsg = "Yard Departure failed. Vehicle is currently at " + vehiclelocation.Properties.LocationName
 									     + ". This outgate was done at " + location.Properties.LocationName;
 							}
@@ -65,7 +65,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 							}
 							throw new ValidationException(ErrorMsg);
 						}
-						Location Yard = new Location(EventData.LocationID);
+						BO.Location Yard = new BO.Location(EventData.LocationID);
 						int transportationModeID = 0;
 						transportationModeID = TransportationMode.SelectTransportationModeIDbyDescription("Truck");
 						string unitNo = "";

@@ -17,7 +17,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 		/// Hides the base vehicle and is assigned only in ValidateAction, so ExecuteAction must run
 		/// validation first.
 		/// </summary>
-		private Vehicle vehicle;
+		private BO.Vehicle vehicle;
 		public string ProductionStatus { get; set; }
 
 		public VehicleAction_ZoneBayStatusCorrection(string VIN, VehicleEventLogItem eventInformation, VehicleActionLogItem logDetails)
@@ -31,23 +31,23 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 			_isOutterValidated = true;
 			string reasonsString = "";
 
-			int vehicleLocationID = VehicleLocation.FetchID(EventData.VehicleID, EventData.LocationID); //Fetch the most recent VehicleLocationID
+			int vehicleLocationID = Melsabex.RALDERIA.DA.VehicleLocation.FetchID(EventData.VehicleID, EventData.LocationID); //Fetch the most recent VehicleLocationID
 			// Same arrival rule as a move: a stored location, or an outgate from here after the
 			// work date.
-			if (vehicleLocationID <= 0 && !VehicleLocation.VehicleOutgatedFromLocationAfterEventDate(EventData.VehicleID, EventData.LocationID, EventData.WorkDate))
+			if (vehicleLocationID <= 0 && !Melsabex.RALDERIA.DA.VehicleLocation.VehicleOutgatedFromLocationAfterEventDate(EventData.VehicleID, EventData.LocationID, EventData.WorkDate))
 			{
 				string locName = Melsabex.RALDERIA.DA.Location.LocationNameFetchByLocationID(EventData.LocationID);
 				throw new ValidationException("VIN has not arrived in yard " + locName);
 			}
 
 			// Reloads the vehicle by ID so the location check uses current data.
-			vehicle = new Vehicle(EventData.VehicleID);
+			vehicle = new BO.Vehicle(EventData.VehicleID);
 			if (vehicle.Properties.CurrentLocationID != EventData.LocationID)
 			{
-				Location location = new Location(EventData.LocationID);// Location Properties
+				BO.Location location = new BO.Location(EventData.LocationID);// Location Properties
 				if (vehicle.Properties.CurrentLocationID > 0)
 				{
-					Location vehiclelocation = new Location(vehicle.Properties.CurrentLocationID); //Yard Location Properties
+					BO.Location vehiclelocation = new BO.Location(vehicle.Properties.CurrentLocationID); //Yard Location Properties
 					reasonsString = "Correction failed.  Vehicle is currently at " + vehiclelocation.Properties.LocationName.Trim()
 							   + ". This correction was done at " + location.Properties.LocationName.Trim();
 				}
@@ -85,7 +85,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 						// Trim throws.
 						if (productionStatusVehicleID == 0 && ProductionStatus.Trim() != "")
 						{
-							int productionStatusReturn = VehicleProductionStatus.Save(EventData.VehicleID, ProductionStatus, 0, EventData.EventDate, EventData.UserID, EventData.EventSourceID, ref productionStatusVehicleID);
+							int productionStatusReturn = Melsabex.RALDERIA.DA.VehicleProductionStatus.Save(EventData.VehicleID, ProductionStatus, 0, EventData.EventDate, EventData.UserID, EventData.EventSourceID, ref productionStatusVehicleID);
 						}
 					}
 				}

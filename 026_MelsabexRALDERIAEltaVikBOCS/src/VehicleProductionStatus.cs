@@ -22,7 +22,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         /// already has the same code, and returns the ID of whichever status row is current
         /// afterwards.
         /// </summary>
-        public static int InsertUpdateVehicleProductionStatus(Vehicle vehicle, string productionStatusCode, DateTime productionStatusDate, int eventSourceID, int eventSourceRecordID, int ediImportBatchID, string scac, string description)
+        public static int InsertUpdateVehicleProductionStatus(BO.Vehicle vehicle, string productionStatusCode, DateTime productionStatusDate, int eventSourceID, int eventSourceRecordID, int ediImportBatchID, string scac, string description)
         {
             int vehicleProductionStatusID = 0;
 
@@ -60,7 +60,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                     {
                         // The event is written first because its ID is stored on the new status
                         // row.
-                        int vehicleEventID = Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.eEventProductionStatusUpdate, vehicle.Properties.VehicleID, 0, 0, productionStatusDate.ToString(), string.Empty, string.Empty, string.Format("Production Status changed from {0} to {1} via {2} for {3}.", vehicleProductionStatusCurrent == null ? "None" : vehicleProductionStatusCurrent.fdProductionStatusCode, productionStatusCode, description, scac), 0, eventSourceID, eventSourceRecordID, productionStatusDate.ToString());
+                        int vehicleEventID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.eEventProductionStatusUpdate, vehicle.Properties.VehicleID, 0, 0, productionStatusDate.ToString(), string.Empty, string.Empty, string.Format("Production Status changed from {0} to {1} via {2} for {3}.", vehicleProductionStatusCurrent == null ? "None" : vehicleProductionStatusCurrent.fdProductionStatusCode, productionStatusCode, description, scac), 0, eventSourceID, eventSourceRecordID, productionStatusDate.ToString());
 
                         if (vehicleEventID <= 0)
                         {
@@ -81,7 +81,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                             if (productionStatusCode != "KZ" && vehicleProductionStatusCurrent.fdEventSourceRecordID != 0 && vehicleProductionStatusCurrent.fdEventSourceID != 0)
                             {
                                 
-                                EventSource eventSource = new EventSource();
+                                BO.EventSource eventSource = new BO.EventSource();
                                 // Only these three sources are mapped to a staging table; any
                                 // other source leaves the original batch ID at 0 and no
                                 // notification is sent.
@@ -119,7 +119,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                             // null in place of the name.
                                             if (vehicle.Properties.CurrentLocationID != 0)
                                             {
-                                                Location currentVehicleLocation = new Location(vehicle.Properties.CurrentLocationID);
+                                                BO.Location currentVehicleLocation = new BO.Location(vehicle.Properties.CurrentLocationID);
                                                 if (currentVehicleLocation != null && currentVehicleLocation.Properties.LocationID > 0)
                                                 {
                                                     currentLocation = currentVehicleLocation.Properties.LocationName;

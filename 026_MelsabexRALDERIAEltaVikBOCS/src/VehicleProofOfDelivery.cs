@@ -78,9 +78,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             _ralderiaEntity = new RALDERIAEntities();
 
-            // The procedure returns the new key as a decimal; a null result casts to 0, leaving
-            // the object looking unsaved.
-            ID = (int)_ralderiaEntity.spVehicleProofOfDeliveryInsert(VehicleID, VehicleEventID, Signature, RecipientName, LocationID, DestinationLocationID, CarrierID, ScanDate, OriginLocationID, CasperSourceID).FirstOrDefault<decimal?>();
+            // The procedure returns the new key; this record sends no e-mail address.
+            ID = (int)_ralderiaEntity.spVehicleProofOfDeliveryInsert(VehicleID, VehicleEventID, Signature, RecipientName, LocationID, DestinationLocationID, CarrierID, ScanDate, OriginLocationID, CasperSourceID, null).FirstOrDefault<int?>();
         }
 
         /// <summary>

@@ -34,7 +34,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 param.VehicleID = vehicleID;
                 // Only the first row is used. If the procedure returns nothing, this object keeps
                 // its default values and fdVehicleRouteID stays 0.
-                VehicleRoute vehicleRoute = con.Query<VehicleRoute>("route.spVehicleRouteSelectByVehicleID", param, commandType: System.Data.CommandType.StoredProcedure).FirstOrDefault();
+                VehicleRoute vehicleRoute = con.Query<VehicleRoute>("route.spVehicleRouteSelectByVehicleID", (object)param, commandType: System.Data.CommandType.StoredProcedure).FirstOrDefault();
                 if (vehicleRoute != null)
                 {
                     this.fdVehicleRouteID = vehicleRoute.fdVehicleRouteID;
@@ -73,7 +73,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 param.VehicleInventoryID = vehicleInventoryID;
                 param.VehicleRouteStatusID = (int)vehicleRouteStatus;
                 // Returns the first integer the procedure selects, or 0 when it returns no rows.
-                return con.Query<int>("route.spVehicleRouteUpdateStatus", param: param, commandType: System.Data.CommandType.StoredProcedure).FirstOrDefault();
+                return con.Query<int>("route.spVehicleRouteUpdateStatus", param: (object)param, commandType: System.Data.CommandType.StoredProcedure).FirstOrDefault();
             }
         }
         /// <summary>
@@ -170,7 +170,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 param.VehicleRouteID = this.fdVehicleRouteID;
                 param.ETA = eta;
 
-                return con.Query<int>("route.spVehicleRouteUpdateETA", param, commandType: System.Data.CommandType.StoredProcedure).FirstOrDefault();
+                return con.Query<int>("route.spVehicleRouteUpdateETA", (object)param, commandType: System.Data.CommandType.StoredProcedure).FirstOrDefault();
             }
         }
     }

@@ -25,7 +25,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
     public static void Insert(string vIN, string lat, string longitude, string utcDate, EventLogItem eventLogItem)
     {
 
-      Vehicle _vehicle = new Vehicle(vIN);
+      BO.Vehicle _vehicle = new BO.Vehicle(vIN);
       if (_vehicle.Properties.VehicleID == 0)
         throw new Exception("Vehicle: " + vIN + " does not exist.");
 

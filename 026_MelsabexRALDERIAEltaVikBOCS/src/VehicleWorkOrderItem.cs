@@ -101,7 +101,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                                                             this.ActualWorkHours.To<int>(),
                                                                             this.Comments, this.LocationID, this.Completed, 
                                                                             this.WorkSite, this.Reading).FirstOrDefault();
-                EltaVik.BO.Vehicle vehicle = new Vehicle(this.VehicleID);
+                EltaVik.BO.Vehicle vehicle = new BO.Vehicle(this.VehicleID);
 
                 // Runs after the row is saved, so the open-item count and hold decisions see this
                 // item's new state.
@@ -177,7 +177,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 vehicleID = v.Insert(vin, 0, true, true, "", 0, "", "", "", "", "", "", 0, 0, "", "", "", new DateTime(0), 0, 0);
             }
 
-            var vehicle = new Vehicle(vehicleID);
+            var vehicle = new BO.Vehicle(vehicleID);
 
             // Guards the case where the insert above produced no usable vehicle.
             if (!(vehicle.Properties.VehicleID > 0))
@@ -244,7 +244,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 vehicleID = v.Insert(vin, 0, true, true, "", 0, "", "", "", "", "", "", 0, 0, "", "", "", new DateTime(0), 0, 0);
             }
 
-            var vehicle = new Vehicle(vehicleID);
+            var vehicle = new BO.Vehicle(vehicleID);
 
             if (!(vehicle.Properties.VehicleID > 0))
                 throw new ValidationException(string.Format("VIN ({0}) cannot be added to the vehicle table.",

@@ -3,9 +3,10 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
     using System.Diagnostics;
 
     /// <summary>
-    /// Holds one report row per partner: a count and a percentage for each of five ranges, plus an
-    /// overall total and total percentage. None of these figures is computed or checked here, and
-    /// this class does not enforce that the ranges add up to Total.
+    /// Holds one report row per partner and location: a count and a percentage for each of five
+    /// ranges, a count for a sixth, plus an overall total and total percentage. None of these
+    /// figures is computed or checked here, and this class does not enforce that the ranges add up
+    /// to Total.
     /// </summary>
     public class TMexTSTCTransmissionReport
     {
@@ -16,6 +17,10 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
         public int PartnerID { get => _pARTNERID; set => _pARTNERID = value; }
 
         public string PartnerName { get => _pARTNERNAME; set => _pARTNERNAME = value; }
+
+        public int LocationID { get => _lOCATIONID; set => _lOCATIONID = value; }
+
+        public string LocationName { get => _lOCATIONNAME; set => _lOCATIONNAME = value; }
 
         /// <summary>
         /// Counts are decimal? like the percentages rather than int, so they carry whatever scale
@@ -45,6 +50,8 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
 
         public decimal? TotalPercentage { get => _tOTALPERCENTAGE; set => _tOTALPERCENTAGE = value; }
 
+        public decimal? TotalRange6 { get => _tOTALRANGE6; set => _tOTALRANGE6 = value; }
+
         /// <summary>
         /// Backing fields sit after the properties and are hidden from the debugger, so only the
         /// properties show when inspecting a row.
@@ -54,6 +61,12 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
 
         [DebuggerBrowsable(DebuggerBrowsableState.Never)]
         private string _pARTNERNAME;
+
+        [DebuggerBrowsable(DebuggerBrowsableState.Never)]
+        private int _lOCATIONID;
+
+        [DebuggerBrowsable(DebuggerBrowsableState.Never)]
+        private string _lOCATIONNAME;
 
         [DebuggerBrowsable(DebuggerBrowsableState.Never)]
         private decimal? _tOTALRANGE1;
@@ -90,5 +103,8 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.Entity
 
         [DebuggerBrowsable(DebuggerBrowsableState.Never)]
         private decimal? _tOTALPERCENTAGE;
+
+        [DebuggerBrowsable(DebuggerBrowsableState.Never)]
+        private decimal? _tOTALRANGE6;
     }
 }

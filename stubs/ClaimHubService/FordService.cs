@@ -65,12 +65,10 @@ namespace ClaimHubService
 		public VINInfoPayload PollVIN(VINInfo v)
 		{
 			ReturnCode status = Credentials(v);
-			VINInfo record;
+			VINInfo record = null;
 			if (status == ReturnCode.OK && !Records.TryGetValue(v.ClaimHubAssignmentGUID, out record))
 				status = ReturnCode.ASSIGNMENTGUID_NOT_FOUND;
-			if (status != ReturnCode.OK)
-				return new VINInfoPayload { Status = status, Message = status.ToString() };
-			return new VINInfoPayload { Status = ReturnCode.OK, Value = Records[v.ClaimHubAssignmentGUID] };
+			return new VINInfoPayload { Status = status, Message = status == ReturnCode.OK ? null : status.ToString(), Value = record };
 		}
 
 		static ReturnCode Credentials(VINInfo v)

@@ -9,12 +9,18 @@ using Xunit;
 
 namespace Backend.Tests
 {
-    public class P016_ECMTests
+    public class P016_ECMTests : IDisposable
     {
         const BindingFlags Any = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
+        readonly string root = Path.Combine(Path.GetTempPath(), "p016_" + Guid.NewGuid().ToString("N"));
+
+        public void Dispose()
+        {
+            if (Directory.Exists(root)) Directory.Delete(root, true);
+        }
 
         // Both Batch constructors read the database, so the batch is built empty and filled here.
-        static Batch NewBatch(string root, int id, bool encrypted)
+        Batch NewBatch(int id, bool encrypted)
         {
             var b = (Batch)FormatterServices.GetUninitializedObject(typeof(Batch));
             b.ID = id;
@@ -26,13 +32,6 @@ namespace Backend.Tests
             b.MaxFileSizeBytes = 4194304;
             typeof(Batch).GetProperty("EncryptionKey", Any).SetValue(b, encrypted ? "k3y!" : null);
             return b;
-        }
-
-        static string TempRoot()
-        {
-            var root = Path.Combine(Path.GetTempPath(), "p016_" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(root);
-            return root;
         }
 
         [Theory]
@@ -59,7 +58,7 @@ namespace Backend.Tests
         [Fact]
         public void AddFileChecksRejectEmptySourcelessAndOversizeFiles()
         {
-            var b = NewBatch(TempRoot(), 7, false);
+            var b = NewBatch(7, false);
             var src = new FileSourceDetail { ApplicationID = 3 };
             // AddFile runs these checks first, inside a TxScope that needs the TransactionScopeTimeout setting.
             var validate = typeof(Batch).GetMethod("ValidateAddFile", Any);
@@ -82,8 +81,7 @@ namespace Backend.Tests
         [Fact]
         public void EncryptedBatchZipsIntoItsDatedFolderAndExtractsToCache()
         {
-            var root = TempRoot();
-            var b = NewBatch(root, 42, true);
+            var b = NewBatch(42, true);
             var content = System.Text.Encoding.UTF8.GetBytes("vehicle damage report");
             var toZip = typeof(Batch).GetMethod("AddFileToZip", Any);
             toZip.Invoke(b, new object[] { new Melsabex.Enterprise.ECM.BO.File { FileName = "a.txt", ContentToSave = content } });
@@ -105,14 +103,13 @@ namespace Backend.Tests
         [Fact]
         public void ExtractSkipsEntriesThatLeaveTheCacheFolder()
         {
-            var root = TempRoot();
-            var b = NewBatch(root, 9, false);
+            var b = NewBatch(9, false);
             var dir = String.Format(@"{0}\{1}\", b.StoreDestDir, "20240305");
             Directory.CreateDirectory(dir);
             using (var zip = new ZipFile())
             {
                 zip.AddEntry("ok.txt", new byte[] { 1 });
-                zip.AddEntry("../../escaped.txt", new byte[] { 2 });
+                zip.AddEntry("../escaped.txt", new byte[] { 2 });
                 zip.Save(dir + "9.zip");
             }
 

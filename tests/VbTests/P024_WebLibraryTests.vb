@@ -1,0 +1,58 @@
+Imports System.Data
+Imports System.IO
+Imports Melsabex.UI.Web.Library
+Imports Xunit
+
+Public Class P024_WebLibraryTests
+
+    Private Class CasperService : Inherits CasperWebService
+    End Class
+
+    <Fact>
+    Public Sub URLBuilderBuildsTheVINDetailAndLoadLinks()
+        Assert.Equal("http://fvs.test/VINDetail/VINDetail.aspx?VIN=V1&Mode=0&PageURL=/back.aspx", URLBuilder.VINDetailGetURL("V1", PageMode.View, "/back.aspx"))
+        Assert.Equal("/RALDERIA/LoadArriveDepart.aspx?LoadID=12&PageMode=2", URLBuilder.LoadMaintenanceGetLoadArriveDepartURL(12, 2))
+    End Sub
+
+    <Fact>
+    Public Sub ForwardScannerDataNumbersDuplicateFileNames()
+        Dim strDir As String = Path.GetFullPath("P024_CasperData")
+        If Directory.Exists(strDir) Then Directory.Delete(strDir, True)
+        Directory.CreateDirectory(strDir)
+        File.WriteAllText(Path.Combine(strDir, "scan.txt"), "old")
+        Dim dst As New DataSet
+        Dim dtb As DataTable = dst.Tables.Add("Files")
+        dtb.Columns.Add("fdFileName")
+        dtb.Columns.Add("fdContent")
+        dtb.Rows.Add("scan.txt", "one")
+        dtb.Rows.Add("scan.txt", "two")
+        Assert.Equal("True", New CasperService().ForwardScannerData(dst))
+        Assert.Equal("old", File.ReadAllText(Path.Combine(strDir, "scan.txt")))
+        Assert.Equal("one", File.ReadAllText(Path.Combine(strDir, "scan(1).txt")))
+        Assert.Equal("two", File.ReadAllText(Path.Combine(strDir, "scan(2).txt")))
+    End Sub
+
+    <Fact>
+    Public Sub WebServiceHelpersVersionAndExceptionTable()
+        Dim objService As New RALDERIAWebService
+        Assert.Equal("unknown", objService.Version())
+        objService.InitializerAssemblyType = GetType(URLBuilder)
+        Assert.Equal(GetType(URLBuilder).Assembly.GetName.Version.ToString, objService.Version())
+        Dim dst As DataSet = objService.GetDataSetWithMessage("done")
+        objService.AppendExceptionToDataSet("first", Nothing, dst)
+        objService.AppendExceptionToDataSet(Nothing, New InvalidOperationException("second"), dst)
+        Assert.Equal("done", dst.Tables("WebServiceMessage").Rows(0)("Message"))
+        Assert.Equal(2, dst.Tables("Exception").Rows.Count)
+        Assert.Equal("second", dst.Tables("Exception").Rows(1)("ExceptionMessage"))
+        Assert.Throws(Of NullReferenceException)(Sub() objService.AppendExceptionToDataSet("", Nothing, dst))
+    End Sub
+
+    <Fact>
+    Public Sub SessionIdentityAndLogonReachTheSecurityDatabase()
+        Using New Melsabex.Transactions.CnScope
+            Assert.ThrowsAny(Of SqlClient.SqlException)(Function() MelsabexIdentity.FromSession(Guid.NewGuid, "/p.aspx", "M1"))
+            Assert.ThrowsAny(Of SqlClient.SqlException)(Function() New UserLogon("someone"))
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,1 @@
+<%@ Application Language="VB" Inherits="Melsabex.UI.Web.Library.Global" %>
