@@ -1,1 +1,1 @@
-<%@ WebService Language="VB" Class="Melsabex.UI.Web.Library.CasperWebService" %>
+<%@ WebService Language="C#" Class="Melsabex.UI.Web.Library.CasperWebService" %>

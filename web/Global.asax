@@ -1,1 +1,1 @@
-<%@ Application Language="VB" Inherits="Melsabex.UI.Web.Library.Global" %>
+<%@ Application Language="C#" Inherits="Melsabex.UI.Web.Library.Global" %>

@@ -1,1 +1,1 @@
-<%@ WebService Language="VB" Class="Melsabex.UI.Web.Library.RALDERIAWebService" %>
+<%@ WebService Language="C#" Class="Melsabex.UI.Web.Library.RALDERIAWebService" %>

@@ -131,7 +131,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             var props = typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperties().AsParallel()
                         .Select(p => new { p, val = ((p.GetValue(actualRow, null) ?? "").ToString().ToUpper()) })
                         .Where(a => a.val == v.fdFieldCode.ToUpper())
-                        .Select(a => new { index = a.p.Name.Substring(7, 1).To<int>(), name = a.p.Name })
+                        .Select(a => new { index = a.p.Name.Substring(9, 1).To<int>(), name = a.p.Name })
                         .FirstOrDefault();
 
             // Zero means the field code was not found in any column. GetFieldValue then returns an
@@ -527,7 +527,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             var props = typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperties().AsParallel()
                         .Select(p => new { p, val = ((p.GetValue(stageRow, null) ?? "").ToString().ToUpper()) })
                         .Where(a => a.val == fieldCode.ToUpper())
-                        .Select(a => new { index = a.p.Name.Substring(7, 1).To<int>(), name = a.p.Name })
+                        .Select(a => new { index = a.p.Name.Substring(9, 1).To<int>(), name = a.p.Name })
                         .FirstOrDefault();
 
             return props == null ? 0 : props.index;
