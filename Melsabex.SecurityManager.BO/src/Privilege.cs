@@ -16,7 +16,8 @@ namespace Melsabex.SecurityManager.BO
 
         /// <summary>
         /// Inserts the privilege through spPrivilegeInsert and keeps the new PrivilegeID (0 when none is returned).
-        /// The Security Manager privilege has no customer or manufacturer: those two are not stored.
+        /// isEdit goes to the privilege's Default flag and reportPathName to its code; the Security
+        /// Manager privilege has no customer or manufacturer, so those two are not stored.
         /// </summary>
         public void Insert(int customerID, int manufacturerID, int parentPrivilegeID, string privilegeName, string description, bool isEdit, string reportPathName)
         {
