@@ -70,6 +70,22 @@ namespace Backend.Tests
         }
 
         [Fact]
+        public void ManualASNHeaderColumnsMapFieldsAndMaxLengthIsChecked()
+        {
+            var upload = new ManualASNUpload();
+            var fields = (Dictionary<string, spManualASNFieldConfigurationFetchByCustomerID_Result>)typeof(ManualASNUpload).GetField("FileFields", Any).GetValue(upload);
+            var vin = new spManualASNFieldConfigurationFetchByCustomerID_Result { fdFieldCode = "VIN", fdFieldName = "VIN", fdFieldMaxLength = 17 };
+            var header = new spManualASNPreUploadFetchByUserFileID_Result { fdUserCol1Value = "dealercode", fdUserCol3Value = "vin" };
+            Assert.Null(Call(upload, "UpdateFieldIndex", vin, header));
+            Assert.Equal(3, vin.fdFieldDefaultUploadIndex);
+            fields.Add("VIN", vin);
+
+            Assert.Null(Call(upload, "CheckRequiredAndFieldLengths", new spManualASNPreUploadFetchByUserFileID_Result { fdUserCol3Value = "1FTFW1ET5DFC10312" }, "VIN"));
+            var error = Call(upload, "CheckRequiredAndFieldLengths", new spManualASNPreUploadFetchByUserFileID_Result { fdUserCol3Value = "1FTFW1ET5DFC103129" }, "VIN");
+            Assert.Equal("User Entered VIN Exceeds Configured Max Length", Assert.IsType<Melsabex.Library.ValidationException>(error).Message);
+        }
+
+        [Fact]
         public void RouteWithoutETAIsNotReEstimatedBeforeItsFirstYardDeparture()
         {
             // Returns before any leg is read from the database.
