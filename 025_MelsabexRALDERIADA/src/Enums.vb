@@ -20,7 +20,6 @@ Public Enum ResultSetType
     SINGLE_RESULT_SET = SqlDataReader
     FirehoseReadOnly = SqlDataReader
     OpenHolds = SqlDataReader
-    CLASSIC = SqlDataReader
 End Enum
 
 #End Region

@@ -1,4 +1,4 @@
-Namespace Global.Melsabex.Transactions.DataAccess
+Namespace DataAccess
 
     ''' <summary>
     ''' Shape of a DA result, passed on to SqlData.GetData: 1 a DataSet, 2 a SqlDataReader.
