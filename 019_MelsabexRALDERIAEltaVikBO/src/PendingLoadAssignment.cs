@@ -77,7 +77,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                         }
                         else
                         {
-                            Melsabex.RALDERIA.BO.Allocation objA = new Melsabex.RALDERIA.BO.Allocation();
+                            Allocation objA = new Allocation();
                             objA.UpdateCarrierAllocation(Properties.VehicleID, Properties.CarrierID, System.DateTime.Now, 0, 1);
                             // If the allocation created no row, the fetch can still return 0, and
                             // the insert goes ahead with that value.

@@ -303,7 +303,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 		public int CarrierAllocationFetchCurrent()
 		{
 			int retval = 0;
-			using(IDataReader dr = Melsabex.RALDERIA.DA.Allocation.Fetch(this.Properties.VehicleID)) 
+			using(IDataReader dr = (IDataReader)Melsabex.RALDERIA.DA.Vehicle.FetchAllocation(this.Properties.VehicleID)) 
 			{
 				while (dr.Read())
 				{
