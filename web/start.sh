@@ -8,7 +8,7 @@ WEB=$(cd "$(dirname "$0")" && pwd)
 ROOT=$(dirname "$WEB")
 RUN="$WEB/run"
 PORT=${PORT:-8088}
-FCGI_PORT=${FCGI_PORT:-9088}
+FCGI_PORT=$((PORT + 1000))
 
 stop() {
     [ -f "$RUN/nginx.pid" ] && kill "$(cat "$RUN/nginx.pid")" 2>/dev/null || true
@@ -18,13 +18,9 @@ stop() {
 if [ "$1" = "stop" ]; then stop; exit 0; fi
 stop
 
-if [ -z "$SKIP_BUILD" ]; then
-    (cd "$ROOT" && dotnet build Backend.slnx)
-fi
+(cd "$ROOT" && dotnet build Backend.slnx)
 mkdir -p "$WEB/bin" "$RUN/tmp"
-for f in "$ROOT"/*/src/bin/Debug/*.dll "$ROOT"/stubs/*/bin/Debug/*.dll; do
-    [ -f "$f" ] && cp -f "$f" "$WEB/bin/"
-done
+for f in "$ROOT"/*/src/bin/Debug/*.dll; do cp -f "$f" "$WEB/bin/"; done
 
 cat > "$RUN/nginx.conf" <<EOF
 worker_processes 1;
