@@ -5,7 +5,6 @@ Imports Melsabex.Data
 ''' matched them.
 ''' </summary>
 Public Class RetryableError
-    Inherits MarshalByRefObject
 
 #Region " GetByApplicationCode "
 
@@ -29,20 +28,17 @@ Public Class RetryableError
 
 #Region " LogDistinctErrorMessage "
 
-    Public Function LogDistinctErrorMessage(ByVal intApplicationID As Integer, _
-                                            ByVal intRetryableErrorID As Integer, _
-                                            ByVal strErrorMessage As String) As Integer
+    Public Sub LogDistinctErrorMessage(ByVal intApplicationID As Integer, _
+                                       ByVal intRetryableErrorID As Integer, _
+                                       ByVal strErrorMessage As String)
         Dim ht As New Hashtable()
 
         ht.Add("@ApplicationID", intApplicationID)
         ht.Add("@RetryableErrorID", intRetryableErrorID)
         ht.Add("@ErrorMessage", strErrorMessage)
 
-        Return CInt(SqlData.RunSql(Constants.SQL_APP_EO, _
-                                    "spRetryableErrorLogInsertDistinct", _
-                                    ht, _
-                                    CommandType.StoredProcedure).Item("@RETURN_VALUE"))
-    End Function
+        SqlData.RunSql(Constants.SQL_APP_EO, "spRetryableErrorLogInsertDistinct", ht, CommandType.StoredProcedure)
+    End Sub
 
 #End Region
 

@@ -143,14 +143,14 @@ Public NotInheritable Class CnScope
         GC.SuppressFinalize(Me)
     End Sub
 
-    ''' <summary>
-    ''' Makes the new scope current in the thread's or request's context. Scopes must be disposed in
-    ''' reverse order of creation; otherwise disposal throws after cleanup.
-    ''' </summary>
     Public Sub New()
         Me.New(ConnectionScopeOption.Required)
     End Sub
 
+    ''' <summary>
+    ''' Makes the new scope current in the thread's or request's context. Scopes must be disposed in
+    ''' reverse order of creation; otherwise disposal throws after cleanup.
+    ''' </summary>
     Public Sub New(ByVal objScopeOption As ConnectionScopeOption)
 
         ' Creating a new connection scope in a certain context

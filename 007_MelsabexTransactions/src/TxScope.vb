@@ -237,13 +237,13 @@ Public NotInheritable Class TxScope
 
     End Sub
 
-    ''' <summary>
-    ''' A timeout of -1 means the minutes are read from the TransactionScopeTimeout app setting.
-    ''' </summary>
     Public Sub New()
         Me.New(TransactionScopeOption.Required)
     End Sub
 
+    ''' <summary>
+    ''' A timeout of -1 means the minutes are read from the TransactionScopeTimeout app setting.
+    ''' </summary>
     Public Sub New(ByVal objScopeOption As TransactionScopeOption)
 
         ' Creates a new TxScope using the defaults

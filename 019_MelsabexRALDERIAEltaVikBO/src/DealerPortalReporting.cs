@@ -3,7 +3,7 @@ using Melsabex.Library;
 namespace Melsabex.RALDERIA.EltaVik.BO
 {
     /// <summary>
-    /// Shape of a vehicle-on-load record: PREBAY, CLASSIC or SINGLE.
+    /// Shape of a vehicle-on-load record: PREBAY, CLASSIC, SINGLE, Inbound or DefaultRail.
     /// </summary>
     public enum LoadVehicleType
     {

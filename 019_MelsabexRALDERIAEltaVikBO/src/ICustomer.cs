@@ -1,11 +1,9 @@
 namespace Melsabex.RALDERIA.EltaVik.BO
 {
     /// <summary>
-    /// A customer business object: its properties and their save.
+    /// A customer business object. Nothing calls a customer through this interface, so it names no members.
     /// </summary>
     public interface ICustomer
     {
-        Melsabex.RALDERIA.EltaVik.BusinessEntity.Customer Properties { get; set; }
-        void Save();
     }
 }

@@ -202,15 +202,6 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
 		}
 
-		/// <summary>
-		/// Updates the vehicle's VIN model from Properties.VINModelCode;
-		/// the vehicle must be saved first.
-		/// </summary>
-		public void UpdateModelAndManurfacturer()
-		{
-			UpdateVINModel();
-		}
-
 		[Obsolete("Please use the save method that accepts the event log item object")]
 		public virtual void Save()
 		{

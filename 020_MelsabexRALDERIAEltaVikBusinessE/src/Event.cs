@@ -19,7 +19,7 @@ namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
         /// </summary>
         public enum CDMEventInstanceTypes
         {
-            CreateStandardShippingDocument = 132
+            CreateStandardShippingDocument = 173
         }
     }
 }

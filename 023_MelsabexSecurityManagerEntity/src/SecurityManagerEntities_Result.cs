@@ -1,19 +1,7 @@
-using System;
-
 namespace Melsabex.SecurityManager.Entity
 {
-    /// <summary>
-    /// Root menu row of GetUsersMenu; a null ParentID marks a top-level entry.
-    /// </summary>
     public class GetUsersMenu_Result
     {
-        public int MenuID { get; set; }
-        public Nullable<int> ParentID { get; set; }
-        public string DisplayedText { get; set; }
-        public string URL { get; set; }
-        public string Icon { get; set; }
-        public string Tooltip { get; set; }
-        public string target { get; set; }
     }
 
     public class GetUsersNonGroups_Result

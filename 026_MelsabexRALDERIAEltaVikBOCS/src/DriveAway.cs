@@ -599,7 +599,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             {
                 // Scanner profiles come from the Casper model, filtered to the drive-away scan
                 // type.
-                return entity.spScannerProfileFetchByEventTypeID((int)ScanEventTypeEnum.DriveAway).ToList();
+                return entity.spScannerProfileFetchByEventTypeID((int)Melsabex.RALDERIA.DA.EnumEvent.DriveAway).ToList();
             }
         }
 

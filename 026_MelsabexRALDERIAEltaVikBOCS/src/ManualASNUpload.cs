@@ -361,7 +361,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                 if (!string.IsNullOrEmpty(VinModelcode))
                                 {
                                     vehPro.Properties.VINModelCode = VinModelcode;
-                                    vehPro.UpdateModelAndManurfacturer();
+                                    vehPro.UpdateVINModel();
                                 }
                             }
 

@@ -96,7 +96,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				if (fields.Length > 1)
 				{
 					PropertyInfo pi = this.GetType().GetProperty(fields[0]);
-					var objectValue = GetDefault(pi.PropertyType);
+					var objectValue = GetDefault(pi.GetType());
 					// For example a DateTime EventDate compares against DateTime.MinValue and an
 					// int LocationID against 0.
 					var nestedValue = GetDefault(pi.GetValue(this).GetType().GetProperty(fields[1]).PropertyType);

@@ -114,7 +114,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                             // added transit. Any other event is treated as a departure and anchors
                             // at ATD plus planned transit. The cast throws if the matching ATA or
                             // ATD is null.
-                            if(eventID == (int)EventTypes.Arrival)
+                            if(eventID == (int)EnumEvent.Arrival)
                             {
                                 d = 0;
                                 adjustETA = ((DateTime)leg.fdATA);

@@ -2,7 +2,6 @@ namespace Melsabex.RALDERIA.EltaVik.EntityDataModel
 {
     using System;
     using System.Data.Objects;
-    using System.Data.EntityClient;
     using Melsabex.RALDERIA.EltaVik.Entity;
 
     /// <summary>
@@ -10,23 +9,8 @@ namespace Melsabex.RALDERIA.EltaVik.EntityDataModel
     /// </summary>
     public class RALDERIA_route_Entities : BaseContext
     {
-        public const string ConnectionString = "RALDERIA_route_Entities";
-        public const string ContainerName = "RALDERIA_route_Entities";
-
         public RALDERIA_route_Entities()
             : base("RALDERIA_route_Entities", "RALDERIA_route_Entities")
-        {
-            ContextOptions.LazyLoadingEnabled = true;
-        }
-
-        public RALDERIA_route_Entities(string connectionString)
-            : base(connectionString, "RALDERIA_route_Entities")
-        {
-            ContextOptions.LazyLoadingEnabled = true;
-        }
-
-        public RALDERIA_route_Entities(EntityConnection connection)
-            : base(connection, "RALDERIA_route_Entities")
         {
             ContextOptions.LazyLoadingEnabled = true;
         }

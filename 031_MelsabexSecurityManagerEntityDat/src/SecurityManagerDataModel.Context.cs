@@ -22,18 +22,6 @@ namespace Melsabex.SecurityManager.EntityDataModel
             this.ContextOptions.LazyLoadingEnabled = true;
         }
 
-        public SecurityManagerEntities(string connectionString)
-            : base(connectionString, ContainerName)
-        {
-            this.ContextOptions.LazyLoadingEnabled = true;
-        }
-
-        public SecurityManagerEntities(EntityConnection connection)
-            : base(connection, ContainerName)
-        {
-            this.ContextOptions.LazyLoadingEnabled = true;
-        }
-
         /// <summary>
         /// Inserts a menu entry through the MenuInsertCommand function import. Any combination of
         /// arguments may be null; each one reaches the procedure as a typed NULL.

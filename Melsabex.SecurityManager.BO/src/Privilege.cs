@@ -10,10 +10,6 @@ namespace Melsabex.SecurityManager.BO
     {
         public int PrivilegeID { get; set; }
 
-        public Privilege()
-        {
-        }
-
         /// <summary>
         /// Inserts the privilege through spPrivilegeInsert and keeps the new PrivilegeID (0 when none is returned).
         /// isEdit goes to the privilege's Default flag and reportPathName to its code; the Security

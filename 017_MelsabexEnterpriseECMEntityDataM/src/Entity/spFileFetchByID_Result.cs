@@ -14,7 +14,6 @@ namespace Melsabex.Enterprise.ECM.Entity
         public Nullable<System.DateTime> fdDeletedDate { get; set; }
         public System.DateTime fdCreateDate { get; set; }
         public string fdFileTypeCode { get; set; }
-        public Nullable<int> fdfilesizebytes { get; set; }
         public int fdFileSourceDetailsID { get; set; }
         public int fdFileSourceID { get; set; }
         public string fdFileSourceCode { get; set; }
