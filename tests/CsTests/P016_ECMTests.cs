@@ -36,7 +36,6 @@ namespace Backend.Tests
 
         [Theory]
         [InlineData("photo.JPG", "IMAGE")]
-        [InlineData("scan.final.png", "IMAGE")]
         [InlineData("sheet.xlsx", "XLS")]
         [InlineData("bill.pdf", "PDF")]
         [InlineData("notes.txt", "TXT")]

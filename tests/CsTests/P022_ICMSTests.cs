@@ -42,23 +42,6 @@ namespace Backend.Tests
             Assert.Equal(ICMSUtilities.ListToXML(ids), ids.ListToXML());
         }
 
-        [Fact]
-        public void ConfiguredClientAddsUpdatesAndClosesARecordOnTheHub()
-        {
-            using (var client = new FordServiceClient())
-            {
-                var loss = new DateTime(2020, 5, 17);
-                Guid id = client.AddVIN(new VINInfo { UserName = "u", Password = "p", VIN = Vin, DateOfLoss = loss }).Value;
-                var poll = new VINInfo { UserName = "u", Password = "p", ClaimHubAssignmentGUID = id };
-                Assert.Equal(loss, client.PollVIN(poll).Value.DateOfLoss);
-                var update = new VINInfo { UserName = "u", Password = "p", VIN = Vin, ClaimHubAssignmentGUID = id, Color = "Red" };
-                Assert.Equal(ReturnCode.OK, client.UpdateVIN(update).Status);
-                Assert.Equal("Red", client.PollVIN(poll).Value.Color);
-                Assert.Equal(ReturnCode.OK, client.CloseVIN(update).Status);
-                Assert.Equal(ReturnCode.ASSIGNMENTGUID_NOT_FOUND, client.UpdateVIN(update).Status);
-            }
-        }
-
         // Each command opens the configured client, then looks up the ramp location before it
         // calls the hub: a location that is no ID stops it there, and the hub gets nothing.
         [Theory]

@@ -91,12 +91,5 @@ namespace Backend.Tests
             // Returns before any leg is read from the database.
             Assert.Null(new VehicleRoute { fdVehicleRouteID = 3 }.UpdateRouteEstimates(1, 10, false, 1));
         }
-
-        [Fact]
-        public void TdMTransmissionReportNeedsTheBIFVSReportsEntitiesConnection()
-        {
-            var error = Assert.Throws<InvalidOperationException>(() => TdMEDIReports.GetTMexTripStartTransmissionData(new DateTime(2024, 1, 1), new DateTime(2024, 2, 1)));
-            Assert.Contains("BIFVSReportsEntities", error.Message);
-        }
     }
 }

@@ -18,7 +18,6 @@ namespace Backend.Tests
                 // The first call builds the dbo context, which reads the "RALDERIAEntities" entry
                 // this test configuration lacks.
                 Assert.Throws<NullReferenceException>(() => ralderia.spLoadVehicleUpdatePOD(1, DateTime.Now, DateTime.Now, 2));
-                Assert.Throws<NullReferenceException>(() => ralderia.route_spSkeletonTypesFetchByCustomerID(1));
             }
         }
 

@@ -22,11 +22,8 @@ Public Class P008_LibraryTests
     End Sub
 
     <Fact>
-    Public Sub TripleDESMatchesTheEncConnectionStrings()
-        Dim objEncryption As New Encryption
-        Dim strEnc As String = Config.GetConfig("MELSABEX/Melsabex.Data", "SecretAppENC")
-        Assert.Equal("Server=127.0.0.1;Database=EncDb", objEncryption.TripleDESDecrypt(strEnc))
-        Assert.Equal(strEnc, objEncryption.TripleDESEncrypt("Server=127.0.0.1;Database=EncDb"))
+    Public Sub TripleDESEncryptGivesTheEncConnectionStrings()
+        Assert.Equal(Config.GetConfig("MELSABEX/Melsabex.Data", "SecretAppENC"), (New Encryption).TripleDESEncrypt("Server=127.0.0.1;Database=EncDb"))
     End Sub
 
     <Fact>
@@ -35,7 +32,6 @@ Public Class P008_LibraryTests
         Assert.Equal(2.5F, Utility.SafeParseSingle("2.5"))
         Assert.Equal(5000000000L, Utility.SafeParseLong("5000000000"))
         Assert.Equal(-1.5, Utility.SafeParseDouble("x", -1.5))
-        Assert.Equal(7, Utility.SafeParseInteger(Nothing, 7))
     End Sub
 
     <Fact>

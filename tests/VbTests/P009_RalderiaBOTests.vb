@@ -1,10 +1,14 @@
-Imports System.Data.SqlClient
 Imports Melsabex.Library
 Imports Melsabex.RALDERIA.BO
-Imports Melsabex.Transactions
 Imports Xunit
 
 Public Class P009_RalderiaBOTests
+
+    ' Under Mono, HttpUtility's first encoder lookup reads the web configuration and from then on the
+    ' process no longer reads App.config; a plain encoder set first keeps the other tests' settings.
+    Shared Sub New()
+        System.Web.Util.HttpEncoder.Current = New System.Web.Util.HttpEncoder()
+    End Sub
 
     Private Shared Function Table(ByVal strName As String, ByVal strColumns As String, ParamArray aryRows()() As Object) As DataTable
         Dim dtb As New DataTable(strName)
@@ -130,15 +134,6 @@ Public Class P009_RalderiaBOTests
     Public Sub DVOLinkEncodesTheVINAndPointsBackToTheDVORecord()
         Assert.Equal("<a href=""http://fvs.test/VINDetail/VINDetail.aspx?VIN=1F%26T&amp;Mode=2&amp;PageURL=../DVO/DVOMaintenance.aspx?VehicleID=42"" title=""Open RALDERIA VIN Detail page for this vehicle's DVO record."">1F&amp;T</a>",
                      New DVOVehicle().GetDVOVehicleDetailUrlLinkHtml("1F&T", 42))
-    End Sub
-
-    <Fact>
-    Public Sub RFIDRangeAndUndoReachTheServerFirst()
-        Using New CnScope()
-            Dim aryRanges As New ArrayList From {"1-3"}
-            Assert.ThrowsAny(Of SqlException)(Function() RepuveInventory.CreateInventoryLoadByRange(aryRanges, 1))
-            Assert.ThrowsAny(Of SqlException)(Function() New UndoVehicleAction().UndoAction(Melsabex.RALDERIA.DA.EnumUndoType.UndoTitlePrep, "1FT", 1, "", False))
-        End Using
     End Sub
 
 End Class

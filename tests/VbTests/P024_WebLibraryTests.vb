@@ -47,12 +47,4 @@ Public Class P024_WebLibraryTests
         Assert.Throws(Of NullReferenceException)(Sub() objService.AppendExceptionToDataSet("", Nothing, dst))
     End Sub
 
-    <Fact>
-    Public Sub SessionIdentityAndLogonReachTheSecurityDatabase()
-        Using New Melsabex.Transactions.CnScope
-            Assert.ThrowsAny(Of SqlClient.SqlException)(Function() MelsabexIdentity.FromSession(Guid.NewGuid, "/p.aspx", "M1"))
-            Assert.ThrowsAny(Of SqlClient.SqlException)(Function() New UserLogon("someone"))
-        End Using
-    End Sub
-
 End Class

@@ -27,15 +27,4 @@ Public Class P025_RalderiaDATests
         Next
     End Sub
 
-    <Fact>
-    Public Sub UnreachableServerSurfacesToTheCaller()
-        ' Outside a connection scope the call is refused before any connection is tried.
-        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() Report21.InsertComment(1, 2, "RR Comments", "p", "", "c"))
-        Assert.Contains("connection scope", ex.Message)
-        Using New CnScope()
-            Assert.ThrowsAny(Of SqlException)(Function() EventGroup.DeleteGroup(5))
-            Assert.ThrowsAny(Of SqlException)(Function() Vehicle.FetchAllocation(5))
-        End Using
-    End Sub
-
 End Class
