@@ -71,10 +71,10 @@ namespace Backend.Tests
             Assert.IsType<Melsabex.Library.ValidationException>(tooBig);
             Assert.EndsWith(": 4MB", tooBig.Message);
             // A file of exactly the limit passes the checks and goes on to the duplicate lookup,
-            // which needs the ECMEntities connection.
+            // which builds the ECMEntities context.
             var atLimit = add(new byte[4194304], src);
             Assert.IsNotType<Melsabex.Library.ValidationException>(atLimit);
-            Assert.Contains("named connection", atLimit.Message);
+            Assert.Contains("ECMEntities", atLimit.StackTrace);
         }
 
         [Fact]

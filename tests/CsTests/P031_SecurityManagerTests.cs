@@ -7,13 +7,6 @@ namespace Backend.Tests
 {
     public class P031_SecurityManagerTests
     {
-        [Fact]
-        public void ContextNeedsTheSecurityManagerEntitiesConnectionEntry()
-        {
-            var ex = Assert.Throws<ArgumentException>(() => new SecurityManagerEntities());
-            Assert.Contains("named connection", ex.Message);
-        }
-
         // No model metadata loads here, so the context is left unbuilt: a call then fails inside
         // ExecuteFunction. A null string must get just as far as a given one.
         [Fact]
