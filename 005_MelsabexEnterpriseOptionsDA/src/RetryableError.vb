@@ -17,11 +17,13 @@ Public Class RetryableError
 
         ht.Add("@ApplicationCode", strApplicationCode)
 
-        Return SqlData.GetDataSet(Constants.SQL_APP_EO, _
-                                    "spRetryableErrorSelectByApplicationCode", _
-                                    ht, _
-                                    CommandType.StoredProcedure, _
-                                    "")
+        Using New Melsabex.Transactions.CnScope()
+            Return SqlData.GetDataSet(Constants.SQL_APP_EO, _
+                                        "spRetryableErrorSelectByApplicationCode", _
+                                        ht, _
+                                        CommandType.StoredProcedure, _
+                                        "")
+        End Using
     End Function
 
 #End Region
@@ -37,7 +39,9 @@ Public Class RetryableError
         ht.Add("@RetryableErrorID", intRetryableErrorID)
         ht.Add("@ErrorMessage", strErrorMessage)
 
-        SqlData.RunSql(Constants.SQL_APP_EO, "spRetryableErrorLogInsertDistinct", ht, CommandType.StoredProcedure)
+        Using New Melsabex.Transactions.CnScope()
+            SqlData.RunSql(Constants.SQL_APP_EO, "spRetryableErrorLogInsertDistinct", ht, CommandType.StoredProcedure)
+        End Using
     End Sub
 
 #End Region

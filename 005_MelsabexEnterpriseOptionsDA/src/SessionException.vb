@@ -19,14 +19,16 @@ Public Class SessionException
 
         ht.Add("@SessionID", strSessionID)
         ht.Add("@Exception", strException)
-        ht.Add("@Referer", strReferer)
-        ht.Add("@IP", strIP)
+        ht.Add("@Referer", IIf(strReferer Is Nothing, DBNull.Value, strReferer))
+        ht.Add("@IP", IIf(strIP Is Nothing, DBNull.Value, strIP))
         ht.Add("@LoginName", strLoginName)
-        ht.Add("@HTTPUserAgent", strHTTPUserAgent)
-        ht.Add("@Url", strUrl)
+        ht.Add("@HTTPUserAgent", IIf(strHTTPUserAgent Is Nothing, DBNull.Value, strHTTPUserAgent))
+        ht.Add("@Url", IIf(strUrl Is Nothing, DBNull.Value, strUrl))
         ht.Add("@ScreenWidth", strScreenWidth)
 
-        SqlData.RunSql(Constants.SQL_APP_EO, "spSessionExceptionInsert", ht, CommandType.StoredProcedure)
+        Using New Melsabex.Transactions.CnScope()
+            SqlData.RunSql(Constants.SQL_APP_EO, "spSessionExceptionInsert", ht, CommandType.StoredProcedure)
+        End Using
     End Sub
 
 #End Region

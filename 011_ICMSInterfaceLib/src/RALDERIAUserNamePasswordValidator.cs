@@ -25,11 +25,14 @@ namespace ICMSInterfaceLib
                 }
 
                 // Attempt to log the user in.
-                if (!(AttemptLogon(strUserName,
-                                   strPassword)))
+                using (new Melsabex.Transactions.CnScope())
                 {
-                    // Failure.
-                    throw new FaultException("Failed to log in. " + m_strFailureInformation);
+                    if (!(AttemptLogon(strUserName,
+                                       strPassword)))
+                    {
+                        // Failure.
+                        throw new FaultException("Failed to log in. " + m_strFailureInformation);
+                    }
                 }
             }
             catch (Exception GeneralException)

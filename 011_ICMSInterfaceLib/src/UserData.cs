@@ -56,6 +56,7 @@ namespace ICMSInterfaceLib
         {
             //get User informaiton from Security Server
             //and populate current object
+            using (new Melsabex.Transactions.CnScope())
             using (SqlDataReader sqlDataReader = User.FetchUserByUserName(strUserName))
             {
                 // When no user row is found, the IDs stay 0 and UserName stays null, yet

@@ -38,10 +38,10 @@ namespace Backend.Tests
         }
 
         [Fact]
-        public void Validator_RefusesWhenTheLogonCannotBeChecked()
+        public void Validator_LogonCheckReachesTheDatabase()
         {
             var fault = Assert.Throws<FaultException<ExceptionDetail>>(() => new RALDERIAUserNamePasswordValidator().Validate("claims", "secret"));
-            Assert.StartsWith("Unhandled exception was thrown in user validation", fault.Message);
+            Assert.Equal(typeof(System.Data.SqlClient.SqlException).FullName, fault.Detail.Type);
         }
 
         [Theory]

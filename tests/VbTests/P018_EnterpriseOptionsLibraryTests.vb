@@ -21,4 +21,20 @@ Public Class P018_EnterpriseOptionsLibraryTests
         Assert.Equal("Failed after 0 retry attempts. [Additional info: x]", objThrown.Message)
     End Sub
 
+    <Fact>
+    Public Sub LogWithoutAPageReachesTheDatabase()
+        ' Log keeps its own failure in the event log, which Mono writes to files under this folder.
+        Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "P018_" & Guid.NewGuid.ToString("N"))
+        Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & strDir)
+        Try
+            Call New SysError(New Exception("session ended")).Log("P018", "", Nothing, strDir)
+            Dim objEntry As EventLogEntry = New EventLog("Application").Entries.Cast(Of EventLogEntry) _
+                .Single(Function(objLogged) objLogged.Source = GetType(SysError).FullName)
+            ' SqlClient's own text: the insert got as far as the connection to SQL Server.
+            Assert.Contains("(provider: ", objEntry.Message)
+        Finally
+            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", Nothing)
+        End Try
+    End Sub
+
 End Class
