@@ -1,4 +1,5 @@
 Imports Melsabex.Data
+Imports Melsabex.Transactions
 
 ''' <summary>
 ''' The retryable error definitions of an application and the log of the distinct messages that
@@ -17,7 +18,7 @@ Public Class RetryableError
 
         ht.Add("@ApplicationCode", strApplicationCode)
 
-        Using New Melsabex.Transactions.CnScope()
+        Using New CnScope()
             Return SqlData.GetDataSet(Constants.SQL_APP_EO, _
                                         "spRetryableErrorSelectByApplicationCode", _
                                         ht, _
@@ -39,7 +40,7 @@ Public Class RetryableError
         ht.Add("@RetryableErrorID", intRetryableErrorID)
         ht.Add("@ErrorMessage", strErrorMessage)
 
-        Using New Melsabex.Transactions.CnScope()
+        Using New CnScope()
             SqlData.RunSql(Constants.SQL_APP_EO, "spRetryableErrorLogInsertDistinct", ht, CommandType.StoredProcedure)
         End Using
     End Sub

@@ -1,4 +1,5 @@
 Imports Melsabex.Data
+Imports Melsabex.Transactions
 
 ''' <summary>
 ''' Stores an exception together with the session and request it happened in.
@@ -26,7 +27,7 @@ Public Class SessionException
         ht.Add("@Url", IIf(strUrl Is Nothing, DBNull.Value, strUrl))
         ht.Add("@ScreenWidth", strScreenWidth)
 
-        Using New Melsabex.Transactions.CnScope()
+        Using New CnScope()
             SqlData.RunSql(Constants.SQL_APP_EO, "spSessionExceptionInsert", ht, CommandType.StoredProcedure)
         End Using
     End Sub
