@@ -182,19 +182,18 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             Hashtable htbEdiParams = new Hashtable();
             htbEdiParams.Add("@vehicleID", objBE.VehicleID);
             htbEdiParams.Add("@onHold", true);
-            // The reader returned here is never read or disposed. CreateShipperOnHold makes the
-            // same call through RunSql.
-            Melsabex.Data.SqlData.GetDataReader("RALDERIA", "edi.spTalvedexShippingDocumentPrestage", htbEdiParams, CommandType.StoredProcedure);
+            // CreateShipperOnHold makes the same call through RunSql.
+            Melsabex.Data.SqlData.RunSql("RALDERIA", "edi.spTalvedexShippingDocumentPrestage", htbEdiParams, CommandType.StoredProcedure);
             return returnValue;
         }
 
         /// <summary>
-        /// Null members become DBNull so the procedure stores NULL. Insert params are not cleared
-        /// first, so a second Insert on the same instance adds keys that already exist, and
-        /// Hashtable throws on a duplicate key.
+        /// Null members become DBNull so the procedure stores NULL. Insert params are cleared
+        /// first, so keys left by an earlier Insert on the same instance are not added again.
         /// </summary>
         private void setInsertBasicParameters(Melsabex.RALDERIA.EltaVik.BusinessEntity.CdMExportShipperDocumentOverride objBE)
         {
+            m_htbInsertParams.Clear();
 
             m_htbInsertParams.Add("@VehicleID", objBE.VehicleID);
             m_htbInsertParams.Add("@Dealer", objBE.Dealer.ToDBNull<string>());
