@@ -22,6 +22,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 
         public void Select(int intManufacturerColorCodeID, BusinessEntity.ManufacturerColorCode objManufacturerColorCode)
         {
+            m_htbSelectParams.Clear();
             m_htbSelectParams.Add("@ManufacturerColorCodeID", intManufacturerColorCodeID);
 
             using (IDataReader drdInfo = Select())
@@ -36,6 +37,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         public void Select(BusinessEntity.ManufacturerColorCode objManufacturerColorCode,
             int intManufacturerID, string strYearCode, string strColorCode, string strColorDescription, int intEventSourceID)
         {
+            m_htbSelectParams.Clear();
             m_htbSelectParams.Add("@ManufacturerID", intManufacturerID);
             m_htbSelectParams.Add("@YearCode", strYearCode);
             m_htbSelectParams.Add("@ColorCode", strColorCode);
@@ -50,9 +52,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             {
                 //found it, set the ID and then call select based on ID (easier since we want to do the same things)
                 objManufacturerColorCode.ManufacturerColorCodeID = intnew;
-                // The lookup parameters have to be removed here. Otherwise they would go to the
-                // by-ID procedure, and the Add of @ManufacturerColorCodeID could collide on a
-                // reused instance.
+                // The lookup parameters are removed here so that they do not go to the
+                // by-ID procedure.
                 m_htbSelectParams.Clear();
                 Select(intnew, objManufacturerColorCode);
             }
@@ -67,8 +68,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                 // name is passed in.
                 objManufacturerColorCode.Color = strColorDescription;
 
-                // Insert adds to m_htbInsertParams without clearing it, so a second insert on the
-                // same instance throws on the duplicate keys.
+                // Insert clears m_htbInsertParams first, so a second insert on the same instance
+                // does not collide on duplicate keys.
                 Insert(objManufacturerColorCode, intEventSourceID);
             }
         }
@@ -165,6 +166,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         /// </summary>
         public int Insert(BusinessEntity.ManufacturerColorCode objManufacturerColorCode, int intEventSourceID)
         {
+            m_htbInsertParams.Clear();
             setInsertBasicParameters(objManufacturerColorCode);
             m_htbInsertParams.Add("@EventSourceID", intEventSourceID);
             int intnew = Insert();
