@@ -7,7 +7,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 {
     /// <summary>
     /// Data access for regions. Insert, Update, Delete and the list queries clear their tables
-    /// first. getObjectProperties does not.
+    /// first. getObjectProperties does too.
     /// </summary>
     public class Region
          : DABase
@@ -17,6 +17,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         /// </summary>
         public void getObjectProperties(int intRegionID, Melsabex.RALDERIA.EltaVik.BusinessEntity.Region objRegion)
         {
+            m_htbSelectParams.Clear();
             m_htbSelectParams.Add("@RegionID", intRegionID);
 
             using (IDataReader drdInfo = Select())
