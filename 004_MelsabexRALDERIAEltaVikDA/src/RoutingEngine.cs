@@ -182,9 +182,9 @@ namespace Melsabex.RALDERIA.EltaVik.DA
            cdHashtable.Add("@EndEffectiveDate", endEffectiveDate);
            cdHashtable.Add("@EndUserID", endUserID);
            cdHashtable.Add("@SkeletonID", skeletonID);
-           // The update runs through GetDataReader, and the reader it returns is discarded
-           // unclosed.
-           Melsabex.Data.SqlData.GetDataReader("RALDERIA", "[route].[spSkeletonUpdateEndEffectiveDate]", cdHashtable, System.Data.CommandType.StoredProcedure);
+           // The update runs through GetDataReader, and the reader it returns is closed at once
+           // to release the connection.
+           Melsabex.Data.SqlData.GetDataReader("RALDERIA", "[route].[spSkeletonUpdateEndEffectiveDate]", cdHashtable, System.Data.CommandType.StoredProcedure).Close();
        }
    }
 }
