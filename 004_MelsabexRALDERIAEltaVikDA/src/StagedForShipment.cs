@@ -19,9 +19,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             // The work date is the server's local time formatted with the current culture, not a
             // value the caller supplies.
             htbParams.Add("@WorkDate", DateTime.Now.ToString());
-            // The shift parameter to the method is not used. The staged record always gets shift
-            // 1.
-            htbParams.Add("@Shift", 1);
+            // The staged record gets the shift supplied by the caller.
+            htbParams.Add("@Shift", shift);
             htbParams.Add("@Operator", operatorID);
             htbParams.Add("@EventDate", eventDate);
             htbParams.Add("@TZOffset", 1);
