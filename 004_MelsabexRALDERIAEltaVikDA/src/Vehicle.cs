@@ -237,7 +237,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         public int UpdatePlannedCarrier(VehiclePlannedCarrier objPlannedCarrier) {
             m_htbUpdateParams.Add("@VehiclePlannedCarrierID", objPlannedCarrier.VehiclePlannedCarrierID);
             m_htbUpdateParams.Add("@OriginLocationID", objPlannedCarrier.OriginLocationID);
-            m_htbUpdateParams.Add("@DestinationLocationID", objPlannedCarrier.DestinationLocationID);
+            m_htbUpdateParams.Add("@DestinationLocationID", objPlannedCarrier.DestinationLocationID.ToDBNull());
             m_htbUpdateParams.Add("@CarrierID", objPlannedCarrier.CarrierID);
             return UpdatePlannedCarrier();
         }
