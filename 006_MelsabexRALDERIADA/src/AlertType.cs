@@ -37,8 +37,8 @@ namespace Melsabex.RALDERIA.DA
 		}
 
 		/// <summary>
-		/// intAlertTypeID is never added to the parameter table, so the procedure runs with no ID
-		/// and results do not depend on it.
+		/// intAlertTypeID is added to the parameter table as @AlertTypeID, so the procedure
+		/// returns the matching alert type.
 		/// </summary>
 		public static object Select(int intAlertTypeID, ResultSetType objResultSetType)
 		{
@@ -46,6 +46,8 @@ namespace Melsabex.RALDERIA.DA
 			
 			Hashtable ht = new Hashtable();
 			
+			ht.Add("@AlertTypeID",intAlertTypeID);	
+
 			return SqlData.GetData(APP_RALDERIA, "[dbo].[spAlertTypeSelect]", 
 				ht, (int)objResultSetType, System.Data.CommandType.StoredProcedure, tables);
 		}	
