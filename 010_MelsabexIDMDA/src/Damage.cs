@@ -151,7 +151,7 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@InspectionDate", dtmInspectionDate);
             arrParams.Add("@WorkDate", dtmWorkDate);
             arrParams.Add("@Shift", intShift);
-            strReturn = (string)SqlData.RunSql("IDM", "spFetchInspectionTypeForReinspections", arrParams, CommandType.StoredProcedure)["@RETURN_VALUE"];
+            strReturn = Convert.ToString(SqlData.RunSql("IDM", "spFetchInspectionTypeForReinspections", arrParams, CommandType.StoredProcedure)["@RETURN_VALUE"]);
             return strReturn;
         }
         #endregion
