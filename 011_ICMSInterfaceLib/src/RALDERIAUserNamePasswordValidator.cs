@@ -35,11 +35,15 @@ namespace ICMSInterfaceLib
                     }
                 }
             }
-            catch (Exception GeneralException)
+            catch (FaultException)
             {
-                // Catch-all.
-                throw new FaultException<ExceptionDetail>(new ExceptionDetail(GeneralException),
-                                                           "Unhandled exception was thrown in user validation: " + m_strFailureInformation);
+                // A refusal above goes to the client with its own message.
+                throw;
+            }
+            catch (Exception)
+            {
+                // Catch-all: the client gets no detail of the exception.
+                throw new FaultException("Unhandled exception was thrown in user validation: " + m_strFailureInformation);
             }
         }
 
@@ -94,7 +98,16 @@ namespace ICMSInterfaceLib
                         }
                         else
                         {
-                            // The user's password is expired.  Check to see if they have tried to log in with the expired password.
+                            // The user's password is expired.  Check to see if the account is locked out.
+                            if (UserLogon.IsLockedOut())
+                            {
+                                // The account is locked.
+                                m_strFailureInformation = "This user account is locked at this time. Log into RALDERIA website to reset it.";
+                                UserLogon.RegisterLogonAttempt(DateTime.Now);
+                                return false;
+                            }
+
+                            // Check to see if they have tried to log in with the expired password.
                             if (UserLogon.MatchPassword(strPassword))
                             {
                                 // The user's password is correct.  Logging in requires the user's password to be updated.
