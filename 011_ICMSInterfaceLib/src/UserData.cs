@@ -91,12 +91,12 @@ namespace ICMSInterfaceLib
         {
             if (Privileges != null)
             {
-                // Access needs exactly one matching privilege plus exactly one web service
+                // Access needs at least one matching privilege plus at least one web service
                 // privilege. A duplicate entry for either, such as the same privilege granted
-                // through two groups, makes the count 2 and denies access.
+                // through two groups, still grants access.
                 var privi = Privileges.Where(i => i.PrivilegeName.ToUpper() == privilege.ToString().ToUpper().Replace('_', ' '));
                 var webp = Privileges.Where(i => i.PrivilegeName.ToUpper() == UserPrivileges.FVS_Intransit_Claims_Web_Service.ToString().ToUpper().Replace('_', ' '));
-                if (privi.Count() == 1 && webp.Count() == 1)
+                if (privi.Any() && webp.Any())
                 {
                     return true;
                 }
@@ -118,9 +118,9 @@ namespace ICMSInterfaceLib
 
                     if (intPrivilegeID > 0)
                     {
-                        // The count must be exactly one, so a privilege listed twice denies
+                        // At least one entry must match, so a privilege listed twice still grants
                         // access.
-                        return Privileges.AsEnumerable().Where(p => p.PrivilegeID == intPrivilegeID).Count() == 1;
+                        return Privileges.AsEnumerable().Where(p => p.PrivilegeID == intPrivilegeID).Any();
                     }
                 }
                 return false;
