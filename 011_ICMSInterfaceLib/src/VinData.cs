@@ -177,9 +177,9 @@ namespace ICMSInterfaceLib
                         if (dvo.fdRepairingDealer != null)
                         {
                             // SingleOrDefault returns null when no location row exists, and
-                            // reading fdLocationName then throws NullReferenceException. The outer
-                            // catch wraps that in a fault.
-                            this.RepairingDealer = entities.dbo_spGetLocationByID(dvo.fdRepairingDealer).SingleOrDefault().fdLocationName;
+                            // RepairingDealer is then left unset.
+                            var dealerLoc = entities.dbo_spGetLocationByID(dvo.fdRepairingDealer).SingleOrDefault();
+                            if (dealerLoc != null) this.RepairingDealer = dealerLoc.fdLocationName;
                         }
 
 
