@@ -46,7 +46,7 @@ namespace Melsabex.Common
 
             foreach (string address in addresses)
             {
-                if (address != "")
+                if (address.Trim() != "")
                 {
                     Message.To.Add(new MailAddress(address.Trim()));
                 }
@@ -146,6 +146,7 @@ namespace Melsabex.Common
             // loses its line breaks when rendered.
             Message.Body = String.Format("{0}{1}<p class=\"footer\">{2}</p></body></html>",
                 HTMLWrapper, Message.Body, MessageFooter);
+            Message.IsBodyHtml = true;
         
         }
 
