@@ -165,7 +165,7 @@ namespace Melsabex.Common
 
             Type conversionType = typeof(T);
 
-            if (conversionType == typeof(string) && string.IsNullOrEmpty(source as string))
+            if (conversionType == typeof(string) && string.Empty.Equals(source))
             { return defaultValue; }
 
             // Convert.ChangeType cannot target Nullable<T>, so the underlying type is used and the
@@ -243,7 +243,7 @@ namespace Melsabex.Common
                 DataRow row = t.NewRow();
 
                 foreach (var p in props)
-                { row[p.Name] = p.GetValue(item, null); }
+                { row[p.Name] = p.GetValue(item, null) ?? DBNull.Value; }
 
                 t.Rows.Add(row);
             }
