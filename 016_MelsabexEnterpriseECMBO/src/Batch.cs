@@ -523,15 +523,22 @@ namespace Melsabex.Enterprise.ECM.BO
             Int32 rows = allFiles
              .Where(fi => fi.fdFileName == f.FileName).ToList().Count;
 
-            // The suffix is the number of exact name matches. For example, with report.pdf already
-            // stored once, the next upload becomes report_1.pdf. The renamed name itself is not
-            // rechecked, so it can still match an existing entry.
+            // The suffix starts at the number of exact name matches. For example, with report.pdf already
+            // stored once, the next upload becomes report_1.pdf. The suffix is raised until the
+            // renamed name matches no existing entry.
             if (rows > 0) 
             {
                 //add a count to the filename if the filename is already in use
-                f.FileName = Path.GetFileNameWithoutExtension(f.FileName) +
-                    "_" + rows.ToString() +
-                    Path.GetExtension(f.FileName);
+                String baseName = f.FileName;
+                String candidate;
+                do
+                {
+                    candidate = Path.GetFileNameWithoutExtension(baseName) +
+                        "_" + rows.ToString() +
+                        Path.GetExtension(baseName);
+                    rows++;
+                } while (allFiles.Any(fi => fi.fdFileName == candidate));
+                f.FileName = candidate;
             }
 
             return;
