@@ -56,11 +56,13 @@ namespace Melsabex.Enterprise.ECM.BO
                         // read it from photoPath.
                         FileBatch.ExtractToCache(this.FileName);
                         string photoPath = String.Format(@"{0}\{1}\{2}", this.FileBatch.CachePath, this.BatchID, this.FileName);
-                        System.Drawing.Image photo = System.Drawing.Image.FromFile(photoPath);
+                        using (System.Drawing.Image photo = System.Drawing.Image.FromFile(photoPath))
                         // The callback is required by GetThumbnailImage but is never invoked, so
                         // IntPtr.Zero is passed as its callback data.
-                        System.Drawing.Image thumbNail = photo.GetThumbnailImage(180, 180, ThumbnailCallback, IntPtr.Zero);
-                        thumbNail.Save(thumbPath + this.FileName);
+                        using (System.Drawing.Image thumbNail = photo.GetThumbnailImage(180, 180, ThumbnailCallback, IntPtr.Zero))
+                        {
+                            thumbNail.Save(thumbPath + this.FileName);
+                        }
                         this._thumbURL = String.Format("{0}/THUMBS/{1}/{2}", this.FileBatch.CacheURL, this.BatchID, this.FileName);
 
                     }
@@ -126,16 +128,16 @@ namespace Melsabex.Enterprise.ECM.BO
 
                     this._fileTYpeCode = "UNKNOWN";
 
-                    // These are substring tests on a comma-separated list, not exact matches, so
-                    // an extension such as "pn" or "g" also counts as IMAGE.
-                    if ("jpg,jpeg,png,gif,bmp".Contains(ext.ToLower())) { this._fileTYpeCode = "IMAGE"; };
+                    // Each comma-separated list is split and the extension must match one entry
+                    // exactly.
+                    if ("jpg,jpeg,png,gif,bmp".Split(',').Contains(ext.ToLower())) { this._fileTYpeCode = "IMAGE"; };
                     // Later checks overwrite earlier ones, so the last matching line decides the
                     // code; anything matching none stays UNKNOWN.
-                    if ("doc".Contains(ext.ToLower())) { this._fileTYpeCode = "DOC"; };
-                    if ("pdf".Contains(ext.ToLower())) { this._fileTYpeCode = "PDF"; };
-                    if ("xls,xlsx".Contains(ext.ToLower())) { this._fileTYpeCode = "XLS"; };
-                    if ("txt".Contains(ext.ToLower())) { this._fileTYpeCode = "TXT"; };
-                    if ("csv".Contains(ext.ToLower())) { this._fileTYpeCode = "CSV"; };
+                    if ("doc,docx".Split(',').Contains(ext.ToLower())) { this._fileTYpeCode = "DOC"; };
+                    if ("pdf".Split(',').Contains(ext.ToLower())) { this._fileTYpeCode = "PDF"; };
+                    if ("xls,xlsx".Split(',').Contains(ext.ToLower())) { this._fileTYpeCode = "XLS"; };
+                    if ("txt".Split(',').Contains(ext.ToLower())) { this._fileTYpeCode = "TXT"; };
+                    if ("csv".Split(',').Contains(ext.ToLower())) { this._fileTYpeCode = "CSV"; };
                 }
 
                 return this._fileTYpeCode;
