@@ -18,9 +18,11 @@ namespace Melsabex.Enterprise.ECM.BO
 
             using (ECMEntities dc = new ECMEntities())
             {
-                // An unknown code yields a null row and a NullReferenceException. SourceCode is
+                // An unknown code is rejected with a ValidationException. SourceCode is
                 // not copied from the row, so it stays null on this instance.
                 var row =dc.spFileSourceFetchByCode(code).FirstOrDefault();
+                if (row == null)
+                    throw new Library.ValidationException("No file source matches the given code.");
                 this.Description = row.fdDescription;
                 this.ID = row.fdFileSourceID;
                 this.Name = row.fdFileSourceName;
