@@ -200,10 +200,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                                         );
                                         }
                                     }
-                                    else
+                                    else if (exportShipper.Properties.EDIDateSent != null && exportShipper.Properties.EDIDateSent != DateTime.MinValue)
                                     {
-                                        // Held documents are accepted with a warning here without
-                                        // checking the send date, unlike in parseVins.
+                                        // Held documents that were sent are accepted with a
+                                        // warning, as in parseVins.
                                         validatedList.Add(haulawayNumber);
                                         exportShipperDocuments.Add(exportShipper);
                                         returnedValues.Add(new returnedValue
@@ -212,6 +212,19 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                                             Haulaway = haulawayNumber,
                                             VIN = vin,
                                             result = "WARNING: Ready To Submit/On Hold",
+                                            URL = ""
+                                        }
+                                    );
+                                    }
+                                    else
+                                    {
+                                        errorList.Add(haulawayNumber);
+                                        returnedValues.Add(new returnedValue
+                                        {
+                                            ShipperNumber = exportShipper.Properties.ShipperNumber,
+                                            Haulaway = haulawayNumber,
+                                            VIN = vin,
+                                            result = "ERROR: Already queued/On Hold",
                                             URL = ""
                                         }
                                     );
