@@ -222,10 +222,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                             if(item.Properties.EventDate.Equals(DateTime.MinValue))
                                 item.Properties.EventDate = (item.CurrentEventItem == null || item.CurrentEventItem.m_dtmWorkDate== DateTime.MinValue) ? DateTime.Now : item.CurrentEventItem.m_dtmWorkDate;
 
-                            // CurrentEventItem is read without a null check here, so the caller
-                            // must set it before adding.
-                            int intHistoryID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.BeginLoadOutbound, item.innerVehicle.Properties.VehicleID, item.CurrentEventItem.m_intUserID,
-                                1, item.Properties.WorkDate.ToString(), item.Properties.Operator, item.Properties.Driver, item.CurrentEventItem.Comments, 0, item.CurrentEventItem.m_intEventSourceID, item.CurrentEventItem.m_intEventSourceRecordID,item.Properties.EventDate.ToString());
+                            // When CurrentEventItem is not set, the event is logged with empty
+                            // user, comment and source values.
+                            int intHistoryID = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.BeginLoadOutbound, item.innerVehicle.Properties.VehicleID, item.CurrentEventItem == null ? 0 : item.CurrentEventItem.m_intUserID,
+                                1, item.Properties.WorkDate.ToString(), item.Properties.Operator, item.Properties.Driver, item.CurrentEventItem == null ? "" : item.CurrentEventItem.Comments, 0, item.CurrentEventItem == null ? 0 : item.CurrentEventItem.m_intEventSourceID, item.CurrentEventItem == null ? 0 : item.CurrentEventItem.m_intEventSourceRecordID,item.Properties.EventDate.ToString());
 
                             
                            
