@@ -90,6 +90,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
             int intLoadVehicleID = dal.FetchLoadVehicleIdByLoadIDVehicleID(intLoadID, intVehicleID);
             Properties.SetLoadVehicleID(intLoadVehicleID);
+            Properties.SetLoadID(intLoadID);
+            Properties.VehicleID = intVehicleID;
             // A 0 from the lookup means no record exists for this load and vehicle. The object is
             // then left as a new entity, and a later Save will insert it.
             if (intLoadVehicleID != 0)
