@@ -93,8 +93,12 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 				PropertyInfo propertyInfo = (from f in (IEnumerable<PropertyInfo>)this.ChildType.GetProperties()
 				where f.Name == fieldsOfInterest.ObjectKey
 				select f).FirstOrDefault<PropertyInfo>();
-				// Unlike SetCurrentFieldValues, a field with no matching property is not skipped
+				// As in SetCurrentFieldValues, a field with no matching property is skipped
 				// here. Null becomes "" so a null-to-empty change is not logged as a difference.
+				if (propertyInfo == null)
+				{
+					continue;
+				}
 				fieldsOfInterest.InitialValue = (propertyInfo.GetValue(this.CurrentChildObjectInstance, null) == null ? "" : propertyInfo.GetValue(this.CurrentChildObjectInstance, null).ToString());
 			}
 		}
