@@ -81,9 +81,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         }
         public virtual void SaveType()
         {
-            // The || makes this condition true for every value, null included, so the else branch
-            // and its exception never run.
-            if (this.ManufacturerColorCodeTypeDescription != null || this.ManufacturerColorCodeTypeDescription != "")
+            // A null or empty description takes the else branch, which throws a validation
+            // exception.
+            if (this.ManufacturerColorCodeTypeDescription != null && this.ManufacturerColorCodeTypeDescription != "")
             {
                 DA.ManufacturerColorCode objDA = new DA.ManufacturerColorCode();
                 if (this.ManufacturerColorCodeTypeID == 0)
