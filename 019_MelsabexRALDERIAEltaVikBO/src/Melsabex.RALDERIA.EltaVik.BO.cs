@@ -570,7 +570,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
         public int GetHashCode(Log_EntityField obj)
         {
-            return obj.ID.GetHashCode();
+            // Equals matches on either of two keys, so only a shared hash code agrees with it.
+            return 0;
         }
     }
 
