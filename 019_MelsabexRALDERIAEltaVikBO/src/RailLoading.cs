@@ -614,12 +614,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 throw new Exception("Unable to update deck capacity. The current fill is greater than the new Capacity.");
             // Delta is the new availability: new capacity minus current fill. Example: capacity
             // 10, availability 4 gives fill 6; a new capacity of 8 gives Delta 2. The local
-            // Capacity is set, but the local Availability is left as it was.
+            // Capacity and Availability are both set.
             int Delta = (newCapacity - (this.Capacity - this.Availability));
             RailLoading db = new RailLoading();
 
             this.Capacity = newCapacity;
             db.Deck_UpdateCapacity(ID, newCapacity, Delta);
+            this.Availability = Delta;
         }
 
         public void Delete()
