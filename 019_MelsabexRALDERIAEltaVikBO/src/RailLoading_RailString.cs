@@ -561,7 +561,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 					throw new Exception("Unable to load on Railcar: " + rLoad.RailCarIdentifier + " vehicles have been queued in later positions on rail string.");
 				}
 
-				if (newDeckPosition < loadingCursor.CurrentLoadingPositionOnRailCarDeck)
+				if (newTrackPosition == loadingCursor.CurrentLoadingPositionOnRailString && newDeckPosition < loadingCursor.CurrentLoadingPositionOnRailCarDeck)
 				{
 					throw new Exception("Unable to reserve requested position on Railcar: " + rLoad.RailCarIdentifier + " vehicles have been queued in later positions on railcar.");
 				}
