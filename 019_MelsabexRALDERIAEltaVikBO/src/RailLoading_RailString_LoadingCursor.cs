@@ -54,8 +54,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         }
 
         /// <summary>
-        /// Only the deck letter is set up front, so when no cursor exists for this string and deck,
-        /// RailStringID and ID stay 0 and a later save inserts a new row.
+        /// The rail string ID and deck letter are set up front, so when no cursor exists for this string and deck,
+        /// ID stays 0 and a later save inserts a new row.
         /// </summary>
         public RailLoading_RailString_LoadingCursor(int railStringID, string deckLetter) : this()
         {
@@ -63,6 +63,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             //Load specific values from the DataBase,
             //Instead of sending all the parameters to the DB, just load the Values here into 
             //This Object
+            this.RailStringID = railStringID;
             this.DeckLetter = deckLetter;
             using (IDataReader d = new RailLoading().RailString_LoadingCursor_FetchByRailStringAndDeckLetter(railStringID, deckLetter))
             {
