@@ -116,6 +116,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                         this.WagonNumber = railCarNumber;
                         this.RakeID = rakeID;
                         this.LoadingPosition = loadingPosition;
+                        this.EquipmentID = equipmentID;
                     }
 
                     foreach (RailLoading_RakeWagonDeck d in pendingDecks)
@@ -159,10 +160,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 //now update the replacement to be the loading position - 1 of x (this)
                 this.Update(this.WagonNumber, this.LoadingPosition - 1, this.EquipmentID);
 
-                // Update already sets LoadingPosition when it succeeds, so subtracting again here
-                // leaves the object one further off. Example: position 3 becomes 2 in the database
-                // but 1 in memory.
-                this.LoadingPosition = this.LoadingPosition - 1;
+                // Update already sets LoadingPosition when it succeeds, so the object matches the
+                // database. Example: position 3 becomes 2 in both.
                 //we now have completed the swap
             }
         }
@@ -189,9 +188,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 //now update the replacement to be the loading position + 1 of x (this)
                 this.Update(this.WagonNumber, this.LoadingPosition + 1, this.EquipmentID);
 
-                // Same as in MoveUp: Update has already applied + 1, so the object ends up one
-                // step ahead of the database.
-                this.LoadingPosition = this.LoadingPosition + 1;
+                // Same as in MoveUp: Update has already applied + 1, so the object matches the
+                // database.
                 //we now have completed the swap
             }
 
