@@ -75,7 +75,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             {
                 while (reader.Read())
                 {
-                    // CarrierID is not read here, so tracks in this list always have CarrierID 0.
+                    // CarrierID is read here as in the single-track fetch.
                     tracks.Add(new RailLoading_Track
                     {
                         ID = reader.ReplaceNull<int>("fdTrackID"),
@@ -83,7 +83,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                         TrackName = reader.ReplaceNull<string>("fdTrackName"),
                         TrackDescription = reader.ReplaceNull<string>("fdTrackDescription"),
                         CreateDate = reader.ReplaceNull<DateTime>("fdCreateDate"),
-                        CreatedByUserID = reader.ReplaceNull<int>("fdCreatedByUserID")
+                        CreatedByUserID = reader.ReplaceNull<int>("fdCreatedByUserID"),
+                        CarrierID = reader.ReplaceNull<int>("fdCarrierID")
                        
                     });
                 }
