@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Data;
 using Melsabex.Library;
 using Melsabex.RALDERIA.EltaVik.DA;
+using Melsabex.Transactions;
 
 namespace Melsabex.RALDERIA.EltaVik.BO
 {
@@ -344,24 +345,27 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         /// <summary>
         /// Ends the replaced template one second before this one begins, then inserts this one. For
         /// example, a begin date of 1 March 00:00:00 ends the old one on 28 or 29 February at
-        /// 23:59:59. The old template is closed before the insert and both steps run without a
-        /// shared transaction, so a failed insert leaves it closed. A replacement ID of 0 means
-        /// plain insert.
+        /// 23:59:59. Both steps run in one transaction, so a failed insert leaves the old template
+        /// open. A replacement ID of 0 means plain insert.
         /// </summary>
         public void Save(int skeletonIDToReplace)
         {
-            if (skeletonIDToReplace != 0)
+            using (TxScope txScope = new TxScope())
             {
-                RouteSkeleton skeletonToReplace = new RouteSkeleton(skeletonIDToReplace);
-                // A SkeletonID of 0 after the load means no row matched the given ID.
-                if (skeletonToReplace.SkeletonID == 0)
+                if (skeletonIDToReplace != 0)
                 {
-                    throw new Exception("ID of existing route to replace is invalid.");
+                    RouteSkeleton skeletonToReplace = new RouteSkeleton(skeletonIDToReplace);
+                    // A SkeletonID of 0 after the load means no row matched the given ID.
+                    if (skeletonToReplace.SkeletonID == 0)
+                    {
+                        throw new Exception("ID of existing route to replace is invalid.");
+                    }
+                    skeletonToReplace.UpdateEndEffectiveDate(this.BeginEffectiveDate.AddSeconds(-1.0), this.CreatedByUserID);
                 }
-                skeletonToReplace.UpdateEndEffectiveDate(this.BeginEffectiveDate.AddSeconds(-1.0), this.CreatedByUserID);
-            }
 
-            Save();
+                Save();
+                txScope.Complete();
+            }
         }
     }
 }
