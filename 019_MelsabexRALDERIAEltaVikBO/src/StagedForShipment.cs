@@ -11,8 +11,8 @@ using Melsabex.Transactions;
 namespace Melsabex.RALDERIA.EltaVik.BO
 {
     /// <summary>
-    /// Stages pasted "VIN,bay" lines for shipment; parsed rows, errors and valid lines accumulate
-    /// on the instance between calls.
+    /// Stages pasted "VIN,bay" lines for shipment; parsed rows, errors and valid lines are kept
+    /// on the instance until the next parse replaces them.
     /// </summary>
     public class StagedForShipment
     {
@@ -51,8 +51,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
         public int CustomerID {get {return customerID;} set {customerID = value;}}
         /// <summary>
-        /// Lists errors first, then valid lines, one per line; both lists grow with every parse and
-        /// are never cleared here.
+        /// Lists errors first, then valid lines, one per line; both lists hold the latest parse
+        /// only.
         /// </summary>
         public string OutputText
         {
@@ -132,9 +132,12 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         {
             try
             {
-                // Clearing the rows allows repeated parses to replace the table, but errorList and
-                // validatedList keep entries from earlier calls.
+                // Clearing the rows, lists and message allows repeated parses to replace earlier
+                // results.
                 returnedValues.Rows.Clear();
+                errorList.Clear();
+                validatedList.Clear();
+                messages = string.Empty;
 
                 string[] lines = text.Split(new string[] { "\n", "\r\n" }, StringSplitOptions.RemoveEmptyEntries);
                 
