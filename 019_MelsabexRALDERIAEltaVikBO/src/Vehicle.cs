@@ -485,7 +485,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 				, strInspector
 				, ""
 				, objEventLogItem.m_intEventSourceRecordID
-				, dtmEventDate == DateTime.MinValue ? dtmWorkDate.ToString() : dtmEventDate.ToString()
+				, dtmEventDate == DateTime.MinValue ? (dtmWorkDate == DateTime.MinValue ? DateTime.Now.ToString() : dtmWorkDate.ToString()) : dtmEventDate.ToString()
 				, objEventLogItem.m_intEventSourceID
 				, ""
 				, intLocationID
