@@ -160,12 +160,12 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         }
         private void ValidateInsert()
         { 
-            // The ints are passed as plain int, which never matches the int? case in IsRequired,
-            // so a 0 here passes validation.
-            IsRequired(this.CustomerID, "CustomerID");
-            IsRequired(this.Month, "Month");
-            IsRequired(this.Year, "Year");
-            IsRequired(this.VINModelNameID, "VINModelNameID");
+            // The ints are passed as int?, so the int? case in IsRequired
+            // rejects a 0 here.
+            IsRequired((int?)this.CustomerID, "CustomerID");
+            IsRequired((int?)this.Month, "Month");
+            IsRequired((int?)this.Year, "Year");
+            IsRequired((int?)this.VINModelNameID, "VINModelNameID");
             // Blocks a second insert on an instance that already has an ID.
             if (this.WholeSalePlanID != 0)
             {
