@@ -20,9 +20,9 @@ namespace Melsabex.RALDERIA.EltaVik.Common.Page {
                 // The first form key that resolves to a Button wins, so form key order decides
                 // when several match.
                 foreach (string ctl in page.Request.Form) {
-                    control1 = page.FindControl(ctl);
-                    if (control1 is System.Web.UI.WebControls.Button) {
-                        return control1;
+                    Control found = page.FindControl(ctl);
+                    if (found is System.Web.UI.WebControls.Button) {
+                        return found;
                     }
                 }
             }
