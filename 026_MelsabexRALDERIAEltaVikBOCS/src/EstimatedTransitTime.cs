@@ -72,12 +72,15 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             this.Comment = estimatedTransitTime.fdComment;
             this.CreateDate = estimatedTransitTime.fdCreateDate;
             this.CreatedByUserID = estimatedTransitTime.fdUserID;
-            // A null or zero user id means no user, and the name stays null. For LastName "L",
+            // A null or zero user id, or one with no user, leaves the name null. For LastName "L",
             // FirstName "F" and UserName "U", the name is "L, F(U)".
             if (this.CreatedByUserID != null && this.CreatedByUserID != 0)
             {
                 SMV.spUserGetByID_Result user = _securityManager.spUserGetByID(this.CreatedByUserID).FirstOrDefault();
-                this.CreatedByUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                if (user != null)
+                {
+                    this.CreatedByUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                }
             }
             this.CustomerID = estimatedTransitTime.fdCustomerID;
             this.EndEffectiveDate = estimatedTransitTime.fdEndEffectiveDate;
@@ -90,13 +93,19 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             if (this.DisabledUserID != null && this.DisabledUserID != 0)
             {
                 SMV.spUserGetByID_Result user = _securityManager.spUserGetByID(this.DisabledUserID).FirstOrDefault();
-                this.DisabledUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                if (user != null)
+                {
+                    this.DisabledUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                }
             }
             this.ModifiedUserID = estimatedTransitTime.fdModifiedLastByUserID;
             if (this.ModifiedUserID != null && this.ModifiedUserID != 0)
             {
                 SMV.spUserGetByID_Result user = _securityManager.spUserGetByID(this.ModifiedUserID).FirstOrDefault();
-                this.ModifiedUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                if (user != null)
+                {
+                    this.ModifiedUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                }
             }
             this.OriginLocationID = estimatedTransitTime.fdOriginID;
             this.TotalDaysTransit = estimatedTransitTime.fdDaysEstimatedTransit;
