@@ -157,8 +157,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             using (var context = new RALDERIA.EltaVik.EntityDataModel.RALDERIAEntities())
             {
-                // The showAciveOnly argument is not used; the procedure always receives false.
-                return context.dbo_spManufacturerSelectAll(false).ToList();
+                // The showAciveOnly argument is passed through to the procedure.
+                return context.dbo_spManufacturerSelectAll(showAciveOnly).ToList();
             }
         }
     }
