@@ -60,6 +60,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             : this()
         {
             var customer = _ralderia.spCustomerSelectByCustomerID(customerID).FirstOrDefault();
+            if (customer == null)
+                return;
             this.ID = customerID;
             this.CustomerName = customer.fdCustomerName;
             this.CustomerCode = customer.fdCustomerCode;
