@@ -44,10 +44,16 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             using (RALDERIAEntities entDB = new RALDERIAEntities())
             {
-                // There is no null check on this record. If the vehicle and inspection have no
-                // report, the next line throws a NullReferenceException.
+                // If the vehicle and inspection have no report, the object holds only the given
+                // vehicle and inspection IDs, and its ID stays unset.
                 tallerix_sp21ReportMasterDetailsFetch_Result record = 
                     entDB.tallerix_sp21ReportMasterDetailsFetch(vehicleID, inspectionID).FirstOrDefault();
+                if (record == null)
+                {
+                    this.VehicleID = vehicleID;
+                    this.InspectionID = inspectionID;
+                    return;
+                }
                 this.Active = record.fdActive;
                 this.DamageReportLocation = record.fdDamageReportLocation;
                 this.ID = record.fd21ReportID;
