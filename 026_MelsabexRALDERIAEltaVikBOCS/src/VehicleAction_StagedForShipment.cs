@@ -54,8 +54,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 				throw new ValidationException("Staged for Shipment must use Load zone");
 			}
 
-			// Only website-sourced events get through.
-			if (EventData.EventSourceID != (int)EnumEventSource.WEBSITE)
+			// Events not sourced from the website need an event source record ID.
+			if (EventData.EventSourceID != (int)EnumEventSource.WEBSITE && EventData.EventSourceRecordID <= 0)
 			{
 				throw new Exception("For Event Source that is not the website, the vehicle event needs the event source record ID set on EventData.EventSourceRecordID property");
 			}
