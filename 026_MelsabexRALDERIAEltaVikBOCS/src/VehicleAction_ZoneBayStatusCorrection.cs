@@ -81,9 +81,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 					if (da.IsAnyWritable && da.IsAuth("fdProductionStatus"))
 					{
 						int productionStatusVehicleID = Melsabex.RALDERIA.DA.ProductionStatus.Fetch(EventData.VehicleID);
-						// Only set when none exists yet; ProductionStatus must not be null here or
-						// Trim throws.
-						if (productionStatusVehicleID == 0 && ProductionStatus.Trim() != "")
+						// Only set when none exists yet and a non-blank ProductionStatus was
+						// supplied.
+						if (productionStatusVehicleID == 0 && !string.IsNullOrEmpty(ProductionStatus) && ProductionStatus.Trim() != "")
 						{
 							int productionStatusReturn = Melsabex.RALDERIA.DA.VehicleProductionStatus.Save(EventData.VehicleID, ProductionStatus, 0, EventData.EventDate, EventData.UserID, EventData.EventSourceID, ref productionStatusVehicleID);
 						}
