@@ -68,17 +68,17 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 
     }
     /// <summary>
-    /// Each string field must be non-null here, because Length is read without a null check; the
+    /// A null string field passes here, and a non-null one is checked against its limit; the
     /// limits are 12, 3 and 25 characters.
     /// </summary>
     private void ValidateFieldRestrictions()
     {
 
-      if (DestinationStates.Length > 12)
+      if (DestinationStates != null && DestinationStates.Length > 12)
         throw new ValidationException("VehicleShippingInstructions Field DestinationStates exceeds maximum length. a max length of 12");
-      if (PreferredModeExceptionCode.Length > 3)
+      if (PreferredModeExceptionCode != null && PreferredModeExceptionCode.Length > 3)
         throw new ValidationException("VehicleShippingInstructions Field PreferredModeExceptionCode exceeds maximum length. a max length of 3");
-      if (DriverName.Length > 25)
+      if (DriverName != null && DriverName.Length > 25)
         throw new ValidationException("VehicleShippingInstructions Field DriverName exceeds maximum length. a max length of 25");
 
 
