@@ -89,6 +89,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             // example, passing 0 when 3.5 is stored leaves 3.5, while passing 4 stores 4. The
             // stored procedure receives the value converted to int.
             this.ActualWorkHours = actualWorkHours == 0 ? this.ActualWorkHours : (decimal?)actualWorkHours;
+            this.Completed = IsComplete();
 
             using (RALDERIAEntities db = new RALDERIAEntities())
             {
@@ -598,13 +599,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             {
                 throw new ValidationException("A location is required when QCName and QCDate are specified.");
             }
-            // QCName must not be null at this point, since Trim is called on it. QC name and QC
+            // A null QCName is treated as empty. QC name and QC
             // date must be supplied together, and DateTime.MinValue counts as no date.
-            if (this.QCName.Trim() != String.Empty && (this.QCDate == null || this.QCDate == DateTime.MinValue))
+            if (!string.IsNullOrWhiteSpace(this.QCName) && (this.QCDate == null || this.QCDate == DateTime.MinValue))
             {
                 throw new ValidationException("The QC date cannot be empty.");
             }
-            if (this.QCDate != null && this.QCDate > DateTime.MinValue && this.QCName.Trim() == String.Empty)
+            if (this.QCDate != null && this.QCDate > DateTime.MinValue && string.IsNullOrWhiteSpace(this.QCName))
             {
                 throw new ValidationException("The QC Name cannot be empty when QC Date is supplied");
             }
