@@ -681,7 +681,7 @@ namespace Melsabex.SecurityManager.EntityDataModel {
             }
             else
             {
-                passwordExpiresParameter = new global::System.Data.Objects.ObjectParameter("PasswordExpires", default(global::System.DateTime));
+                passwordExpiresParameter = new global::System.Data.Objects.ObjectParameter("PasswordExpires", typeof(global::System.DateTime));
             }
     
             base.ExecuteFunction("UserUpdatePassword", userIDParameter, passwordHashParameter, encryptedPasswordParameter, passwordExpiresParameter);
