@@ -435,8 +435,8 @@ public partial class SecurityManagerEntities : ObjectContext
   }
 
   /// <summary>
-  /// A null sessionDate is sent as a typed DateTime NULL here, unlike InsertNewUser, which
-  /// substitutes a default date.
+  /// A null sessionDate is sent as a typed DateTime NULL here, as is a null PasswordExpires in
+  /// InsertNewUser.
   /// </summary>
   public ObjectResult<GetSessionsByMachine_Result> GetSessionsByMachine(Nullable<global::System.DateTime> sessionDate)
   {
@@ -1031,7 +1031,7 @@ public partial class SecurityManagerEntities : ObjectContext
 
   /// <summary>
   /// Inserts a user in one call with 21 parameters. Nullable value arguments get defaults instead
-  /// of NULL: PasswordExpires gets default(DateTime), TimeOut, UserType and UserID get 0, and
+  /// of NULL, except PasswordExpires, which is sent as a typed NULL: TimeOut, UserType and UserID get 0, and
   /// ContactProxy gets false. Reference arguments are sent as typed NULLs.
   /// </summary>
   public void InsertNewUser(string username, byte[] passwordHash, byte[] encryptedPassword, Nullable<global::System.DateTime> passwordExpires, string firstName, string middleName, string lastName, string phone, string mobile, string fax, string eMail, string address1, string city, string state, string zipCode, Nullable<int> timeOut, string iMAddress, Nullable<int> userType, Nullable<bool> contactProxy, string sQLText, Nullable<int> userID)
@@ -1096,9 +1096,8 @@ public partial class SecurityManagerEntities : ObjectContext
       }
       else
       {
-          // default(DateTime) is 1 January of year 1 at midnight, so a missing expiry is sent as
-          // that date rather than as NULL.
-          passwordExpiresParameter = new ObjectParameter("PasswordExpires", default(global::System.DateTime));
+          // A missing expiry is sent as a typed DateTime NULL rather than as a date.
+          passwordExpiresParameter = new ObjectParameter("PasswordExpires", typeof(global::System.DateTime));
       }
 
 
