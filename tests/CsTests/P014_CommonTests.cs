@@ -26,8 +26,16 @@ namespace Backend.Tests
             Assert.Equal(7, "7".To<int>());
             Assert.Null(DBNull.Value.To<int?>());
             Assert.Equal("x", ((object)"").To<string>("x"));
+            Assert.Equal("5", 5.To<string>("x"));
             Assert.Equal(DBNull.Value, 0.ToDBNull());
             Assert.Equal(5, 5.ToDBNull());
+        }
+
+        [Fact]
+        public void Email_SkipsBlankRecipients()
+        {
+            var email = new Email("APP", "subject", "body", "a@example.com; b@example.com,| ");
+            Assert.Equal(2, email.Message.To.Count);
         }
 
         [Fact]
