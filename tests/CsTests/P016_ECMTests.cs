@@ -39,6 +39,8 @@ namespace Backend.Tests
         [InlineData("sheet.xlsx", "XLS")]
         [InlineData("bill.pdf", "PDF")]
         [InlineData("notes.txt", "TXT")]
+        [InlineData("letter.docx", "DOC")]
+        [InlineData("report.", "UNKNOWN")]
         [InlineData("README", "UNKNOWN")]
         [InlineData("movie.mp4", "UNKNOWN")]
         public void FileTypeComesFromTheExtension(string name, string code)
