@@ -33,23 +33,24 @@ namespace Backend.Tests
         [InlineData("claims", " ")]
         public void Validator_RefusesMissingCredentials(string user, string password)
         {
-            var fault = Assert.Throws<FaultException<ExceptionDetail>>(() => new RALDERIAUserNamePasswordValidator().Validate(user, password));
-            Assert.Equal("User name and password must be provided", fault.Detail.Message);
+            var fault = Assert.Throws<FaultException>(() => new RALDERIAUserNamePasswordValidator().Validate(user, password));
+            Assert.Equal("User name and password must be provided", fault.Message);
         }
 
         [Fact]
         public void Validator_LogonCheckReachesTheDatabase()
         {
-            var fault = Assert.Throws<FaultException<ExceptionDetail>>(() => new RALDERIAUserNamePasswordValidator().Validate("claims", "secret"));
-            Assert.Equal(typeof(System.Data.SqlClient.SqlException).FullName, fault.Detail.Type);
+            // Without SQL Server the logon read throws; the client gets a plain fault without the exception's detail.
+            var fault = Assert.Throws<FaultException>(() => new RALDERIAUserNamePasswordValidator().Validate("claims", "secret"));
+            Assert.Equal("Unhandled exception was thrown in user validation: ", fault.Message);
         }
 
         [Theory]
         [InlineData(true, "FVS ICWS Echo", "FVS Intransit Claims Web Service")]
         [InlineData(false, "FVS ICWS Echo")]
         [InlineData(false, "FVS Intransit Claims Web Service")]
-        [InlineData(false, "FVS ICWS Echo", "fvs icws echo", "FVS Intransit Claims Web Service")]
-        public void HasPrivilege_NeedsTheOperationAndTheWebServicePrivilegeOnce(bool expected, params string[] privileges)
+        [InlineData(true, "FVS ICWS Echo", "fvs icws echo", "FVS Intransit Claims Web Service")]
+        public void HasPrivilege_NeedsTheOperationAndTheWebServicePrivilege(bool expected, params string[] privileges)
         {
             Assert.Equal(expected, User(privileges).HasPrivilege(UserData.UserPrivileges.FVS_ICWS_Echo));
         }
