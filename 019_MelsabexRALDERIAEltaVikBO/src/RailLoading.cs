@@ -317,10 +317,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 h.UpdateLoadForSwap(h.RailCarIdentifier, this.StringLoadingPosition, h.DestinationLocationID, userID, h.RailEquipmentID);
                 //update our row second.
                 this.UpdateLoadForSwap(this.RailCarIdentifier, this.StringLoadingPosition - 1, this.DestinationLocationID, userID, this.RailEquipmentID);
-                // The local position is stepped down after the swap, because UpdateLoadForSwap has
-                // already set it to the same value. This leaves this object one further step up
-                // than what was saved to the database.
-                this.StringLoadingPosition -= 1;
+                // UpdateLoadForSwap has already set the local position to the saved value.
             }
         }
         /// <summary>
@@ -344,10 +341,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 h.UpdateLoadForSwap(h.RailCarIdentifier, this.StringLoadingPosition, h.DestinationLocationID, userID, h.RailEquipmentID);
                 //update our row second.
                 this.UpdateLoadForSwap(this.RailCarIdentifier, this.StringLoadingPosition + 1, this.DestinationLocationID, userID, this.RailEquipmentID);
-                // The local position is stepped up after the swap, because UpdateLoadForSwap has
-                // already set it to the same value. This leaves this object one further step down
-                // than what was saved to the database.
-                this.StringLoadingPosition += 1;
+                // UpdateLoadForSwap has already set the local position to the saved value.
             }
         }
         #endregion
