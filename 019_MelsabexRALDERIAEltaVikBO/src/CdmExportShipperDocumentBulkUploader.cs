@@ -63,13 +63,16 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
         /// <summary>
         /// Returns the count of non-empty lines, not the number that passed; errorList,
-        /// validatedList and returnedValues are not cleared, so results pile up across calls.
+        /// validatedList and returnedValues hold the latest check only.
         /// </summary>
         public int checkText(string vinList)
         {
             try
             {
                 exportShipperDocuments.Clear();
+                returnedValues.Clear();
+                errorList.Clear();
+                validatedList.Clear();
                 string[] vins = vinList.Split(new string[] { "\n", "\r\n" }, StringSplitOptions.RemoveEmptyEntries);
                 int count = vins.Length;
                 parseVins(vins);
@@ -89,6 +92,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             try
             {
                 exportShipperDocuments.Clear();
+                returnedValues.Clear();
+                errorList.Clear();
+                validatedList.Clear();
                 string[] haulawayNumbers = haulawayNumberList.Split(new string[] { "\n", "\r\n" }, StringSplitOptions.RemoveEmptyEntries);
                 int count = haulawayNumbers.Length;
                 parseHaulaways(haulawayNumbers, startDepartureDateRange, endDepartureDateRange, originLocationID, transportationModeID);
