@@ -64,12 +64,14 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 var createdByUser = _securityManager.spUserGetByID(CreatedUserID).FirstOrDefault();
                 // The display form is "Last, First(UserName)", with no space before the
                 // parenthesis.
-                CreatedByUserName = createdByUser.LastName+", "+createdByUser.FirstName + "(" + createdByUser.UserName + ")";
+                if (createdByUser != null)
+                    CreatedByUserName = createdByUser.LastName+", "+createdByUser.FirstName + "(" + createdByUser.UserName + ")";
             }
             if (DisabledUserID != null && DisabledUserID != 0)
             {
                 var userDisabled = _securityManager.spUserGetByID(DisabledUserID).FirstOrDefault();
-                DisabledUserName = userDisabled.LastName + ", " + userDisabled.FirstName + "(" + userDisabled.UserName + ")";
+                if (userDisabled != null)
+                    DisabledUserName = userDisabled.LastName + ", " + userDisabled.FirstName + "(" + userDisabled.UserName + ")";
             }
         }
 

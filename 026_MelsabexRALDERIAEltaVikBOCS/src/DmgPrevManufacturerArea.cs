@@ -71,14 +71,20 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             {
                 spUserGetByID_Result createdUser = _securityManager.spUserGetByID(this.CreatedUserID).FirstOrDefault();
                 // Produces names shaped like "Smith, Ann(asmith)"; a user ID with no matching user
-                // throws here.
-                this.CreatedByUserName = createdUser.LastName + ", " + createdUser.FirstName + "(" + createdUser.UserName + ")";
+                // leaves the name null.
+                if (createdUser != null)
+                {
+                    this.CreatedByUserName = createdUser.LastName + ", " + createdUser.FirstName + "(" + createdUser.UserName + ")";
+                }
             }
 
             if (this.DisabledUserID != null && this.DisabledUserID != 0)
             {
                 spUserGetByID_Result disabledUser = _securityManager.spUserGetByID(this.DisabledUserID).FirstOrDefault();
-                this.DisabledUserName = disabledUser.LastName + ", " + disabledUser.FirstName + "(" + disabledUser.UserName + ")";
+                if (disabledUser != null)
+                {
+                    this.DisabledUserName = disabledUser.LastName + ", " + disabledUser.FirstName + "(" + disabledUser.UserName + ")";
+                }
             }
         }
 

@@ -75,7 +75,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             {
                 var user = _securityManager.spUserGetByID(CreatedUserID).FirstOrDefault();
                 // The format is "Last, First(UserName)", with no space before the parenthesis.
-                CreatedByUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                if (user != null)
+                    CreatedByUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
             }
             CustomerID = result.fdCustomerID;
             DaysEstimatedDwell = result.fdDaysEstimatedDwell;
@@ -83,14 +84,16 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             if ((DisabledUserID != null) && (DisabledUserID != 0))
             {
                 var user = _securityManager.spUserGetByID(DisabledUserID).FirstOrDefault();
-                DisabledUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                if (user != null)
+                    DisabledUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
             }
             EndEffectiveDate = result.fdEndEffectiveDate;
             LastModifiedUserID = result.fdModifiedLastByUserID;
             if ((LastModifiedUserID != null) && (LastModifiedUserID != 0))
             {
                 var user = _securityManager.spUserGetByID(LastModifiedUserID).FirstOrDefault();
-                LastModifiedUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
+                if (user != null)
+                    LastModifiedUserName = user.LastName + ", " + user.FirstName + "(" + user.UserName + ")";
             }
             LocationID = result.fdLocationID;
             ManufacturerModelID = result.fdManufacturerModelID;

@@ -78,12 +78,14 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             if (this.CreatedUserID != 0 && this.CreatedUserID != null)
             {
                 var createdUser = _securityManager.spUserGetByID(this.CreatedUserID).FirstOrDefault();
-                this.CreatedByUserName = createdUser.LastName + ", " + createdUser.FirstName + "(" + createdUser.UserName + ")";
+                if (createdUser != null)
+                    this.CreatedByUserName = createdUser.LastName + ", " + createdUser.FirstName + "(" + createdUser.UserName + ")";
             }
             if (this.EndUserID != 0 && this.EndUserID != null)
             {
                 var endUser = _securityManager.spUserGetByID(this.EndUserID).FirstOrDefault();
-                this.EndUserName = endUser.LastName + ", " + endUser.FirstName + "(" + endUser.UserName + ")";
+                if (endUser != null)
+                    this.EndUserName = endUser.LastName + ", " + endUser.FirstName + "(" + endUser.UserName + ")";
             }
         }
 
