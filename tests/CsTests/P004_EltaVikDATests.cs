@@ -1,5 +1,7 @@
 using System;
 using System.Data;
+using System.Data.SqlClient;
+using Melsabex.Transactions;
 using Xunit;
 using BE = Melsabex.RALDERIA.EltaVik.BusinessEntity;
 using DA = Melsabex.RALDERIA.EltaVik.DA;
@@ -37,6 +39,32 @@ namespace Backend.Tests
         {
             var ex = Assert.Throws<Exception>(() => new DA.PendingLoadAssignment().Insert(new BE.PendingLoadAssignment { VehicleID = 5 }));
             Assert.Contains("VehicleCarrierID is required", ex.Message);
+        }
+
+        // A second call on the same instance must reach the (unreachable) server again instead of
+        // failing on parameters left by the first call.
+        [Fact]
+        public void ReusedInstancesSendTheirCallsAgain()
+        {
+            var colorCode = new DA.ManufacturerColorCode();
+            var region = new DA.Region();
+            var shipperOverride = new DA.CdMExportShipperDocumentOverride();
+            var calls = new Action[]
+            {
+                () => colorCode.Select(3, new BE.ManufacturerColorCode()),
+                () => colorCode.Select(new BE.ManufacturerColorCode(), 1, "K", "RED", "Red", 48),
+                () => colorCode.Insert(new BE.ManufacturerColorCode(), 48),
+                () => region.getObjectProperties(4, new BE.Region()),
+                () => shipperOverride.Insert(new BE.CdMExportShipperDocumentOverride { VehicleID = 5 }),
+            };
+            using (new CnScope())
+            {
+                foreach (Action call in calls)
+                {
+                    Assert.ThrowsAny<SqlException>(call);
+                    Assert.ThrowsAny<SqlException>(call);
+                }
+            }
         }
     }
 }
