@@ -148,5 +148,35 @@ namespace Backend.Tests
             Assert.True(cmp.Equals(new Log_EntityField { ID = 1, EntityTypeID = 2, FieldName = "a" }, new Log_EntityField { ID = 9, EntityTypeID = 2, FieldName = "a" }));
             Assert.False(cmp.Equals(new Log_EntityField { ID = 1, FieldName = "a" }, null));
         }
+
+        [Fact]
+        public void StagedForShipmentKeepsOnlyTheLatestParse()
+        {
+            var s = new StagedForShipment(1, 2, 3, "op", 1, "");
+            s.checkText("A1,B1\nA1,B1\n,Z9\n");
+            s.checkText("C3,D4\n");
+            Assert.Empty(s.ErrorList);
+            Assert.Equal("C3,D4" + Environment.NewLine, s.OutputText);
+            Assert.Equal("", s.Messages);
+        }
+
+        [Fact]
+        public void SavesWithMissingRequiredValuesFailValidationBeforeTheDatabase()
+        {
+            Assert.Equal("CustomerID Is Required", Assert.Throws<ValidationException>(() => new WholeSalePlan().Save()).Message);
+            Assert.Equal("Color Code Type is required.", Assert.Throws<ValidationException>(() => new ManufacturerColorCode().SaveType()).Message);
+        }
+
+        [Fact]
+        public void FieldChangeLogSkipsUnknownFieldsAndDedupesByFieldName()
+        {
+            var l = (Logged)FormatterServices.GetUninitializedObject(typeof(Logged));
+            l.FieldsOfInterest = new List<Log_EntityField> { new Log_EntityField { ObjectKey = "Gone" }, new Log_EntityField { ObjectKey = "Count" } };
+            l.Capture();
+            Assert.Equal(new[] { null, "0" }, l.FieldsOfInterest.Select(f => f.InitialValue));
+
+            var fields = new[] { new Log_EntityField { ID = 1, EntityTypeID = 2, FieldName = "a" }, new Log_EntityField { ID = 9, EntityTypeID = 2, FieldName = "a" } };
+            Assert.Single(fields.Distinct(new Log_EntityFieldComparer()));
+        }
     }
 }
