@@ -86,6 +86,31 @@ namespace Backend.Tests
         }
 
         [Fact]
+        public void ShippingInstructionsWithUnsetFieldsAreValidatedAndAnEmptyOneIsNotInserted()
+        {
+            Assert.Null(Call(new VehicleShippingInstructions { VehicleID = 5, DriverName = "Smith" }, "ValidateInsert"));
+            // Nothing to store: Save returns before any database call.
+            var empty = new VehicleShippingInstructions { VehicleID = 5 };
+            empty.Save(1);
+            Assert.Equal(0, empty.ID);
+        }
+
+        [Fact]
+        public void WorkOrderItemWithoutQCNamePassesValidation()
+        {
+            Assert.Null(Call(new Melsabex.RALDERIA.EltaVik.BO.CS.VehicleWorkOrderItem { ID = 10, LocationID = 5, CustomerOptionActionID = 2 }, "ValidateUpdate"));
+        }
+
+        [Fact]
+        public void CompletingAWorkOrderItemMarksItCompletedBeforeItIsSaved()
+        {
+            var item = new Melsabex.RALDERIA.EltaVik.BO.CS.VehicleWorkOrderItem { ID = 10, LocationID = 5, CustomerOptionActionID = 2 };
+            // The save itself stops at the database.
+            Assert.NotNull(Record.Exception(() => item.Complete("J. Smith", new DateTime(2024, 5, 1), 0, null)));
+            Assert.True(item.Completed);
+        }
+
+        [Fact]
         public void RouteWithoutETAIsNotReEstimatedBeforeItsFirstYardDeparture()
         {
             // Returns before any leg is read from the database.
