@@ -63,13 +63,16 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
         /// <summary>
         /// Returns the count of non-empty lines, not the number that passed; errorList,
-        /// validatedList and returnedValues are not cleared, so results pile up across calls.
+        /// validatedList and returnedValues hold the latest check only.
         /// </summary>
         public int checkText(string vinList)
         {
             try
             {
                 exportShipperDocuments.Clear();
+                returnedValues.Clear();
+                errorList.Clear();
+                validatedList.Clear();
                 string[] vins = vinList.Split(new string[] { "\n", "\r\n" }, StringSplitOptions.RemoveEmptyEntries);
                 int count = vins.Length;
                 parseVins(vins);
@@ -89,6 +92,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             try
             {
                 exportShipperDocuments.Clear();
+                returnedValues.Clear();
+                errorList.Clear();
+                validatedList.Clear();
                 string[] haulawayNumbers = haulawayNumberList.Split(new string[] { "\n", "\r\n" }, StringSplitOptions.RemoveEmptyEntries);
                 int count = haulawayNumbers.Length;
                 parseHaulaways(haulawayNumbers, startDepartureDateRange, endDepartureDateRange, originLocationID, transportationModeID);
@@ -200,10 +206,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                                         );
                                         }
                                     }
-                                    else
+                                    else if (exportShipper.Properties.EDIDateSent != null && exportShipper.Properties.EDIDateSent != DateTime.MinValue)
                                     {
-                                        // Held documents are accepted with a warning here without
-                                        // checking the send date, unlike in parseVins.
+                                        // Held documents that were sent are accepted with a
+                                        // warning, as in parseVins.
                                         validatedList.Add(haulawayNumber);
                                         exportShipperDocuments.Add(exportShipper);
                                         returnedValues.Add(new returnedValue
@@ -212,6 +218,19 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                                             Haulaway = haulawayNumber,
                                             VIN = vin,
                                             result = "WARNING: Ready To Submit/On Hold",
+                                            URL = ""
+                                        }
+                                    );
+                                    }
+                                    else
+                                    {
+                                        errorList.Add(haulawayNumber);
+                                        returnedValues.Add(new returnedValue
+                                        {
+                                            ShipperNumber = exportShipper.Properties.ShipperNumber,
+                                            Haulaway = haulawayNumber,
+                                            VIN = vin,
+                                            result = "ERROR: Already queued/On Hold",
                                             URL = ""
                                         }
                                     );

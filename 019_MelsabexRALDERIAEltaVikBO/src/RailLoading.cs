@@ -317,10 +317,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 h.UpdateLoadForSwap(h.RailCarIdentifier, this.StringLoadingPosition, h.DestinationLocationID, userID, h.RailEquipmentID);
                 //update our row second.
                 this.UpdateLoadForSwap(this.RailCarIdentifier, this.StringLoadingPosition - 1, this.DestinationLocationID, userID, this.RailEquipmentID);
-                // The local position is stepped down after the swap, because UpdateLoadForSwap has
-                // already set it to the same value. This leaves this object one further step up
-                // than what was saved to the database.
-                this.StringLoadingPosition -= 1;
+                // UpdateLoadForSwap has already set the local position to the saved value.
             }
         }
         /// <summary>
@@ -344,10 +341,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 h.UpdateLoadForSwap(h.RailCarIdentifier, this.StringLoadingPosition, h.DestinationLocationID, userID, h.RailEquipmentID);
                 //update our row second.
                 this.UpdateLoadForSwap(this.RailCarIdentifier, this.StringLoadingPosition + 1, this.DestinationLocationID, userID, this.RailEquipmentID);
-                // The local position is stepped up after the swap, because UpdateLoadForSwap has
-                // already set it to the same value. This leaves this object one further step down
-                // than what was saved to the database.
-                this.StringLoadingPosition += 1;
+                // UpdateLoadForSwap has already set the local position to the saved value.
             }
         }
         #endregion
@@ -614,12 +608,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 throw new Exception("Unable to update deck capacity. The current fill is greater than the new Capacity.");
             // Delta is the new availability: new capacity minus current fill. Example: capacity
             // 10, availability 4 gives fill 6; a new capacity of 8 gives Delta 2. The local
-            // Capacity is set, but the local Availability is left as it was.
+            // Capacity and Availability are both set.
             int Delta = (newCapacity - (this.Capacity - this.Availability));
             RailLoading db = new RailLoading();
 
             this.Capacity = newCapacity;
             db.Deck_UpdateCapacity(ID, newCapacity, Delta);
+            this.Availability = Delta;
         }
 
         public void Delete()
