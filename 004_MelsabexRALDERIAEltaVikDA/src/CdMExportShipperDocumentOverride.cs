@@ -244,7 +244,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 
             // Default database
             if (htbParms.ContainsKey("@VehicleID"))
-                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spExportShippingDocumentOverwriteSelectAllByVehicleID]", htbParms, 2, CommandType.StoredProcedure, "");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spExportShippingDocumentOverwriteSelectAllByVehicleID]", htbParms, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
             else
                 throw new Exception("SelectAllByVehicleID() procedure requires VehicleID which was not provided");
         }
@@ -253,7 +253,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             // Default database
             if (m_htbSelectParams.ContainsKey("@VehicleID"))
-                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spExportShippingDocumentOverwriteSelectMostRecentByVehicleID]", m_htbSelectParams, 2, CommandType.StoredProcedure, "");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spExportShippingDocumentOverwriteSelectMostRecentByVehicleID]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
             else
                 throw new Exception("SelectMostRecentByVehicleID() procedure requires VehicleID which was not provided");
         }
@@ -264,7 +264,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             // Default database
             if (m_htbSelectParams.ContainsKey("@ExportShippingDocumentOverwriteID"))
-            return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spExportShippingDocumentOverwriteSelectByID]", m_htbSelectParams, 2, CommandType.StoredProcedure, "");
+            return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spExportShippingDocumentOverwriteSelectByID]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
             else
                 throw new Exception("SelectByOverwriteID() procedure requires @ExportShippingDocumentOverwriteID which was not provided");
         }
@@ -273,7 +273,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             // Default database
             if (m_htbSelectParams.ContainsKey("@VINs"))
-                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRPTTalvedexShippingDocumentSelect]", m_htbSelectParams, 2, CommandType.StoredProcedure, "");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRPTTalvedexShippingDocumentSelect]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
             else
                 throw new Exception("SelectCurrentExportShipper() procedure requires @VINs which was not provided");
         }
@@ -303,7 +303,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 
             // Default database
             
-                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRPTVehicleShippingDocumentHistory]", htbParms, 2, CommandType.StoredProcedure, "");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRPTVehicleShippingDocumentHistory]", htbParms, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
             
 
         }

@@ -42,7 +42,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
 
             // Default database
-            return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRouteDefinitionSelectAll]", (Hashtable)null, 2, CommandType.StoredProcedure, "");
+            return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRouteDefinitionSelectAll]", (Hashtable)null, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
 
         }
 
@@ -181,7 +181,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         private IDataReader Select()
         {
             if (m_htbSelectParams.ContainsKey("@RouteCodeID"))
-                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRouteDefinitionSelectByID]", m_htbSelectParams, 2, CommandType.StoredProcedure, "");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[CdM].[spRouteDefinitionSelectByID]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "");
             else
                 throw new Exception("Select() procedure requires @RouteCodeID which was not provided");
         }

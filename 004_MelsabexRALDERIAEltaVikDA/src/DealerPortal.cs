@@ -47,7 +47,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[routeReports].[spVehicleETASummaryInTransit]",
                     parameters,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure,
                     String.Empty);
         }
@@ -73,7 +73,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[routeReports].[spVehicleETASummaryArrived]",
                     parameters,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure,
                     String.Empty);
         }
@@ -101,7 +101,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[dbo].[spInboundVehicleDetailsByShipToLocationID]",
                     htbSelectParams,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure, "");
         }
 
@@ -123,7 +123,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[dbo].[spInboundVINTransitDetails]",
                     htbSelectParams,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure, "");
         }
 
@@ -143,7 +143,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[routeReports].[spVehicleETASummaryVehicleLegs]",
                     parameters,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure,
                     String.Empty);
         }

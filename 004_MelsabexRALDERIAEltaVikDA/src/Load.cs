@@ -271,7 +271,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         #region Database Calls
         private IDataReader SelectLoadVehicles()
         {
-            return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spLoadVehicleSelectAllByLoadID]", m_htbSelectParams, 2, CommandType.StoredProcedure, "tbLoadVehicle");
+            return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spLoadVehicleSelectAllByLoadID]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "tbLoadVehicle");
         }
 
         private void DeleteLVFromLoad()

@@ -123,7 +123,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@LocationID"))
             {
-                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spLocationSelectByLocationID]", m_htbSelectParams, 2, CommandType.StoredProcedure, "tbLocation");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spLocationSelectByLocationID]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "tbLocation");
             }
             else
             {
@@ -135,7 +135,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@SPLC"))
             {
-                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spLocationSelectBySPLC]", m_htbSelectParams, 2, CommandType.StoredProcedure, "tbLocation");
+                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spLocationSelectBySPLC]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR, CommandType.StoredProcedure, "tbLocation");
             }
             else
             {

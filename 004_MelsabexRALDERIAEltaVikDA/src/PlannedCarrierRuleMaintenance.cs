@@ -231,7 +231,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                 "RALDERIA",
                 "[dbo].[spPlannedCarrierRuleSelect]",
                 m_htbSelectParams,
-                2,
+                (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                 CommandType.StoredProcedure, "");
         }
     }

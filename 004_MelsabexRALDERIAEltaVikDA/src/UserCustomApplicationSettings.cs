@@ -20,11 +20,11 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             Hashtable cdHashtable = new Hashtable();
             cdHashtable.Add("@UserID", userID);
             cdHashtable.Add("@ConfigKey", WELCOMEMESSAGEKEY);
-            // GetData is called with 2 and an empty string as its last arguments, and the result
+            // GetData is called with RETURN_DR and an empty string as its last arguments, and the result
             // is cast to IDataReader; the cast throws if GetData returns another type.
             return (System.Data.IDataReader)SqlData.GetData("RALDERIA",
                                        "[config].[spUserCustomApplicationSettingFetchByUserIDConfigurationKey]",
-                                       cdHashtable, 2, System.Data.CommandType.StoredProcedure, "");
+                                       cdHashtable, (int)SqlData.ACTION_OPTIONS.RETURN_DR, System.Data.CommandType.StoredProcedure, "");
         }
         
     }

@@ -276,7 +276,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@VehicleID"))
             {
-                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehicleSelect]", m_htbSelectParams, 2,
+                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehicleSelect]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                                                     CommandType.StoredProcedure, "tbVehicle");
             }
             throw new Exception("@VehicleID must be set when calling the fetch by vehicleid procedure");
@@ -286,7 +286,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@WholeVIN"))
             {
-                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehicleSelectByWholeVIN]", m_htbSelectParams, 2,
+                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehicleSelectByWholeVIN]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                                                     CommandType.StoredProcedure, "tbVehicle");
             }
             throw new Exception("@WholeVIN must be set when calling the fetch by vin procedure");
@@ -324,7 +324,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         private IDataReader SelectPlannedCarriersByVehicleID() {
             if (m_htbSelectParams.ContainsKey("@VehicleID"))
             {
-                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehiclePlannedCarrierSelectByVehicleID]", m_htbSelectParams, 2,
+                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehiclePlannedCarrierSelectByVehicleID]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                                                     CommandType.StoredProcedure, "tbVehicle");
             }
             throw new Exception("@VehicleID must be set when calling SelectPlannedCarriersByVehicleID");

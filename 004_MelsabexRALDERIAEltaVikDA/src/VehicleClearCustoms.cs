@@ -106,7 +106,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@VehicleID"))
             {
-                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehicleClearCustomsSelect]", m_htbSelectParams, 2,
+                return (IDataReader)SqlData.GetData("RALDERIA", "[dbo].[spVehicleClearCustomsSelect]", m_htbSelectParams, (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                                                     CommandType.StoredProcedure, "tbVehicleClearCustoms");
             }
             throw new Exception("@VehicleID must be set when calling the fetch by vehicleid procedure");

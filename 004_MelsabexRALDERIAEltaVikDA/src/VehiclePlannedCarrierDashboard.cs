@@ -69,7 +69,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                         "RALDERIA",
                         "[dbo].[spVehiclePlannedCarrierDashboardSelect]",
                         m_htbSelectParameters,
-                        2,
+                        (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                         CommandType.StoredProcedure, "");
             }
             else
@@ -88,7 +88,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                         "RALDERIA",
                         "[dbo].[spVehiclePlannedCarrierDashboardTalvedexSelect]",
                         m_htbSelectParameters,
-                        2,
+                        (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                         CommandType.StoredProcedure, "");
             }
             else

@@ -282,7 +282,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[dbo].[spVesselSelectByVesselName]",
                     m_htbSelectParams,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure, "");
             }
             else
@@ -305,7 +305,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[dbo].[spVesselSelectByID]",
                     m_htbSelectParams,
-                    2,
+                    (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                     CommandType.StoredProcedure, "");
             }
             else
