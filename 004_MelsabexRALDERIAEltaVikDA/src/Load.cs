@@ -46,11 +46,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                 // reload, because the same parameter table is sent to spLoadSelect and would
                 // otherwise carry them along with @LoadID.
                 m_htbSelectParams.Clear();
-                ((BusinessEntity.Load)objLoad).setLoadID(intLoadID);
-                // Typed as the base Load so the call binds to the (Int32, BusinessEntity.Load)
-                // overload and fills only the basic properties.
-                BusinessEntity.Load objLoadTemp = objLoad;
-                getObjectInfo(intLoadID, objLoadTemp);
+                objLoad.setLoadID(intLoadID);
+                getObjectInfo(intLoadID, objLoad);
             }
         }
 
@@ -67,9 +64,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                 // The name, customer and date parameters must be removed before the reload by id,
                 // since the table is shared with spLoadSelect.
                 m_htbSelectParams.Clear();
-                ((BusinessEntity.Load)objLoad).setLoadID(intLoadID);
-                BusinessEntity.Load objLoadTemp = objLoad;
-                getObjectInfo(intLoadID, objLoadTemp);
+                objLoad.setLoadID(intLoadID);
+                getObjectInfo(intLoadID, objLoad);
             }
         }
 
@@ -89,9 +85,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                 // The ship parameters must be removed before the reload by id, since the table is
                 // shared with spLoadSelect.
                 m_htbSelectParams.Clear();
-                ((BusinessEntity.Load)objLoad).setLoadID(intLoadID);
-                BusinessEntity.Load objLoadTemp = objLoad;
-                getObjectInfo(intLoadID, objLoadTemp);
+                objLoad.setLoadID(intLoadID);
+                getObjectInfo(intLoadID, objLoad);
             }
         }
 

@@ -65,11 +65,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 			using(TxScope ts = new TxScope(TransactionScopeOption.RequiresNew)) {	//start new trans
 				using (DataSet ds = Select())
 				{
-					// basic and objLVData are the same object, so the base fields set here are
-					// already on the derived entity and the cast back cannot fail.
-					Melsabex.RALDERIA.EltaVik.BusinessEntity.LoadVehicle basic = objLVData;
-					this.setPropertiesBasic(ds,basic);
-					objLVData = (BelviriaLoadVehicle)basic;
+					this.setPropertiesBasic(ds,objLVData);
 					DataTable dt = ds.Tables[0];
 					// With several rows the last row's securement and accessories win. With no
 					// rows the entity keeps its earlier values.
@@ -130,7 +126,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 			 m_htbUpdateParams.Add( "@Accessories",objLV.Accessories );
 			 setUpdateBasicParameters(objLV);
 			 Update();
-			 return ((Melsabex.RALDERIA.EltaVik.BusinessEntity.LoadVehicle)objLV).LoadVehicleID;
+			 return objLV.LoadVehicleID;
 		}
 
 		public virtual int Update(Melsabex.RALDERIA.EltaVik.BusinessEntity.LoadVehicle objLV) {
