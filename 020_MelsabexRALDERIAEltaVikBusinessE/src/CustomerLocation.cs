@@ -14,10 +14,7 @@ namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
         private string m_strCustomerLocationCode2;
         private string m_strRampCode;
         private bool m_blnAutoYardArrive;
-        /// <summary>
-        /// Despite the str prefix, this field is a bool and backs the ClearCustoms flag.
-        /// </summary>
-        private bool m_strClearCustoms;
+        private bool m_blnClearCustoms;
         private string m_strClearCustomsType;
         #endregion
 
@@ -148,12 +145,12 @@ namespace Melsabex.RALDERIA.EltaVik.BusinessEntity
         {
             get
             {
-                return m_strClearCustoms;
+                return m_blnClearCustoms;
             }
 
             set
             {
-                m_strClearCustoms = value;
+                m_blnClearCustoms = value;
             }
         }
 
