@@ -174,7 +174,7 @@ Public Class ParamCache
 
             CacheReadWriteLock.AcquireReaderLock(Timeout.Infinite)
             ' Clones let callers set Value and Direction without altering the cached copy.
-            Return DirectCast(CloneParameters(DirectCast(Cache.Item(HashKey), SqlParameter())), SqlParameter())
+            Return CloneParameters(DirectCast(Cache.Item(HashKey), SqlParameter()))
 
         Finally
 
