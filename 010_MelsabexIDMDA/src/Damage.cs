@@ -345,7 +345,7 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@Severity",strSeverity );
             int intRetval = (int)SqlData.RunSql("EDIIDM", "export.spInsertStageInspection", arrParams, CommandType.StoredProcedure)["@RETURN_VALUE"];
 
-            return (int)intRetval;
+            return intRetval;
             
         }
         #endregion
@@ -370,7 +370,7 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@Severity", strSeverity);
             int intRetval = (int)SqlData.RunSql("EDIIDM", "export.spInsertStageInspectionDuplicate", arrParams, CommandType.StoredProcedure)["@RETURN_VALUE"];
 
-            return (int)intRetval;
+            return intRetval;
 
         }
         #endregion
@@ -385,7 +385,7 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@StageInspectionID", intStageInspectionID);
             arrParams.Add("@EDIPartnerID", intPartnerID);
             int intReturn = (int)SqlData.RunSql("EDIIDM", "export.spInsertStageInspectionBatch", arrParams, CommandType.StoredProcedure)["@RETURN_VALUE"];
-            return (int)intReturn;
+            return intReturn;
         }
         #endregion
         #region UpdateDamageEDISent
@@ -398,7 +398,7 @@ namespace Melsabex.IDM.DA
             Hashtable arrParams = new Hashtable(1);
             arrParams.Add("@DamageID", intDamageID);
             int intReturn = (int)SqlData.RunSql("IDM", "dbo.spDamageUpdateSentFlag", arrParams, CommandType.StoredProcedure)["@RETURN_VALUE"];
-            return (int)intReturn;
+            return intReturn;
            
         }
         #endregion     
