@@ -41,7 +41,7 @@ Public Class ParamCache
     Public Shared Function GetSpInCache(ByVal ApplicationName As String, ByVal StoredProcedure As String) As String()
 
         Dim aryRet() As String
-        Dim ary() As String = {Nothing, Nothing}
+        Dim aryKeyParts() As String = {Nothing, Nothing}
         Dim Enumerator As IDictionaryEnumerator = Cache.GetEnumerator
 
         '*******************************************************************************
@@ -55,15 +55,15 @@ Public Class ParamCache
             While Enumerator.MoveNext
                 Dim booItemCameFromDesiredApplication As Boolean = False
 
-                ' ary(0) is the connection string and ary(1) is the procedure name. Matching
-                ' relies on neither part containing "|".
-                ary = CType(Enumerator.Key, String).Split(CChar("|"))
+                ' aryKeyParts(0) is the connection string and aryKeyParts(1) is the procedure name.
+                ' Matching relies on neither part containing "|".
+                aryKeyParts = CType(Enumerator.Key, String).Split(CChar("|"))
 
-                If ary(0) = strConStr Then
+                If aryKeyParts(0) = strConStr Then
                     ' A blank StoredProcedure lists every cached procedure for the application.
                     ' Otherwise the name must match exactly, case included.
                     If Trim(StoredProcedure).Length > 0 Then
-                        If ary(1) = StoredProcedure Then
+                        If aryKeyParts(1) = StoredProcedure Then
                             booItemCameFromDesiredApplication = True
                         End If
                     Else
@@ -79,7 +79,7 @@ Public Class ParamCache
                     Else
                         ReDim Preserve aryRet(UBound(aryRet) + 1)
                     End If
-                    aryRet(UBound(aryRet)) = ary(1)
+                    aryRet(UBound(aryRet)) = aryKeyParts(1)
                 End If
 
             End While
@@ -231,14 +231,14 @@ Public Class ParamCache
 
             Dim i As Integer
             Dim intCount As Integer = OrigParams.Length - 1
-            Dim tmp(intCount) As SqlParameter
+            Dim aryClones(intCount) As SqlParameter
 
             For i = 0 To intCount
                 ' The ICloneable cast is needed because SqlParameter implements Clone explicitly.
-                tmp(i) = DirectCast(DirectCast(OrigParams(i), ICloneable).Clone(), SqlParameter)
+                aryClones(i) = DirectCast(DirectCast(OrigParams(i), ICloneable).Clone(), SqlParameter)
             Next
 
-            Return tmp
+            Return aryClones
 
         End If
 

@@ -77,9 +77,9 @@ As Hashtable
 
     Public Shared Function OpenConnection(ByVal App As String) As SqlConnection
         ' The caller owns this open connection and must close it.
-        Dim R As New SqlConnection(ConfigCache.GetConStr(App))
-        R.Open()
-        Return R
+        Dim cn As New SqlConnection(ConfigCache.GetConStr(App))
+        cn.Open()
+        Return cn
     End Function
     Private Shared Function GetManagedConnection(ByVal App As String) As Connection
         Return Connection.Open(Transactions.ConnectionType.SqlConnection, ConfigCache.GetConStr(App))
@@ -370,12 +370,12 @@ As DataSet
         Next
 
         If Not ParameterValues Is Nothing Then
-            Dim HT As IDictionaryEnumerator = ParameterValues.GetEnumerator
-            While HT.MoveNext
+            Dim Enumerator As IDictionaryEnumerator = ParameterValues.GetEnumerator
+            While Enumerator.MoveNext
                 ' Keys must match derived names including "@", e.g. "@OrderId". An unknown name
                 ' throws. A parameter given no value is not sent, so the procedure's default
                 ' applies or the call fails.
-                Command.Parameters(HT.Key).Value = HT.Value
+                Command.Parameters(Enumerator.Key).Value = Enumerator.Value
             End While
         End If
 
