@@ -234,7 +234,7 @@ As SqlDataReader
     ByVal App As String, _
     ByVal Sql As String, _
     Optional ByVal SqlParameters As Hashtable = Nothing, _
-    Optional ByVal ResultSetType As Integer = 2, _
+    Optional ByVal ResultSetType As Integer = ACTION_OPTIONS.RETURN_DR, _
     Optional ByVal SqlType As CommandType = CommandType.StoredProcedure, _
     Optional ByVal TableNames As String = "") _
 As Object
@@ -246,7 +246,7 @@ As Object
     ByVal Sql As String, _
     ByVal TypedDataSet As DataSet, _
     Optional ByVal SqlParameters As Hashtable = Nothing, _
-    Optional ByVal ResultSetType As Integer = 2, _
+    Optional ByVal ResultSetType As Integer = ACTION_OPTIONS.RETURN_DR, _
     Optional ByVal SqlType As CommandType = CommandType.StoredProcedure, _
     Optional ByVal TableNames As String = "", _
     Optional ByVal DataSetName As String = "") _
@@ -256,7 +256,7 @@ As Object
         Select Case ResultSetType
             Case 1
                 Return GetDataSet(App, Sql, TypedDataSet, SqlParameters, SqlType, TableNames, DataSetName)
-            Case 2
+            Case ACTION_OPTIONS.RETURN_DR
                 Return GetDataReader(App, Sql, SqlParameters, SqlType)
             Case Else
                 Throw New Exception("ResultSetType not yet supported.")
