@@ -143,7 +143,7 @@ Public Class Component
     ''' Instance method, unlike the other Shared lookups here, so it needs a Component instance.
     ''' The application ID is passed as a String.
     ''' </summary>
-    Public Function GetByApplicationID(ByVal intApplicationID As String, _
+    Public Function GetByApplicationID(ByVal strApplicationID As String, _
                         Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
 
         Dim hst As New Hashtable()
@@ -151,7 +151,7 @@ Public Class Component
 
         Try
 
-            hst.Add("@ApplicationID", intApplicationID)
+            hst.Add("@ApplicationID", strApplicationID)
 
             Using New CnScope()
                 'Do database i/o here.
