@@ -19,12 +19,12 @@ namespace Melsabex.IDM.DA
         /// Callers own the returned reader and have to dispose of it, since the connection stays
         /// open while it is read.
         /// </summary>
-        public static IDataReader GetCurrentPossessorByLoadIDAndTripNumber(int intLoadID, string strTrimNumber)
+        public static IDataReader GetCurrentPossessorByLoadIDAndTripNumber(int intLoadID, string strTripNumber)
         {
             Hashtable parmList = new Hashtable();
             parmList.Add("@LoadID", intLoadID);
-            // The strTrimNumber argument is bound to "@TripNumber".
-            parmList.Add("@TripNumber", strTrimNumber);
+            // The strTripNumber argument is bound to "@TripNumber".
+            parmList.Add("@TripNumber", strTripNumber);
             return SqlData.GetDataReader("IDM", "spPossessorGetByLoadIDAndTripNumber", parmList, CommandType.StoredProcedure);
         }
         public static IDataReader GetPossessorByVINHeaderID(int intVINHeaderID)
