@@ -12,10 +12,10 @@ namespace Melsabex.RALDERIA.EltaVik.Common.Page {
         /// form.
         /// </summary>
         public static Control GetPostBackControl(System.Web.UI.Page page) {
-            Control control1 = null;
+            Control postBackControl = null;
             string ctrlname = page.Request.Params.Get("__EVENTTARGET");
             if (ctrlname != null && ctrlname != String.Empty) {
-                control1 = page.FindControl(ctrlname);
+                postBackControl = page.FindControl(ctrlname);
             } else {
                 // The first form key that resolves to a Button wins, so form key order decides
                 // when several match.
@@ -26,17 +26,17 @@ namespace Melsabex.RALDERIA.EltaVik.Common.Page {
                     }
                 }
             }
-            if (control1 == null) {
+            if (postBackControl == null) {
                 for (int i = 0; i < page.Request.Form.Count; i++) {
                     // Image buttons post their click point as "name.x" and "name.y"; dropping the
                     // two-character suffix gives the control name.
                     if ((page.Request.Form.Keys[i].EndsWith(".x")) || (page.Request.Form.Keys[i].EndsWith(".y"))) {
-                        control1 = page.FindControl(page.Request.Form.Keys[i].Substring(0, page.Request.Form.Keys[i].Length - 2));
-                        return control1;
+                        postBackControl = page.FindControl(page.Request.Form.Keys[i].Substring(0, page.Request.Form.Keys[i].Length - 2));
+                        return postBackControl;
                     }
                 }
             }
-            return control1;
+            return postBackControl;
         }
     }
 }
