@@ -49,7 +49,6 @@ Public Class VehicleDealer
 
 
     End Function
-    '18369 -
     Public Shared Function FetchCurrentDealerID(ByVal intVehicleID As Integer) As Integer
 
         '** Create the parameter list.

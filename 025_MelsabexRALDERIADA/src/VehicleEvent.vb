@@ -290,7 +290,6 @@ Public Class VehicleEvent
             objParams, CommandType.StoredProcedure)
 
     End Function
-    '08183-2
     Public Shared Function SelectByGroupIDSourceRecordID(ByVal intVehicleID As Integer, ByVal intEventGroupID As Integer, _
                                                         ByVal intRecordSourceID As Integer, _
                                                         Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
@@ -337,7 +336,7 @@ Public Class VehicleEvent
 
         Return SqlData.GetDataReader(APP_RALDERIA, "spVehicleEventHistorybyVehicleID", h, CommandType.StoredProcedure)
     End Function
-    '08P028-7 add a function overload to support the return of Gridview
+    ' An overload to support the return of Gridview
     Public Shared Function FetchAllEventHistorybyVehicleID(ByVal intVehicleID As Integer, ByVal ResultSetType As ResultSetType) As Object
 
         Dim h As New Hashtable
