@@ -503,12 +503,12 @@ Public Class Location
             ' but "  " is stored as two spaces, unlike the fields above.
             .Add("@Address2", IIf(strAddress2 = "", DBNull.Value, strAddress2))
             .Add("@UsePrebay", blnUsePrebay)
-            .Add("@CountryID", CInt(intCountryID).ToDBNull())
+            .Add("@CountryID", intCountryID.ToDBNull())
             ' The default is True, so a caller that omits this argument saves the location
             ' with arrival inspection excluded.
             .Add("@ExcludeArrivalInspection", blnExcludeArrivalInspection)
-            .Add("@Longitude", CDbl(dblLongitude).ToDBNull())
-            .Add("@Latitude", CDbl(dblLatitude).ToDBNull())
+            .Add("@Longitude", dblLongitude.ToDBNull())
+            .Add("@Latitude", dblLatitude.ToDBNull())
         End With
 
         SqlData.RunSql(APP_NAME, "spLocationUpdate", htList, CommandType.StoredProcedure)
@@ -563,10 +563,10 @@ Public Class Location
             .Add("@TimeZoneID", IIf(intTimeZoneID = 0, DBNull.Value, intTimeZoneID))
             .Add("@Address2", IIf(strAddress2 = "", DBNull.Value, strAddress2))
             .Add("@UsePrebay", blnUsePrebay)
-            .Add("@CountryID", CInt(intCountryID).ToDBNull())
+            .Add("@CountryID", intCountryID.ToDBNull())
             .Add("@ExcludeArrivalInspection", blnExcludeArrivalInspection)
-            .Add("@Longitude", CDbl(dblLongitude).ToDBNull())
-            .Add("@Latitude", CDbl(dblLatitude).ToDBNull())
+            .Add("@Longitude", dblLongitude.ToDBNull())
+            .Add("@Latitude", dblLatitude.ToDBNull())
         End With
 
         htSp = SqlData.RunSql(APP_NAME, "spLocationInsert", htList, CommandType.StoredProcedure)
