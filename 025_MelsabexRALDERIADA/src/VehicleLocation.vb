@@ -267,7 +267,7 @@ Public Class VehicleLocation
     ht.Add("@WholeVIN", IIf(strWholeVIN.Trim.Length = 0, DBNull.Value, strWholeVIN))
 
     Return SqlData.GetData(APP_RALDERIA, _
-     "spVehicleLocationFetch", ht, 1, CommandType.StoredProcedure, "")
+     "spVehicleLocationFetch", ht, ResultSetType.DataSet, CommandType.StoredProcedure, "")
 
   End Function
 
