@@ -11,19 +11,19 @@ Imports Melsabex.Data
 Public Class Inspection
     '<summary>
     '</summary>
-    '<param name='VINID'></param>
+    '<param name='intVehicleID'></param>
     '<returns></returns>
     '<remarks></remarks>
     '   Created		7/13/2009 "Initial release."
     'End Comments
-    Public Shared Function Fetch(ByVal VINID As Integer, Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
+    Public Shared Function Fetch(ByVal intVehicleID As Integer, Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
         Const APP As String = "RALDERIA"
         Dim hshSql As New Hashtable
 
         ' Ids of zero or below leave @VehicleID out, so the call then depends on the procedure's
         ' own default for that parameter.
-        If VINID > 0 Then
-            hshSql.Add("@VehicleID", VINID)
+        If intVehicleID > 0 Then
+            hshSql.Add("@VehicleID", intVehicleID)
         End If
 
         ' The name carries no schema, so SQL Server resolves it through the login's default

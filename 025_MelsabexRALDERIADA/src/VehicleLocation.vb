@@ -543,12 +543,12 @@ Public Class VehicleLocation
     ht = New Hashtable
     ht.Add("@VehicleID", intVehicleID)
 
-    Dim sqlReader As Hashtable
+    Dim objResult As Hashtable
 
-    sqlReader = SqlData.RunSql(APP_RALDERIA,
+    objResult = SqlData.RunSql(APP_RALDERIA,
     "spVehicleLocationSelectCurrentByVehicleID", ht, CommandType.StoredProcedure)
 
-    Return sqlReader("@RETURN_VALUE")
+    Return objResult("@RETURN_VALUE")
 
   End Function
 
@@ -566,12 +566,12 @@ Public Class VehicleLocation
     ht.Add("@LocationID", intLocationID)
     ht.Add("@EndDate", dtmEndDate)
 
-    Dim sqlReader As Hashtable
+    Dim objResult As Hashtable
 
-    sqlReader = SqlData.RunSql(APP_RALDERIA,
+    objResult = SqlData.RunSql(APP_RALDERIA,
     "spVehicleLocationClose", ht, CommandType.StoredProcedure)
 
-    Return sqlReader("@RETURN_VALUE")
+    Return objResult("@RETURN_VALUE")
 
   End Function
 
