@@ -30,9 +30,9 @@ Public Class DVOVehicle
         ' argument is called. Hashtable.Add throws ArgumentException on a repeated key, so each
         ' name may appear only once. A Hashtable keeps no order, so parameters can only be matched
         ' by name.
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@VehicleID", intVehicleID)
             .Add("@RampLocationID", ToDBNull(intRampLocationID))
             .Add("@CategoryID", ToDBNull(intCategoryID))
@@ -93,7 +93,7 @@ Public Class DVOVehicle
 
         ' The procedure's return value is read from the "@RETURN_VALUE" item and implicitly
         ' converted to Integer. What the number means is set by DVO.spDVOVehicleInsert.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleInsert", qh, CommandType.StoredProcedure).Item("@RETURN_VALUE")
+        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleInsert", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
         Return id
     End Function
 #End Region
@@ -117,9 +117,9 @@ Public Class DVOVehicle
                                   Optional intSupplementalEstimateCurrencyID As Integer = -1, Optional intSupplementalDisclosableValueCurrencyID As Integer = -1, Optional intClosedByUserID As Integer = -1, Optional email As String = Nothing) As Integer
         ' The keys must match DVO.spDVOVehicleUpdate's parameter names in the same way as in
         ' Insert. Adding any key twice throws.
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", intDVOVehicleID)
             .Add("@VehicleID", intVehicleID)
             .Add("@RampLocationID", ToDBNull(intRampLocationID))
@@ -178,7 +178,7 @@ Public Class DVOVehicle
         End With
 
         ' The return value is defined by DVO.spDVOVehicleUpdate, and the caller gets it unchanged.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleUpdate", qh, CommandType.StoredProcedure).Item("@RETURN_VALUE")
+        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleUpdate", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
         Return id
     End Function
 #End Region
@@ -189,25 +189,25 @@ Public Class DVOVehicle
     ''' must close the reader, because an open SqlDataReader keeps its connection busy until then.
     ''' </summary>
     Public Shared Function Fetch(intDVOVehicleID As Integer, Optional ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", intDVOVehicleID)
         End With
 
-        Return SqlData.GetData(App_RALDERIA, "DVO.spDVOVehicleFetch", qh, ResultSetType, CommandType.StoredProcedure, "")
+        Return SqlData.GetData(App_RALDERIA, "DVO.spDVOVehicleFetch", hshTable, ResultSetType, CommandType.StoredProcedure, "")
     End Function
 #End Region
 
 #Region "Fetch10032Report"
     Public Shared Function Fetch10032Report(intDVOVehicleID As Integer, Optional ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", intDVOVehicleID)
         End With
 
-        Return SqlData.GetData(App_RALDERIA, "DVO.spRPTDVOVehicle10032Fetch", qh, ResultSetType, CommandType.StoredProcedure, "")
+        Return SqlData.GetData(App_RALDERIA, "DVO.spRPTDVOVehicle10032Fetch", hshTable, ResultSetType, CommandType.StoredProcedure, "")
     End Function
 #End Region
 
@@ -217,26 +217,26 @@ Public Class DVOVehicle
     ''' Fetch, so a default reader must also be closed by the caller.
     ''' </summary>
     Public Shared Function FetchByVehicleID(VehicleID As Integer, Optional ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@VehicleID", VehicleID)
         End With
 
-        Return SqlData.GetData(App_RALDERIA, "DVO.spDVOVehicleFetchByVehicleID", qh, ResultSetType, CommandType.StoredProcedure, "")
+        Return SqlData.GetData(App_RALDERIA, "DVO.spDVOVehicleFetchByVehicleID", hshTable, ResultSetType, CommandType.StoredProcedure, "")
     End Function
 #End Region
 
 #Region "Delete"
     Public Shared Function Delete(intDVOVehicleID As Integer) As Integer
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", intDVOVehicleID)
         End With
 
         ' The return value comes from DVO.spDVOVehicleDelete and is passed back as given.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleDelete", qh, CommandType.StoredProcedure).Item("@RETURN_VALUE")
+        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleDelete", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
         Return id
     End Function
 #End Region
@@ -247,16 +247,16 @@ Public Class DVOVehicle
     ''' The event ID passes through ToDBNull, the same as in Insert.
     ''' </summary>
     Public Shared Function UpdateBeginVehicleEvent(intDVOVehicleID As Integer, intBeginVehicleEventID As Integer) As Integer
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", intDVOVehicleID)
             .Add("@BeginVehicleEventID", ToDBNull(intBeginVehicleEventID))
         End With
 
         ' In SQL Server, a bracketed and a plain schema-qualified name resolve to the same
         ' procedure.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateBeginVehicleEvent]", qh, CommandType.StoredProcedure).Item("@RETURN_VALUE")
+        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateBeginVehicleEvent]", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
         Return id
     End Function
 #End Region
@@ -266,14 +266,14 @@ Public Class DVOVehicle
     ''' sets it.
     ''' </summary>
     Public Shared Function UpdateEndVehicleEvent(intDVOVehicleID As Integer, intEndVehicleEventID As Integer) As Integer
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", intDVOVehicleID)
             .Add("@EndVehicleEventID", ToDBNull(intEndVehicleEventID))
         End With
 
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateEndVehicleEvent]", qh, CommandType.StoredProcedure).Item("@RETURN_VALUE")
+        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateEndVehicleEvent]", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
         Return id
     End Function
 #End Region
@@ -285,9 +285,9 @@ Public Class DVOVehicle
     ''' DateTime, so Nothing arrives as DateTime.MinValue rather than null.
     ''' </summary>
     Public Shared Sub BulkAuctionUpdate(dvoVehicleID As Integer, vehicleID As Integer, locationID As Integer, vehicleValue As String, auctionSoldDate As DateTime, userID As Integer)
-        Dim qh As New Hashtable
+        Dim hshTable As New Hashtable
 
-        With qh
+        With hshTable
             .Add("@DVOVehicleID", dvoVehicleID)
             .Add("@VehicleID", vehicleID)
             .Add("@LocationID", locationID)
@@ -298,7 +298,7 @@ Public Class DVOVehicle
 
         ' The result of RunSql is not read, so this Sub gives callers no return value or row
         ' count.
-        SqlData.RunSql(App_RALDERIA, "[DVO].[spBulkAuctionUpdate]", qh, CommandType.StoredProcedure)
+        SqlData.RunSql(App_RALDERIA, "[DVO].[spBulkAuctionUpdate]", hshTable, CommandType.StoredProcedure)
     End Sub
 
 #End Region

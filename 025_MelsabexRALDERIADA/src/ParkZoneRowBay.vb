@@ -46,8 +46,8 @@ Public Class ParkZoneRowBay
 
         ' The reply is read by key, so the return value must come back under the exact name
         ' "@RETURN_VALUE".
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayInsert", ht, CommandType.StoredProcedure)
-        Return ht2("@RETURN_VALUE")
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayInsert", ht, CommandType.StoredProcedure)
+        Return htReturn("@RETURN_VALUE")
 
     End Function
  
@@ -82,8 +82,8 @@ Public Class ParkZoneRowBay
             End If
         End With
 
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayUpdate", ht, CommandType.StoredProcedure)
-        Return ht2("")
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayUpdate", ht, CommandType.StoredProcedure)
+        Return htReturn("")
 
     End Function
     ''' <summary>
@@ -104,11 +104,11 @@ Public Class ParkZoneRowBay
             .Add("@ParkZoneRowBayStatusID", intParkZoneRowBayStatusID)
         End With
 
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, _
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, _
                                            "spParkZoneRowBayUpdateStatusAndVehicleLocationID", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return ht2("")
+        Return htReturn("")
 
     End Function
 
@@ -123,11 +123,11 @@ Public Class ParkZoneRowBay
             .Add("@VehicleLocationID", intVehicleLocationID)
         End With
 
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, _
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, _
                                            "spParkZoneRowBayUpdateStatusAndVehicleLocationIDToEmptyByVehicleLocationID", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return ht2("")
+        Return htReturn("")
 
     End Function
 
@@ -141,11 +141,11 @@ Public Class ParkZoneRowBay
             .Add("@ParkZoneRowBayID", intParkZoneRowBayID)
         End With
 
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, _
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, _
                                            "spParkZoneRowBayUpdateStatusAndVehicleLocationIDToEmpty", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return ht2("")
+        Return htReturn("")
 
     End Function
 
@@ -155,8 +155,8 @@ Public Class ParkZoneRowBay
             .Add("@ParkZoneRowBayID", intParkZoneRowBayID)
         End With
 
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayDelete", ht, CommandType.StoredProcedure)
-        Return ht2("@RETURN_VALUE")
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayDelete", ht, CommandType.StoredProcedure)
+        Return htReturn("@RETURN_VALUE")
 
     End Function
 
@@ -185,11 +185,11 @@ Public Class ParkZoneRowBay
             .Add("@EventSourceRecordID", intEventSourceRecordID.ToDBNull)
         End With
 
-        Dim ht2 As Hashtable = SqlData.RunSql(APP_RALDERIA, _
+        Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, _
                                            "spPrebaySyncParkZoneRowBayVehicleLocation", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return ht2("@RETURN_VALUE")
+        Return htReturn("@RETURN_VALUE")
 
     End Function
 

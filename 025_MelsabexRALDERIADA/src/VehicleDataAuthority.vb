@@ -96,13 +96,13 @@ Public Class VehicleDataAuthority
     Public Shared Function Fetch(ByVal intVehicleDataAuthorityID As Integer, _
         Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
         '** Create the parameter list.
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleDataAuthorityID", intVehicleDataAuthorityID)
 
         End With
-        Return SqlData.GetData(App_RALDERIA, "spVehicleDataAuthorityFetch", h, ResultSetType, CommandType.StoredProcedure)
+        Return SqlData.GetData(App_RALDERIA, "spVehicleDataAuthorityFetch", objParams, ResultSetType, CommandType.StoredProcedure)
     End Function
 
     ''' <summary>
@@ -144,8 +144,8 @@ Public Class VehicleDataAuthority
                                       ByVal intLocationID As Integer, _
                                       ByVal intCarrierID As Integer) As Boolean
 
-        Dim h As New Hashtable
-        With h
+        Dim objParams As New Hashtable
+        With objParams
             .Add("@FieldName", strFieldName)
             .Add("@LocationID", intLocationID)
             If intCarrierID <> 0 Then .Add("@CarrierID", intCarrierID)
@@ -157,7 +157,7 @@ Public Class VehicleDataAuthority
         ' The Using block disposes the reader on every return path, including the Returns inside
         ' it.
         Using r As SqlDataReader = CType(SqlData.GetData(App_RALDERIA, "spVehicleDataAuthorityFetchWritable", _
-            h, ResultSetType.SqlDataReader, CommandType.StoredProcedure), SqlDataReader)
+            objParams, ResultSetType.SqlDataReader, CommandType.StoredProcedure), SqlDataReader)
             ' The result of Read is not checked. HasRows below decides whether a row came back.
             r.Read()
             ' The default is permissive: no row, or a NULL fdWritable, means writable. Only a

@@ -30,9 +30,9 @@ Public Class VehicleEvent
     ''' prefix. The caller closes the returned reader.
     ''' </summary>
     Public Shared Function CheckDuplicates(ByVal strWholeVIN As String, ByVal intEventID As Integer, ByVal strEventDate As String, ByVal intLocationID As Integer, ByVal intParkZoneID As Integer, ByVal strBayLocation As String, ByVal strStatusID As Integer) As SqlDataReader
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@WholeVIN", strWholeVIN)
             .Add("@EventID", intEventID)
             ' The event date is passed on as the caller's string, unparsed.
@@ -46,7 +46,7 @@ Public Class VehicleEvent
         End With
 
         '** Execute the stored procedure.
-        Return SqlData.GetDataReader(APP_RALDERIA, "spVINActionCheckDuplicates", h, CommandType.StoredProcedure)
+        Return SqlData.GetDataReader(APP_RALDERIA, "spVINActionCheckDuplicates", objParams, CommandType.StoredProcedure)
     End Function
 #Region " FETCH "
     '*******************************************************************************************************
@@ -171,16 +171,16 @@ Public Class VehicleEvent
     Public Shared Sub UpdateEDIDateSent(ByVal intVehicleEventID As Integer, ByVal dtmSent As Date)
 
         '** Create the parameter list.
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleEventID", intVehicleEventID)
             .Add("@EDIDateSent", dtmSent)
         End With
 
         '** Execute the stored procedure.
         SqlData.RunSql(APP_RALDERIA, "spVehicleEventUpdateEDIDateSent", _
-                              h, CommandType.StoredProcedure)
+                              objParams, CommandType.StoredProcedure)
 
     End Sub
 
@@ -191,15 +191,15 @@ Public Class VehicleEvent
     Public Shared Sub UpdateAllEDIDateSent(ByVal dtmSent As Date)
 
         '** Create the parameter list.
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@EDIDateSent", dtmSent)
         End With
 
         '** Execute the stored procedure.
         SqlData.RunSql(APP_RALDERIA, "spVehicleEventUpdateAllEDIDateSent", _
-                              h, CommandType.StoredProcedure)
+                              objParams, CommandType.StoredProcedure)
 
     End Sub
 
@@ -294,15 +294,15 @@ Public Class VehicleEvent
                                                         ByVal intRecordSourceID As Integer, _
                                                         Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
         ' intRecordSourceID is sent as @EventSourceRecordID.
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleID", intVehicleID)
             .Add("@EventGroupID", intEventGroupID)
             .Add("@EventSourceRecordID", intRecordSourceID)
         End With
 
-        Return SqlData.GetData(APP_RALDERIA, "spVehicleEventSelectByGroupIDSourceRecordID", h, ResultSetType, CommandType.StoredProcedure)
+        Return SqlData.GetData(APP_RALDERIA, "spVehicleEventSelectByGroupIDSourceRecordID", objParams, ResultSetType, CommandType.StoredProcedure)
     End Function
 
     ''' <summary>
@@ -310,15 +310,15 @@ Public Class VehicleEvent
     ''' </summary>
     Public Shared Function Delete(ByVal intVehicleEventID As Integer) As Integer
 
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleEventID", intVehicleEventID)
 
         End With
 
 
-        Return CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleEventDelete", h, CommandType.StoredProcedure)("@RETURN_VALUE"))
+        Return CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleEventDelete", objParams, CommandType.StoredProcedure)("@RETURN_VALUE"))
 
     End Function
     ''' <summary>
@@ -327,41 +327,41 @@ Public Class VehicleEvent
     ''' </summary>
     Public Shared Function FetchAllEventHistorybyVehicleID(ByVal intVehicleID As Integer) As SqlDataReader
 
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleID", intVehicleID)
 
         End With
 
-        Return SqlData.GetDataReader(APP_RALDERIA, "spVehicleEventHistorybyVehicleID", h, CommandType.StoredProcedure)
+        Return SqlData.GetDataReader(APP_RALDERIA, "spVehicleEventHistorybyVehicleID", objParams, CommandType.StoredProcedure)
     End Function
     ' An overload to support the return of Gridview
     Public Shared Function FetchAllEventHistorybyVehicleID(ByVal intVehicleID As Integer, ByVal ResultSetType As ResultSetType) As Object
 
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleID", intVehicleID)
 
         End With
 
-        Return SqlData.GetData(APP_RALDERIA, "spVehicleEventHistorybyVehicleID", h, ResultSetType, CommandType.StoredProcedure)
+        Return SqlData.GetData(APP_RALDERIA, "spVehicleEventHistorybyVehicleID", objParams, ResultSetType, CommandType.StoredProcedure)
     End Function
     ''' <summary>
     ''' ResultSetType is required here, not optional.
     ''' </summary>
     Public Shared Function SelectByVehicleEventLocation(ByVal intVehicleID As Integer, ByVal intLocationID As Integer, ByVal intEventID As Integer, ByVal ResultSetType As ResultSetType) As Object
-        Dim h As New Hashtable
+        Dim objParams As New Hashtable
 
-        With h
+        With objParams
             .Add("@VehicleID", intVehicleID)
             .Add("@LocationID", intLocationID)
             .Add("@EventID", intEventID)
 
         End With
 
-        Return SqlData.GetData(APP_RALDERIA, "spVehicleEventSelectByVehicleIDLocationIDAndEventID", h, ResultSetType, CommandType.StoredProcedure)
+        Return SqlData.GetData(APP_RALDERIA, "spVehicleEventSelectByVehicleIDLocationIDAndEventID", objParams, ResultSetType, CommandType.StoredProcedure)
     End Function
 
 #End Region

@@ -38,7 +38,7 @@ Public Class VehicleHoldDetails
     ''' procedure's return value.
     ''' </summary>
     Public Shared Function InsertHolds(ByVal intVehicleID As Integer, ByVal intUserID As String, ByVal intVehicleEventID As Integer, ByVal intLocationID As Integer, ByVal intManfacturerID As Integer) As Integer
-        Dim i As Integer
+        Dim intReturnValue As Integer
 
         Dim htbParams As New Hashtable
         With htbParams
@@ -48,9 +48,9 @@ Public Class VehicleHoldDetails
             .Add("@LocationID", intLocationID)
             .Add("@ManufacturerID", intManfacturerID)
         End With
-        i = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeInsertCurrentHolds", htbParams, CommandType.StoredProcedure).Item("@RETURN_VALUE"))
+        intReturnValue = CInt(SqlData.RunSql(APP_RALDERIA, "spVehicleHoldCodeInsertCurrentHolds", htbParams, CommandType.StoredProcedure).Item("@RETURN_VALUE"))
 
-        InsertHolds = i
+        InsertHolds = intReturnValue
 
     End Function
 
