@@ -438,11 +438,11 @@ Public Class PrebayRule
                                "")
 
     End Function
-    Public Shared Function DeleteRow(ByVal iD As Integer, ByVal intParkZoneRowID As Integer) As Integer
+    Public Shared Function DeleteRow(ByVal intPrebayRuleID As Integer, ByVal intParkZoneRowID As Integer) As Integer
         Dim Params As New Hashtable
 
         With Params
-            .Add("@PrebayRuleID", iD)
+            .Add("@PrebayRuleID", intPrebayRuleID)
             .Add("@ParkZoneRowID", intParkZoneRowID)
         End With
 

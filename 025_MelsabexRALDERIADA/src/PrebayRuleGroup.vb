@@ -188,14 +188,14 @@ Public Class PrebayRuleGroup
    ''' <summary>
    ''' Fetches the rows that belong to the passed rule group ID
    ''' </summary>
-   ''' <param name="iD"></param>
+   ''' <param name="intPrebayRuleGroupID"></param>
    ''' <returns></returns>
-   Public Shared Function FetchRows(ByVal iD As Integer) As DataSet
+   Public Shared Function FetchRows(ByVal intPrebayRuleGroupID As Integer) As DataSet
       Dim ht As New Hashtable()
 
       ' The key here is "@GroupID", not "@PrebayRuleGroupID". It must match the parameter name
       ' spPrebayRuleGroupFetchRows declares.
-      ht.Add("@GroupID", iD)
+      ht.Add("@GroupID", intPrebayRuleGroupID)
 
       Return SqlData.GetDataSet(APP_RALDERIA, "spPrebayRuleGroupFetchRows", ht, CommandType.StoredProcedure)
    End Function
