@@ -519,14 +519,14 @@ Public Class DataUtility
         ' Nothing or "" returns Nothing.
         If String.IsNullOrEmpty(strXMLString) Then Return Nothing
 
-        Dim objTextWriter As New IO.StringReader(strXMLString)
+        Dim objStringReader As New IO.StringReader(strXMLString)
         Dim objDataSet As New DataSet
         Dim objSettings As New System.Xml.XmlReaderSettings
         ' DTDs are rejected and no resolver is set, so a document with a DTD throws and no
         ' external resources are loaded.
         objSettings.DtdProcessing = System.Xml.DtdProcessing.Prohibit
         objSettings.XmlResolver = Nothing
-        Using objReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(objTextWriter, objSettings)
+        Using objReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(objStringReader, objSettings)
             ' ReadXml infers the schema from the data. Only the first table is returned.
             objDataSet.ReadXml(objReader)
         End Using

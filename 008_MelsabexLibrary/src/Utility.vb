@@ -21,7 +21,7 @@ Public Class Utility
     ''' This lock is shared by every WriteLogEntry call in the application domain, whatever the
     ''' target file.
     ''' </summary>
-    Private Shared m_objSharedFileLockTimeOutMsec As New Object
+    Private Shared m_objSharedFileLock As New Object
 
 #Region "Assembly Instantiation"
 
@@ -740,7 +740,7 @@ Public Class Utility
         ' The lock is a Shared object, so it only orders writers within this application
         ' domain. Other processes writing the same daily file are not held back by it. If the
         ' lock is not obtained in time, an exception is thrown and no e-mail goes out.
-        If Monitor.TryEnter(m_objSharedFileLockTimeOutMsec, intSharedFileLockTimeOutMsec) Then
+        If Monitor.TryEnter(m_objSharedFileLock, intSharedFileLockTimeOutMsec) Then
             Try
                 objFileStream = New StreamWriter(strLogFileName, True)
                 ' hh together with tt gives a 12-hour clock.
@@ -749,7 +749,7 @@ Public Class Utility
                                         "Source: " & strSource & vbCrLf & _
                                         "Message: " & strMessage & vbCrLf & vbCrLf)
             Finally
-                Monitor.Exit(m_objSharedFileLockTimeOutMsec)
+                Monitor.Exit(m_objSharedFileLock)
                 If objFileStream IsNot Nothing Then objFileStream.Close()
             End Try
         Else

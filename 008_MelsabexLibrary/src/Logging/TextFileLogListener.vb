@@ -41,12 +41,12 @@ Public Class TextFileLogListener
         If dtmForceStart = New Date() Then
             'Now, if they don't want to force the start, let's look for the
             'most recent log file to decide what time we roll over
-            Dim m_aryExistingFiles() As FileInfo = m_objDirectory.GetFiles(m_strFilePrefix & "*." & m_strFileExtension)
+            Dim aryExistingFiles() As FileInfo = m_objDirectory.GetFiles(m_strFilePrefix & "*." & m_strFileExtension)
             m_dtmNextChange = Date.MinValue
 
             Dim intFile As Integer
-            For intFile = 0 To m_aryExistingFiles.Length - 1
-                Dim strFile As String = m_aryExistingFiles(intFile).Name.Substring(m_strFilePrefix.Length)
+            For intFile = 0 To aryExistingFiles.Length - 1
+                Dim strFile As String = aryExistingFiles(intFile).Name.Substring(m_strFilePrefix.Length)
                 strFile = strFile.Substring(0, strFile.Length - 1 - m_strFileExtension.Length)
                 'At this point strFile should, if we created the file name correctly
                 'in the past, be something like: yyyy-MM-dd-HH-mm-ss
