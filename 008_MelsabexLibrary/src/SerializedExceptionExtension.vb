@@ -48,11 +48,11 @@ Public Class MelsabexSoapException
         Dim strSerialized As String = GetNodeText(objDetailNode, "Serialized")
 
         If Not IsNothing(strSerialized) AndAlso strSerialized.Length > 0 Then
-            Dim f As New BinaryFormatter
+            Dim objFormatter As New BinaryFormatter
             Dim bytes() As Byte = Convert.FromBase64String(strSerialized)
             Dim stm As New MemoryStream(bytes)
 
-            Return DirectCast(f.Deserialize(stm), Exception)
+            Return DirectCast(objFormatter.Deserialize(stm), Exception)
         End If
 
         Return Nothing
@@ -140,8 +140,8 @@ Public Class SerializedExceptionExtension
         objDetail.AppendChild(objDoc.CreateElement("StackTrace")).InnerText = ex.StackTrace
         If ex.GetType.IsSerializable Then
             Dim stm As New MemoryStream
-            Dim f As New BinaryFormatter
-            f.Serialize(stm, ex)
+            Dim objFormatter As New BinaryFormatter
+            objFormatter.Serialize(stm, ex)
             objDetail.AppendChild(objDoc.CreateElement("Serialized")).InnerText = Convert.ToBase64String(stm.ToArray)
         End If
     End Sub

@@ -455,7 +455,6 @@ Public Class uObj
                 For i As Integer = 0 To objNode.ChildNodes.Count - 1
                     Dim objChild As Xml.XmlNode = objNode.ChildNodes(i)
                     RemoveEmptyNodes(objChild)
-                    Dim objc As Xml.XmlNode = objNode.ChildNodes(i)
                 Next
             End If
             Dim intPos As Integer

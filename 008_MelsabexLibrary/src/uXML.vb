@@ -73,9 +73,9 @@ Public Class uXML
                For j As Integer = 0 To arrElemNames.Length - 1
                   Dim strName As String = arrElemNames(j)
                   Dim strNSName As String = strName
-                  Dim intX As Integer = 0
-                  uXML.ParseElemName(strName, strNSName, intX)
-                  objCurNode = uXML.CheckChildElement(objCurNode, strNSName, intX)
+                  Dim intIndex As Integer = 0
+                  uXML.ParseElemName(strName, strNSName, intIndex)
+                  objCurNode = uXML.CheckChildElement(objCurNode, strNSName, intIndex)
                Next
                Dim val As Object = objPair.Value
                If uObj.IsNull(val) Then
