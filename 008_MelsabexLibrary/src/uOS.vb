@@ -20,7 +20,7 @@ Public Class uOS
     ' конвертируем ticks в мсек.
     Public Shared Function TicksToMsec(ByVal ticks As Long) As Long
         ' 10000 - тиков в мсек
-        Return CLng(Math.Round(CDbl(ticks) / CDbl(10000)))
+        Return CLng(Math.Round(CDbl(ticks) / CDbl(TimeSpan.TicksPerMillisecond)))
     End Function
     ' разница во времени в мсек (toB - fromA)
     Public Shared Function TimeMsec(ByVal fromA As Date, ByVal toB As Date) As Long
