@@ -500,7 +500,7 @@ namespace ICMSInterfaceLib
                              (bool)(ICMSUtilities.SafeGetObj(record, "fdActofGod") ?? false),
                              VIN,
                              (int)(ICMSUtilities.SafeGetObj(record, "fdPreparedBy") ?? 0),
-                             56,//sprint 62 - RepairingDEalerType is always 56 for eod companies
+                             56,//RepairingDEalerType is always 56 for eod companies
                              (int)(ICMSUtilities.SafeGetObj(record, "fdCustomerID") ?? 0),
                              (DateTime)(ICMSUtilities.SafeGetObj(record, "fdTitleReceivedDate") ?? DateTime.MinValue),
                              (bool)(ICMSUtilities.SafeGetObj(record, "fdSupportsLossOfSaleClaim") ?? false),
@@ -684,7 +684,7 @@ namespace ICMSInterfaceLib
                         false,
                         VIN,
                         activeUser.UserID,
-                        56,//sprint 62 - RepairingDealerType is always 56 for eod companies ,
+                        56,//RepairingDealerType is always 56 for eod companies ,
                         customer.fdCustomerID,
                         DateTime.MinValue,
                         false,
