@@ -117,11 +117,11 @@ namespace ICMSInterfaceLib
                                     messageParameters = messageParameters + param[i].Name + " : " + string.Join<int>(",", ((int[])args[i]).ToArray());
                                 else
                                 {
-                                    string tmp = args[i].ToString();
+                                    string argumentValue = args[i].ToString();
                                     // A blank value is written as <EMPTY> so that it can be told
                                     // apart from a null.
-                                    if (string.IsNullOrWhiteSpace(tmp)) tmp = "<EMPTY>";
-                                    messageParameters = messageParameters + param[i].Name + " : " + tmp + "\n";
+                                    if (string.IsNullOrWhiteSpace(argumentValue)) argumentValue = "<EMPTY>";
+                                    messageParameters = messageParameters + param[i].Name + " : " + argumentValue + "\n";
                                 }
 
                         return (int)db.dvo_spICMSCreateLogEntry(method.Name, messageParameters).Single().Value;
@@ -273,11 +273,11 @@ namespace ICMSInterfaceLib
             List<VinData> dvoVehicles = dvoVehicleIDs.Select(i => new VinData(i)).ToList();
             // Every id is checked for customer access before anything is written, so the update
             // applies to all records or to none.
-            List<int> tmp = dvoVehicles.Where(v => !activeUser.HasCustomerPrivilege(v.CustomerID)).Select(v => v.DVOVehicleID).ToList();
-            if (tmp.Count > 0)
+            List<int> deniedIDs = dvoVehicles.Where(v => !activeUser.HasCustomerPrivilege(v.CustomerID)).Select(v => v.DVOVehicleID).ToList();
+            if (deniedIDs.Count > 0)
             {
-                writeExceptionDetailsToLog(logID, "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ",tmp) + ". No records were changed.", null);
-                return new GenericPayload<bool> { Status = ReturnCode.USER_DOES_NOT_HAVE_CUSTOMER_PERMISSION, Message = "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ", tmp) + ". No records were changed.",Value=false };
+                writeExceptionDetailsToLog(logID, "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ",deniedIDs) + ". No records were changed.", null);
+                return new GenericPayload<bool> { Status = ReturnCode.USER_DOES_NOT_HAVE_CUSTOMER_PERMISSION, Message = "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ", deniedIDs) + ". No records were changed.",Value=false };
             }
 
             // When any id was not found the whole call is rejected. The listed ids are the
@@ -884,11 +884,11 @@ namespace ICMSInterfaceLib
             // These checks follow the same all-or-nothing rule as updateMiscData: a single
             // inaccessible or missing id rejects the whole request.
             List<VinData> dvoVehicles = dvoVehicleIDs.Select(i => new VinData(i)).ToList();
-            List<int> tmp = dvoVehicles.Where(v => !activeUser.HasCustomerPrivilege(v.CustomerID)).Select(v => v.DVOVehicleID).ToList();
-            if (tmp.Count > 0)
+            List<int> deniedIDs = dvoVehicles.Where(v => !activeUser.HasCustomerPrivilege(v.CustomerID)).Select(v => v.DVOVehicleID).ToList();
+            if (deniedIDs.Count > 0)
             {
-                writeExceptionDetailsToLog(logID, "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ", tmp) + ". No records were changed.", null);
-                return new GenericPayload<bool> { Status = ReturnCode.USER_DOES_NOT_HAVE_CUSTOMER_PERMISSION, Message = "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ", tmp) + ". No records were changed." };
+                writeExceptionDetailsToLog(logID, "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ", deniedIDs) + ". No records were changed.", null);
+                return new GenericPayload<bool> { Status = ReturnCode.USER_DOES_NOT_HAVE_CUSTOMER_PERMISSION, Message = "The current user does not have access to the following records due to their customer privilege level. TestedID:" + string.Join(", ", deniedIDs) + ". No records were changed." };
             }
 
             if (dvoVehicles.Where(v => v.DVOVehicleID == -1).Count() > 0)

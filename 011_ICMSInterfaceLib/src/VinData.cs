@@ -127,15 +127,15 @@ namespace ICMSInterfaceLib
                             this.VehicleLocationID = loc.fdLocationID;
                             // Loads the same location again by the ID just read; the name and
                             // address fields are filled only from this second result.
-                            var ddd = entities.dbo_spGetLocationByID(this.VehicleLocationID).SingleOrDefault();
-                            if (ddd != null)
+                            var locationDetails = entities.dbo_spGetLocationByID(this.VehicleLocationID).SingleOrDefault();
+                            if (locationDetails != null)
                             {
-                                this.VehicleLocationName = ddd.fdLocationName;
-                                this.VehicleLocationAddress1 = ddd.fdAddress;
-                                this.VehicleLocationAddress2 = ddd.fdAddress2;
-                                this.VehicleLocationCity = ddd.fdCity;
-                                this.VehicleLocationState = ddd.fdState;
-                                this.VehicleLocationZip = ddd.fdZIP;
+                                this.VehicleLocationName = locationDetails.fdLocationName;
+                                this.VehicleLocationAddress1 = locationDetails.fdAddress;
+                                this.VehicleLocationAddress2 = locationDetails.fdAddress2;
+                                this.VehicleLocationCity = locationDetails.fdCity;
+                                this.VehicleLocationState = locationDetails.fdState;
+                                this.VehicleLocationZip = locationDetails.fdZIP;
                             }
                         }
 
