@@ -202,11 +202,11 @@ Public Class SecurityManagerUIPage
 
             ' Without a server form the fields are not added, and the MsgBox script finds no
             ' objHiddenResponse element.
-            Dim c As Control = Me.Page.Form
+            Dim ctlForm As Control = Me.Page.Form
 
-            If Not IsNothing(c) Then
-                c.Controls.Add(objHiddenResponse)
-                c.Controls.Add(objHiddenTarget)
+            If Not IsNothing(ctlForm) Then
+                ctlForm.Controls.Add(objHiddenResponse)
+                ctlForm.Controls.Add(objHiddenTarget)
             End If
         Catch ex As ThreadAbortException
 
@@ -321,7 +321,7 @@ Public Class SecurityManagerUIPage
     ''' </summary>
     Protected Sub MsgBox(ByVal Prompt As String, ByVal Style As MsgBoxStyle, ByVal Title As String, ByVal DoPostBack As Boolean, ByVal EventName As String)
 
-        Dim f As String = Me.Form.ClientID
+        Dim strFormName As String = Me.Form.ClientID
 
         ' Callers write the literal word vbCrLf to get a line break, and ampersands are
         ' dropped. Example: "Delete the user's row?vbCrLfContinue" becomes "Delete the user\'s
@@ -331,19 +331,19 @@ Public Class SecurityManagerUIPage
         Prompt = Prompt.Replace("vbCrLf", "\n")
 
 
-        Dim strScript As String = ConvertVBStyleToJS(Style)
+        Dim strFunc As String = ConvertVBStyleToJS(Style)
 
-        Dim strText As String = String.Format("document.getElementById('objHiddenResponse').value = " & strScript & "('{0}');", Prompt)
+        Dim strScript As String = String.Format("document.getElementById('objHiddenResponse').value = " & strFunc & "('{0}');", Prompt)
 
         If DoPostBack Then
             ' EventName sits inside double quotes without escaping.
-            strText &= vbCrLf & "document.getElementById('objHiddenTarget').value=""" & EventName & """" & vbCrLf
-            strText &= "document.getElementById('" & f & "').submit();"
+            strScript &= vbCrLf & "document.getElementById('objHiddenTarget').value=""" & EventName & """" & vbCrLf
+            strScript &= "document.getElementById('" & strFormName & "').submit();"
         End If
 
         ' The escaped prompt is the registration key, so calls with different prompts register
         ' separate scripts.
-        RunJavaScript(strText, Prompt)
+        RunJavaScript(strScript, Prompt)
     End Sub
 
     Protected Overrides Sub OnError(ByVal e As System.EventArgs)
