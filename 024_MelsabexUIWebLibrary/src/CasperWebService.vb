@@ -99,7 +99,7 @@ Public Class CasperWebService : Inherits WebService
 
     <WebMethod()> _
     Public Overridable Function ForwardScannerData(ByVal dstScannerData As DataSet) As String
-        Dim b As Boolean = False
+        Dim blnSuccess As Boolean = False
         Dim dfdDataFileDir As String
         Dim dfcDataFileContents As DataTable
         Dim dfrDataFileRow As DataRow
@@ -131,7 +131,7 @@ Public Class CasperWebService : Inherits WebService
                 End Using
             Next
 
-            b = True
+            blnSuccess = True
         Catch ex As System.Exception
             HandleException(ex, True, "")
             Try
@@ -141,10 +141,10 @@ Public Class CasperWebService : Inherits WebService
             Catch ex1 As System.Exception
                 HandleException(ex1, True, "")
             Finally
-                b = False
+                blnSuccess = False
             End Try
         End Try
-        Return b
+        Return blnSuccess
     End Function
 
 End Class

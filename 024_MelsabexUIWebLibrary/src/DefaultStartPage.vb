@@ -290,43 +290,43 @@ Public Class DefaultStartPage : Inherits ImageButton
 		If PageID() > 0 And ApplicationID() > 0 And UserID() > 0 And _
 		PinOnImage <> "" And PinOnHotImage <> "" And PinOffHotImage <> "" And PinOffImage <> "" Then
 		Else
-			Dim strTmp As String = "The following PushPin Properties are missing:"
+			Dim strMessage As String = "The following PushPin Properties are missing:"
 			If UserID() = 0 Then
-				strTmp &= vbLf & " UserID"
+				strMessage &= vbLf & " UserID"
 			End If
 
 			If ApplicationID() = 0 Then
-				strTmp &= vbLf & " ApplicationID"
+				strMessage &= vbLf & " ApplicationID"
 			End If
 
 			If PageID() = 0 Then
-				strTmp &= vbLf & " PageID"
+				strMessage &= vbLf & " PageID"
 			End If
 
 			If PinOnImage = "" Then
-				strTmp &= vbLf & " PinOnImage"
+				strMessage &= vbLf & " PinOnImage"
 			End If
 
 			If PinOnHotImage = "" Then
-				strTmp &= vbLf & " PinOnHotImage"
+				strMessage &= vbLf & " PinOnHotImage"
 			End If
 
 			If PinOffImage = "" Then
-				strTmp &= vbLf & " PinOffImage"
+				strMessage &= vbLf & " PinOffImage"
 			End If
 
 			If PinOffHotImage = "" Then
-				strTmp &= vbLf & " PinOffHotImage"
+				strMessage &= vbLf & " PinOffHotImage"
 			End If
-			strTmp &= vbLf & "Calling Page ID: " & PageID()
-			strTmp &= vbLf & "Calling Application ID: " & ApplicationID()
-			strTmp &= vbLf & "Calling User ID: " & UserID()
-			strTmp &= vbLf & "--------------------------------------------"
+			strMessage &= vbLf & "Calling Page ID: " & PageID()
+			strMessage &= vbLf & "Calling Application ID: " & ApplicationID()
+			strMessage &= vbLf & "Calling User ID: " & UserID()
+			strMessage &= vbLf & "--------------------------------------------"
 			' The button is disabled before throwing, so a caller that catches the exception is
 			' left with a button that cannot post a click.
 			Enabled = False
 			AlternateText = "Missing attribute, check Exceptions for details."
-			Throw New Exception(strTmp)
+			Throw New Exception(strMessage)
 		End If
 	End Sub
 

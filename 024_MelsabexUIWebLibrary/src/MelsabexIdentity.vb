@@ -125,20 +125,20 @@ Public Class MelsabexIdentity
     End Property
     Public ReadOnly Property FullName() As String
         Get
-            Dim lvar As StringBuilder
-            lvar = New StringBuilder
+            Dim sbFullName As StringBuilder
+            sbFullName = New StringBuilder
             If Not mcourtesyTitle = String.Empty Then
-                lvar.Append(mcourtesyTitle)
-                lvar.Append(" "c)
+                sbFullName.Append(mcourtesyTitle)
+                sbFullName.Append(" "c)
             End If
-            lvar.Append(FirstName)
-            lvar.Append(" "c)
+            sbFullName.Append(FirstName)
+            sbFullName.Append(" "c)
             If Not mmiddleName = String.Empty Then
-                lvar.Append(mmiddleName)
-                lvar.Append(" "c)
+                sbFullName.Append(mmiddleName)
+                sbFullName.Append(" "c)
             End If
-            lvar.Append(mlastName)
-            Return String.Intern(lvar.ToString)
+            sbFullName.Append(mlastName)
+            Return String.Intern(sbFullName.ToString)
         End Get
     End Property
     Public ReadOnly Property AuthenticationType() As String Implements System.Security.Principal.IIdentity.AuthenticationType

@@ -76,8 +76,8 @@ Public Class RALDERIAWebService
         If Not dstResult.Tables.Contains("Exception") Then
             dstResult.Tables.Add(GetExceptionTable(strMessage, ex))
         Else
-            Using tbley As DataTable = GetExceptionTable(strMessage, ex)
-                Dim drwCurrent As DataRow = tbley.Rows(0)
+            Using dtbException As DataTable = GetExceptionTable(strMessage, ex)
+                Dim drwCurrent As DataRow = dtbException.Rows(0)
                 dstResult.Tables("Exception").ImportRow(drwCurrent)
             End Using
         End If

@@ -139,8 +139,8 @@ Public Class SecurePage : Inherits ViewStatePage
                 VisitorRequiresAuthentication()
                 Return
             End If
-            Dim strString As String = coll.Item("MelsabexLogonSession").Value
-            Dim userSessionId As New Guid(strString)
+            Dim strSessionID As String = coll.Item("MelsabexLogonSession").Value
+            Dim userSessionId As New Guid(strSessionID)
             Context.User = ValidateSession(userSessionId)
             If Context.User Is Nothing Then
                 VisitorRequiresAuthentication(True)
@@ -237,8 +237,8 @@ Public Class SecurePage : Inherits ViewStatePage
     End Sub
     Function CreateUserAccount() As Boolean
         Try
-            Dim strString As String = Request.Cookies("MelsabexLogonSession").Value
-            Dim userSessionId As New Guid(strString)
+            Dim strSessionID As String = Request.Cookies("MelsabexLogonSession").Value
+            Dim userSessionId As New Guid(strSessionID)
             Context.User = New MelsabexPrincipal(MelsabexIdentity.FromSession(userSessionId, "Login", Me.Server.MachineName))
             If Not IsNothing(Context.User) And TypeOf Context.User Is MelsabexPrincipal Then
                 muserAccount = CType(CType(Context.User, MelsabexPrincipal).Identity, MelsabexIdentity)
@@ -451,18 +451,18 @@ Public Class SecurePage : Inherits ViewStatePage
     Public Function PersistDataSet(ByVal dstData As DataSet, ByVal strKey As String) As Boolean
         strKey = strKey.Replace("/", "").Replace(" ", "")
 
-        Dim dst As String
+        Dim strFilePath As String
 
-        dst = Config.GetConfig("MELSABEX/Melsabex.Enterprise", "DataSetFilePath", False)
+        strFilePath = Config.GetConfig("MELSABEX/Melsabex.Enterprise", "DataSetFilePath", False)
 
-        If (Not (System.IO.Directory.Exists(dst))) Then
-            System.IO.Directory.CreateDirectory(dst)
+        If (Not (System.IO.Directory.Exists(strFilePath))) Then
+            System.IO.Directory.CreateDirectory(strFilePath)
         End If
 
-        dstData.WriteXml(dst & strKey, XmlWriteMode.WriteSchema)    'Save the DataSet.
+        dstData.WriteXml(strFilePath & strKey, XmlWriteMode.WriteSchema)    'Save the DataSet.
 
         Try
-            Dim file As System.IO.FileInfo, dir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(dst)
+            Dim file As System.IO.FileInfo, dir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(strFilePath)
             For Each file In dir.GetFiles
                 If file.CreationTime < Date.Now.AddDays(-14) Then file.Delete() 'delete files older than 14 days
             Next
