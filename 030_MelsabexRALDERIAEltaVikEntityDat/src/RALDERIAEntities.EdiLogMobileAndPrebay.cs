@@ -255,7 +255,7 @@ namespace Melsabex.RALDERIA.EltaVik.EntityDataModel
 
         #region "_FindVehicle"
 
-        #region mobile_VIN_lookup_task2402
+        #region mobile_VIN_lookup
 
         /// <summary>
         /// Looks up a vehicle by full VIN and carrier, while the other VIN lookups in this region
