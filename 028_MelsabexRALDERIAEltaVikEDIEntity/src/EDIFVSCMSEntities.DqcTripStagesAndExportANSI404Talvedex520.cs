@@ -17,9 +17,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         #region dqc_spCasperSecurementStageUpdate
 
         /// <summary>
-        /// Forwards unchanged to the DQC context. The cast throws InvalidCastException if
-        /// EDIFVSCMS_DQC_Entities_Instance is not an EDIFVSCMS_DQC_Entities, so every DQC wrapper
-        /// here depends on that property holding that type. Arguments are positional and many share
+        /// Forwards unchanged to the DQC context. Arguments are positional and many share
         /// a type (int?, string), so a swapped pair still compiles and goes to the wrong procedure
         /// parameter. Keep this list in the same order as the target signature.
         /// </summary>
@@ -27,7 +25,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         {
             // The returned ObjectResult can be enumerated only once. A caller that needs the value
             // twice must copy it first, for example with ToList or FirstOrDefault.
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spCasperSecurementStageUpdate(dqcID, stageID, casperSourceID, eventSourceID, locationID, workDate, shift, @operator, eventDate, tZOffset, eventTypeID, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount, vIN, securementAreaID, securementSubAreaID, tireSide, securementDescriptionID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spCasperSecurementStageUpdate(dqcID, stageID, casperSourceID, eventSourceID, locationID, workDate, shift, @operator, eventDate, tZOffset, eventTypeID, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount, vIN, securementAreaID, securementSubAreaID, tireSide, securementDescriptionID);
         }
 
         #endregion
@@ -43,7 +41,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
             // The argument order must match the DQC context method exactly. Several adjacent
             // arguments share a type, such as the nullable ints from authorizationRequestID to
             // authorizationID, so a misordering here is not caught at compile time.
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spCasperSecurementStageInsert(stageID, casperSourceID, eventSourceID, locationID, workDate, shift, @operator, eventDate, tZOffset, eventTypeID, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount, vIN, securementAreaID, securementSubAreaID, tireSide, securementDescriptionID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spCasperSecurementStageInsert(stageID, casperSourceID, eventSourceID, locationID, workDate, shift, @operator, eventDate, tZOffset, eventTypeID, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount, vIN, securementAreaID, securementSubAreaID, tireSide, securementDescriptionID);
         }
 
         #endregion
@@ -58,7 +56,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         {
             // The rows come back as an ObjectResult that can be read only once. Materialize it
             // before iterating more than once.
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spLoadAllocationStageFetchByEDIPartnerID(eDIPartnerID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spLoadAllocationStageFetchByEDIPartnerID(eDIPartnerID);
         }
 
         #endregion
@@ -71,7 +69,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<dqc_spLoadAllocationStageSelectByID_Result> dqc_spLoadAllocationStageSelectByID(Nullable<int> dQCID)
         {
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spLoadAllocationStageSelectByID(dQCID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spLoadAllocationStageSelectByID(dQCID);
         }
 
         #endregion
@@ -86,7 +84,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         {
             // The argument order mirrors the DQC context signature. Twenty-seven positional
             // arguments with repeated string and int types make a silent swap easy.
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spLoadAllocationStageUpdate(dQCID, stageID, eDIPartnerID, vIN, loadNumber, tripNumber, origin, destination, driver, eTD, eTA, equipment, loadPosition, sellingCode, vINCount, totalVINCount, eDIComments, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spLoadAllocationStageUpdate(dQCID, stageID, eDIPartnerID, vIN, loadNumber, tripNumber, origin, destination, driver, eTD, eTA, equipment, loadPosition, sellingCode, vINCount, totalVINCount, eDIComments, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount);
         }
 
         #endregion
@@ -98,7 +96,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<dqc_spTripCompleteStageFetchByEDIPartnerID_Result> dqc_spTripCompleteStageFetchByEDIPartnerID(Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spTripCompleteStageFetchByEDIPartnerID(eDIPartnerID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spTripCompleteStageFetchByEDIPartnerID(eDIPartnerID);
         }
 
         #endregion
@@ -110,7 +108,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<dqc_spTripCompleteStageSelectByID_Result> dqc_spTripCompleteStageSelectByID(Nullable<int> dQCID)
         {
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spTripCompleteStageSelectByID(dQCID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spTripCompleteStageSelectByID(dQCID);
         }
 
         #endregion
@@ -124,7 +122,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         public ObjectResult<Nullable<int>> dqc_spTripCompleteStageUpdate(Nullable<int> dQCID, Nullable<int> stageID, Nullable<int> eDIPartnerID, string vIN, string loadNumber, string tripNumber, Nullable<global::System.DateTime> arrival, string equipment, string melsaBexLoadID, Nullable<int> importBatchID, string eDIComments, Nullable<int> authorizationRequestID, Nullable<int> correctedStageID, Nullable<int> dQCEventID, string dQCExplanation, Nullable<int> parentID, Nullable<int> authorizationID, Nullable<bool> markForDelete, Nullable<bool> isModified, Nullable<int> reasonCategoryID, Nullable<int> dQCReprocessCount)
         {
             // The positional pass-through must match the context method's order exactly.
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spTripCompleteStageUpdate(dQCID, stageID, eDIPartnerID, vIN, loadNumber, tripNumber, arrival, equipment, melsaBexLoadID, importBatchID, eDIComments, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spTripCompleteStageUpdate(dQCID, stageID, eDIPartnerID, vIN, loadNumber, tripNumber, arrival, equipment, melsaBexLoadID, importBatchID, eDIComments, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount);
         }
 
         #endregion
@@ -136,7 +134,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<dqc_spTripStartStageFetchByEDIPartnerID_Result> dqc_spTripStartStageFetchByEDIPartnerID(Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spTripStartStageFetchByEDIPartnerID(eDIPartnerID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spTripStartStageFetchByEDIPartnerID(eDIPartnerID);
         }
 
         #endregion
@@ -148,7 +146,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<dqc_spTripStartStageSelectByID_Result> dqc_spTripStartStageSelectByID(Nullable<int> dQCID)
         {
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spTripStartStageSelectByID(dQCID);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spTripStartStageSelectByID(dQCID);
         }
 
         #endregion
@@ -164,7 +162,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         {
             // The argument order must match the context signature. departure and eTA are both
             // DateTime? values, so swapping them compiles.
-            return ((EDIFVSCMS_DQC_Entities)EDIFVSCMS_DQC_Entities_Instance).dqc_spTripstartStageUpdate(dQCID, stageID, eDIPartnerID, vIN, loadNumber, tripNumber, departure, equipment, vINCount, eTA, importBatchID, eDIComments, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount);
+            return EDIFVSCMS_DQC_Entities_Instance.dqc_spTripstartStageUpdate(dQCID, stageID, eDIPartnerID, vIN, loadNumber, tripNumber, departure, equipment, vINCount, eTA, importBatchID, eDIComments, authorizationRequestID, correctedStageID, dQCEventID, dQCExplanation, parentID, authorizationID, markForDelete, isModified, reasonCategoryID, dQCReprocessCount);
         }
 
         #endregion
@@ -181,9 +179,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<export_spANSI404RailFilePreStageFetchUnprocessedRows_Result> export_spANSI404RailFilePreStageFetchUnprocessedRows(Nullable<int> maxRetryCount)
         {
-            // The cast throws InvalidCastException if EDIFVSCMS_Export_Entities_Instance is not an
-            // EDIFVSCMS_Export_Entities. All export wrappers below share this dependency.
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFilePreStageFetchUnprocessedRows(maxRetryCount);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFilePreStageFetchUnprocessedRows(maxRetryCount);
         }
 
         #endregion
@@ -199,7 +195,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
             // Thirty-seven positional arguments, most of them strings. The shipper, consignee and
             // pF address groups have identical shapes, so a swapped group still compiles. Keep the
             // order aligned with the context method.
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileStageInsert(aNSI404RailFilePreStageID, vIN, position, railCarPrefix, railCarNumber, loadID, carrierCode, departureDate, billOfLadingNumber, dealerCode, originCity, originState, destinationCity, destinationState, shipperName, shipperAddress, shipperCity, shipperState, shipperPostalCode, shipperCountryCode, consigneeName, consigneeAddress, consigneeCity, consigneeState, consigneePostalCode, consigneeCountryCode, pFName, pFAddress, pFCity, pFState, pFPostalCode, pFCountryCode, commodityCode, carrierID, originRouteCode, destinationRouteCode, destinationCountryCode);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileStageInsert(aNSI404RailFilePreStageID, vIN, position, railCarPrefix, railCarNumber, loadID, carrierCode, departureDate, billOfLadingNumber, dealerCode, originCity, originState, destinationCity, destinationState, shipperName, shipperAddress, shipperCity, shipperState, shipperPostalCode, shipperCountryCode, consigneeName, consigneeAddress, consigneeCity, consigneeState, consigneePostalCode, consigneeCountryCode, pFName, pFAddress, pFCity, pFState, pFPostalCode, pFCountryCode, commodityCode, carrierID, originRouteCode, destinationRouteCode, destinationCountryCode);
         }
 
         #endregion
@@ -211,7 +207,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spANSI404RailFilePrestageUpdateStagedDate(Nullable<int> preStageID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFilePrestageUpdateStagedDate(preStageID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFilePrestageUpdateStagedDate(preStageID);
         }
 
         #endregion
@@ -223,7 +219,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spANSI404RailFilePreStageUpdateProcessedDate(Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFilePreStageUpdateProcessedDate(loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFilePreStageUpdateProcessedDate(loadID);
         }
 
         #endregion
@@ -235,7 +231,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spANSI404RailFilePrestageUpdateErrorMessage(Nullable<int> preStageID, string errorMessage)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFilePrestageUpdateErrorMessage(preStageID, errorMessage);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFilePrestageUpdateErrorMessage(preStageID, errorMessage);
         }
 
         #endregion
@@ -244,7 +240,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spANSI404RailFileStageFetchByBatchID_Result> export_spANSI404RailFileStageFetchByBatchID(Nullable<int> batchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileStageFetchByBatchID(batchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileStageFetchByBatchID(batchID);
         }
 
         #endregion
@@ -257,7 +253,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<decimal>> export_spANSI404RailFileStageRouteInfo(Nullable<int> aNSI404RailFileStageID, string junctionNumber, string carrierCode, string junctionLocationCode)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileStageRouteInfo(aNSI404RailFileStageID, junctionNumber, carrierCode, junctionLocationCode);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileStageRouteInfo(aNSI404RailFileStageID, junctionNumber, carrierCode, junctionLocationCode);
         }
 
         #endregion
@@ -266,7 +262,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spANSI404RailFileFetchRouteInfo_Result> export_spANSI404RailFileFetchRouteInfo(Nullable<int> aNSI404RailFileStageID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileFetchRouteInfo(aNSI404RailFileStageID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileFetchRouteInfo(aNSI404RailFileStageID);
         }
 
         #endregion
@@ -279,7 +275,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<decimal>> export_spTalvedex510StageInsert(Nullable<int> accountingTransportationTransactionID, Nullable<int> customerID, string originSPLC, string vIN, string originRouteCode, string destinationRouteCode, string dealerCode, string pickupDateTime, string dealerDeliveredDateTime, string invoiceNumber, Nullable<decimal> billAmount)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex510StageInsert(accountingTransportationTransactionID, customerID, originSPLC, vIN, originRouteCode, destinationRouteCode, dealerCode, pickupDateTime, dealerDeliveredDateTime, invoiceNumber, billAmount);
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex510StageInsert(accountingTransportationTransactionID, customerID, originSPLC, vIN, originRouteCode, destinationRouteCode, dealerCode, pickupDateTime, dealerDeliveredDateTime, invoiceNumber, billAmount);
         }
 
         #endregion
@@ -292,7 +288,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<decimal>> export_spTalvedex926DetailStageInsert(Nullable<int> fdTalvedex926HeaderStageID, string lineItemNumber, string reasonCode)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex926DetailStageInsert(fdTalvedex926HeaderStageID, lineItemNumber, reasonCode);
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex926DetailStageInsert(fdTalvedex926HeaderStageID, lineItemNumber, reasonCode);
         }
 
         #endregion
@@ -304,7 +300,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<decimal>> export_spTalvedex926HeaderStageInsert(Nullable<global::System.DateTime> claimDate, string claimNumber, string carrierClaimNumber, Nullable<decimal> claimAmount, Nullable<decimal> paidAmount, string statusCode, Nullable<global::System.DateTime> statusReportDate, string reasonCode, string currencyCode, string checkNumber, Nullable<decimal> checkAmount, Nullable<int> ackOnly)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex926HeaderStageInsert(claimDate, claimNumber, carrierClaimNumber, claimAmount, paidAmount, statusCode, statusReportDate, reasonCode, currencyCode, checkNumber, checkAmount, ackOnly);
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex926HeaderStageInsert(claimDate, claimNumber, carrierClaimNumber, claimAmount, paidAmount, statusCode, statusReportDate, reasonCode, currencyCode, checkNumber, checkAmount, ackOnly);
         }
 
         #endregion
@@ -313,7 +309,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<decimal>> export_spCampaignVehicleProductionHoldCodeStageInsert(string productionHoldCode, string vIN, string locationName, string productionHoldStatusCode, string company, string @operator, string releaseAuthorizationName, Nullable<global::System.DateTime> scanDate, string distributionList, Nullable<int> originPlantLocationID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCampaignVehicleProductionHoldCodeStageInsert(productionHoldCode, vIN, locationName, productionHoldStatusCode, company, @operator, releaseAuthorizationName, scanDate, distributionList, originPlantLocationID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCampaignVehicleProductionHoldCodeStageInsert(productionHoldCode, vIN, locationName, productionHoldStatusCode, company, @operator, releaseAuthorizationName, scanDate, distributionList, originPlantLocationID);
         }
 
         #endregion
@@ -325,7 +321,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<export_spCampaignVehicleProductionHoldCodeFetchUnbatched_Result> export_spCampaignVehicleProductionHoldCodeFetchUnbatched()
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCampaignVehicleProductionHoldCodeFetchUnbatched();
+            return EDIFVSCMS_Export_Entities_Instance.export_spCampaignVehicleProductionHoldCodeFetchUnbatched();
         }
 
         #endregion
@@ -338,7 +334,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spCampaignVehicleProductionHoldCodeUpdateEDIBatchIDByHoldCode(string holdCode, Nullable<int> eDIBatchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCampaignVehicleProductionHoldCodeUpdateEDIBatchIDByHoldCode(holdCode, eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCampaignVehicleProductionHoldCodeUpdateEDIBatchIDByHoldCode(holdCode, eDIBatchID);
         }
 
         #endregion
@@ -350,7 +346,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spCarrierAllocationStageEDIPartnerXrefFetchEDIParnterID(Nullable<int> carrierID, Nullable<int> manufacturerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCarrierAllocationStageEDIPartnerXrefFetchEDIParnterID(carrierID, manufacturerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCarrierAllocationStageEDIPartnerXrefFetchEDIParnterID(carrierID, manufacturerID);
         }
 
         #endregion
@@ -359,7 +355,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<decimal>> export_spCarrierAllocationStageInsert(string vIN, string originCode, string soldToDealer, string shipToDealer, Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCarrierAllocationStageInsert(vIN, originCode, soldToDealer, shipToDealer, eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCarrierAllocationStageInsert(vIN, originCode, soldToDealer, shipToDealer, eDIPartnerID);
         }
 
         #endregion
@@ -372,7 +368,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spCarrierAllocationStageCountUnbatched(Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCarrierAllocationStageCountUnbatched(eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCarrierAllocationStageCountUnbatched(eDIPartnerID);
         }
 
         #endregion
@@ -381,7 +377,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spCarrierAllocationStageUpdateBatchIDByEDIPartnerID(Nullable<int> eDIBatchID, Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCarrierAllocationStageUpdateBatchIDByEDIPartnerID(eDIBatchID, eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCarrierAllocationStageUpdateBatchIDByEDIPartnerID(eDIBatchID, eDIPartnerID);
         }
 
         #endregion
@@ -390,7 +386,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spDamagePreventionInspectionStageInsert(Nullable<int> eDIPartnerID, Nullable<int> damageID, string vIN, string surveyType, string area, string type, string severity, string inspector1, string sPLC, string sCAC, Nullable<global::System.DateTime> workDate, string name1, string name2, Nullable<global::System.DateTime> departureDate, Nullable<global::System.DateTime> arrivalDate, string unitPosition, string vesselCode, string manufacturerCode, string dealerCode, string bayLocation, string rampCode, string claimType, string locationEDI, Nullable<int> locationID, string comments, Nullable<int> carrierID, string carrierEDI, Nullable<int> damagePreventionRoutingMatrixID, Nullable<int> companyID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spDamagePreventionInspectionStageInsert(eDIPartnerID, damageID, vIN, surveyType, area, type, severity, inspector1, sPLC, sCAC, workDate, name1, name2, departureDate, arrivalDate, unitPosition, vesselCode, manufacturerCode, dealerCode, bayLocation, rampCode, claimType, locationEDI, locationID, comments, carrierID, carrierEDI, damagePreventionRoutingMatrixID, companyID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spDamagePreventionInspectionStageInsert(eDIPartnerID, damageID, vIN, surveyType, area, type, severity, inspector1, sPLC, sCAC, workDate, name1, name2, departureDate, arrivalDate, unitPosition, vesselCode, manufacturerCode, dealerCode, bayLocation, rampCode, claimType, locationEDI, locationID, comments, carrierID, carrierEDI, damagePreventionRoutingMatrixID, companyID);
         }
 
         #endregion
@@ -402,7 +398,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spDamagePreventionInspectionStageDeleteTMCSRecords(Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spDamagePreventionInspectionStageDeleteTMCSRecords(eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spDamagePreventionInspectionStageDeleteTMCSRecords(eDIPartnerID);
         }
 
         #endregion
@@ -415,7 +411,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spCampaignVehicleProductionHoldCodeUpdateEDIBatchIDByHoldCodeAndOriginPlantLocationID(string holdCode, Nullable<int> originPlantLocationID, Nullable<int> eDIBatchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spCampaignVehicleProductionHoldCodeUpdateEDIBatchIDByHoldCodeAndOriginPlantLocationID(holdCode, originPlantLocationID, eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spCampaignVehicleProductionHoldCodeUpdateEDIBatchIDByHoldCodeAndOriginPlantLocationID(holdCode, originPlantLocationID, eDIBatchID);
         }
 
         #endregion
@@ -427,7 +423,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_sp824StageInsert(Nullable<int> eDIPartnerID, string applicationAcknowledgementCode, string fdReferenceIdentificationQualifier, string fdReferenceIdentification, string fdApplicationSendersCode, string fdApplicationReceiversCode, string fdDate, string fdTime, string fdGroupControlNumber, string fdTransactionSetControlNumber, string fdTransactionSetControlCode, string fdApplicationErrorConditionCode, string fdErrorMessage, string fdSegmentIDCode, string fdPositionInSegment, string fdCopyOfBadDataElement)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_sp824StageInsert(eDIPartnerID, applicationAcknowledgementCode, fdReferenceIdentificationQualifier, fdReferenceIdentification, fdApplicationSendersCode, fdApplicationReceiversCode, fdDate, fdTime, fdGroupControlNumber, fdTransactionSetControlNumber, fdTransactionSetControlCode, fdApplicationErrorConditionCode, fdErrorMessage, fdSegmentIDCode, fdPositionInSegment, fdCopyOfBadDataElement);
+            return EDIFVSCMS_Export_Entities_Instance.export_sp824StageInsert(eDIPartnerID, applicationAcknowledgementCode, fdReferenceIdentificationQualifier, fdReferenceIdentification, fdApplicationSendersCode, fdApplicationReceiversCode, fdDate, fdTime, fdGroupControlNumber, fdTransactionSetControlNumber, fdTransactionSetControlCode, fdApplicationErrorConditionCode, fdErrorMessage, fdSegmentIDCode, fdPositionInSegment, fdCopyOfBadDataElement);
         }
 
         #endregion
@@ -436,7 +432,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spInsight540StageInsert(string sCAC, string originSPLC, string destinationSPLC, string invoiceNumber, Nullable<global::System.DateTime> pickupDate, string vIN, string originRouteCode, string destinationRouteCode)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spInsight540StageInsert(sCAC, originSPLC, destinationSPLC, invoiceNumber, pickupDate, vIN, originRouteCode, destinationRouteCode);
+            return EDIFVSCMS_Export_Entities_Instance.export_spInsight540StageInsert(sCAC, originSPLC, destinationSPLC, invoiceNumber, pickupDate, vIN, originRouteCode, destinationRouteCode);
         }
 
         #endregion
@@ -445,7 +441,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spMexicoRepuveStageInsert(Nullable<int> tagInventoryID, string fCI, string tID, string vIN, string locationName, Nullable<int> statusID, string statusName, Nullable<int> eDIPartnerID, string exportStatus) 
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spMexicoRepuveStageInsert(tagInventoryID, fCI, tID, vIN, locationName, statusID, statusName, eDIPartnerID, exportStatus);          
+            return EDIFVSCMS_Export_Entities_Instance.export_spMexicoRepuveStageInsert(tagInventoryID, fCI, tID, vIN, locationName, statusID, statusName, eDIPartnerID, exportStatus);          
         }
 
         #endregion 
@@ -454,7 +450,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spMexicoRepuveGetUnbatchedExportStatus_Result> export_spMexicoRepuveGetUnbatchedExportStatus(Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spMexicoRepuveGetUnbatchedExportStatus(eDIPartnerID);     
+            return EDIFVSCMS_Export_Entities_Instance.export_spMexicoRepuveGetUnbatchedExportStatus(eDIPartnerID);     
         }
 
         #endregion 
@@ -467,7 +463,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spMexicoRepuveCreateBatch(Nullable<int> eDIBatchID, string exportStatus, Nullable<int> eDIPartnerID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spMexicoRepuveCreateBatch(eDIBatchID, exportStatus, eDIPartnerID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spMexicoRepuveCreateBatch(eDIBatchID, exportStatus, eDIPartnerID);
         }
 
         #endregion 
@@ -479,7 +475,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<string> export_spMexicoRepuveGetExportStatusByBatchID(Nullable<int> eDIBatchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spMexicoRepuveGetExportStatusByBatchID(eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spMexicoRepuveGetExportStatusByBatchID(eDIBatchID);
         }
 
         #endregion
@@ -492,7 +488,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spTalvedex520PreStageInsert(Nullable<int> vehicleID, Nullable<int> vehicleEventID, Nullable<int> loadID) 
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520PreStageInsert(vehicleID, vehicleEventID, loadID);     
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520PreStageInsert(vehicleID, vehicleEventID, loadID);     
         }
 
         #endregion 
@@ -501,7 +497,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spTalvedex520PreStageSelectUnprocessed_Result> export_spTalvedex520PreStageSelectUnprocessed(Nullable<int> maxRetryCount)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520PreStageSelectUnprocessed(maxRetryCount);     
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520PreStageSelectUnprocessed(maxRetryCount);     
         }
 
         #endregion 
@@ -510,7 +506,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spTalvedex520PreStageUpdateErrorMessage(Nullable<int> preStageID, string errorMessage)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520PreStageUpdateErrorMessage(preStageID, errorMessage);     
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520PreStageUpdateErrorMessage(preStageID, errorMessage);     
         }
 
         #endregion
@@ -522,7 +518,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spTalvedex520PreStageUpdateProcessedDate(Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520PreStageUpdateProcessedDate(loadID);     
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520PreStageUpdateProcessedDate(loadID);     
         }
 
         #endregion
@@ -531,7 +527,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spTalvedex520PreStageUpdateStagedDate(Nullable<int> preStageID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520PreStageUpdateStagedDate(preStageID);     
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520PreStageUpdateStagedDate(preStageID);     
         }
 
         #endregion
@@ -540,7 +536,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spTalvedex520StageInsert(Nullable<int> preStageID, string transmissionType, string sCAC, string originSPLC, string destinationSPLC, string billOfLading, Nullable<global::System.DateTime> arrivalDepartureDate, string railcar, string railcarType, string wayBill, Nullable<global::System.DateTime> wayBillDate, string vIN, string originRouteCode, string destinationRouteCode, string vON, string dealerCode, Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520StageInsert(preStageID, transmissionType, sCAC, originSPLC, destinationSPLC, billOfLading, arrivalDepartureDate, railcar, railcarType, wayBill, wayBillDate, vIN, originRouteCode, destinationRouteCode, vON, dealerCode, loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520StageInsert(preStageID, transmissionType, sCAC, originSPLC, destinationSPLC, billOfLading, arrivalDepartureDate, railcar, railcarType, wayBill, wayBillDate, vIN, originRouteCode, destinationRouteCode, vON, dealerCode, loadID);
         }
 
         #endregion
@@ -549,7 +545,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spTalvedex520StageSelectUnprocessed_Result> export_spTalvedex520StageSelectUnprocessed()
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520StageSelectUnprocessed();     
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520StageSelectUnprocessed();     
         }
 
         #endregion
@@ -561,7 +557,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spTalvedex520StageUpdateEDIBatchID(Nullable<int> eDIBatchID, Nullable<int> loadID) 
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520StageUpdateEDIBatchID(eDIBatchID, loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520StageUpdateEDIBatchID(eDIBatchID, loadID);
         }
 
         #endregion
@@ -573,7 +569,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spTalvedex520StageUpdateBOLByEDIBatchID(Nullable<int> eDIBatchID, string billOfLading)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520StageUpdateBOLByEDIBatchID(eDIBatchID, billOfLading);          
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520StageUpdateBOLByEDIBatchID(eDIBatchID, billOfLading);          
         }
 
         #endregion
@@ -582,7 +578,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spTalvedex520StageUpdateWayBillByEDIBatchID(Nullable<int> eDIBatchID, string wayBill)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520StageUpdateWayBillByEDIBatchID (eDIBatchID, wayBill);
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520StageUpdateWayBillByEDIBatchID (eDIBatchID, wayBill);
         }
 
         #endregion
@@ -591,7 +587,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spTalvedex520StageSelectLoadIDByEDIBatchID(Nullable<int> eDIBatchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex520StageSelectLoadIDByEDIBatchID(eDIBatchID);          
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex520StageSelectLoadIDByEDIBatchID(eDIBatchID);          
         }
 
         #endregion
@@ -600,7 +596,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spTalvedex2RStageSelectUnprocessed_Result> export_spTalvedex2RStageSelectUnprocessed() 
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spTalvedex2RStageSelectUnprocessed();
+            return EDIFVSCMS_Export_Entities_Instance.export_spTalvedex2RStageSelectUnprocessed();
         }
 
         #endregion
@@ -609,7 +605,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spInsight2RStageSelectUnprocessed_Result> export_spInsight2RStageSelectUnprocessed()
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spInsight2RStageSelectUnprocessed();
+            return EDIFVSCMS_Export_Entities_Instance.export_spInsight2RStageSelectUnprocessed();
         }
 
         #endregion
@@ -618,7 +614,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<export_spGarlaTro2RStageSelectUnprocessed_Result> export_spNorfolkSouthern2RStageSelectUnprocessed()
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spGarlaTro2RStageSelectUnprocessed();
+            return EDIFVSCMS_Export_Entities_Instance.export_spGarlaTro2RStageSelectUnprocessed();
         }
 
         #endregion
@@ -627,7 +623,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spYardArrivalStageUpdateTalvedex2RBatch(Nullable<int> eDIBatchID, Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spYardArrivalStageUpdateTalvedex2RBatch(eDIBatchID, loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spYardArrivalStageUpdateTalvedex2RBatch(eDIBatchID, loadID);
         }
 
         #endregion
@@ -636,7 +632,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spYardArrivalStageUpdateInsight2RBatch(Nullable<int> eDIBatchID, Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spYardArrivalStageUpdateInsight2RBatch(eDIBatchID, loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spYardArrivalStageUpdateInsight2RBatch(eDIBatchID, loadID);
         }
 
         #endregion
@@ -645,7 +641,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spYardArrivalStageUpdateNorfolkSouthern2RBatch(Nullable<int> eDIBatchID, Nullable<int> loadID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spYardArrivalStageUpdateGarlaTro2RBatch(eDIBatchID, loadID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spYardArrivalStageUpdateGarlaTro2RBatch(eDIBatchID, loadID);
         }
 
         #endregion
@@ -654,7 +650,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spYardArrivalStageSelectLoadIDByEDIBatchID(Nullable<int> eDIBatchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spYardArrivalStageSelectLoadIDByEDIBatchID(eDIBatchID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spYardArrivalStageSelectLoadIDByEDIBatchID(eDIBatchID);
         }
 
         #endregion
@@ -667,7 +663,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<string> export_spANSI404RailFileStageSegmentLookupSelectM12ByCityState(string city, string state, Nullable<int> carrierID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileStageSegmentLookupSelectM12ByCityState(city, state, carrierID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileStageSegmentLookupSelectM12ByCityState(city, state, carrierID);
         }
 
         #endregion
@@ -679,7 +675,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spAnsi404RailFileStageRouteInforIDFixMissingRoutes() 
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spAnsi404RailFileStageRouteInforIDFixMissingRoutes();
+            return EDIFVSCMS_Export_Entities_Instance.export_spAnsi404RailFileStageRouteInforIDFixMissingRoutes();
         }
 
         #endregion
@@ -688,7 +684,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
 
         public ObjectResult<Nullable<int>> export_spANSI404RailFileStageSelectUnbatchedLoadsByCarrierID(Nullable<int> carrierID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileStageSelectUnbatchedLoadsByCarrierID(carrierID);
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileStageSelectUnbatchedLoadsByCarrierID(carrierID);
         }
 
         #endregion
@@ -701,7 +697,7 @@ namespace Melsabex.RALDERIA.EltaVik.EDI.EntityDataModel
         /// </summary>
         public ObjectResult<Nullable<int>> export_spANSI404RailFileStageUpdateEDIBatchIDByLoadID(Nullable<int> loadID, Nullable<int> eDIBatchID)
         {
-            return ((EDIFVSCMS_Export_Entities)EDIFVSCMS_Export_Entities_Instance).export_spANSI404RailFileStageUpdateEDIBatchIDByLoadID(loadID, eDIBatchID);            
+            return EDIFVSCMS_Export_Entities_Instance.export_spANSI404RailFileStageUpdateEDIBatchIDByLoadID(loadID, eDIBatchID);            
         }
 
         #endregion
