@@ -48,7 +48,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         // The function name string must match the function import in the model, not the method
         // name. ExecuteFunction runs the procedure at once, and the ObjectResult it returns can be
         // enumerated only once. Copy it to a list if the rows are needed twice.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spLocationDealerManufacturerSelectByID_Result>("spLocationDealerManufacturerSelectByID", dealerManufacturerIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spLocationDealerManufacturerSelectByID_Result>("spLocationDealerManufacturerSelectByID", dealerManufacturerIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationDealerManufacturerInsertUpdate in the schema.
@@ -169,7 +169,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The procedure's outcome comes back as a single nullable int row rather than through an
         // output parameter. Callers read the first element and must handle null.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLocationDealerManufacturerInsertUpdate", locationIDParameter, manufacturerIDParameter, dealerCodeParameter, marketParameter, regionParameter, sellingCodeParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLocationDealerManufacturerInsertUpdate", locationIDParameter, manufacturerIDParameter, dealerCodeParameter, marketParameter, regionParameter, sellingCodeParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationCarrierDelete in the schema.
@@ -218,7 +218,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The result type is a nullable int, while the matching insert below returns a nullable
         // decimal. Callers must convert each type separately.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLocationCarrierDelete", carrierIDParameter, locationIDParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLocationCarrierDelete", carrierIDParameter, locationIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationCarrierInsert in the schema.
@@ -265,7 +265,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The insert yields its single value as a nullable decimal. Converting it to int needs an
         // explicit cast, and a null row must be checked first.
-        return ((BaseContext)this).ExecuteFunction<Nullable<decimal>>("spLocationCarrierInsert", carrierIDParameter, locationIDParameter);
+        return this.ExecuteFunction<Nullable<decimal>>("spLocationCarrierInsert", carrierIDParameter, locationIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationAccessorizationDeleteEF in the schema.
@@ -311,7 +311,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
 
         // The EF suffix is part of the function import name and must stay in the string.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLocationAccessorizationDeleteEF", locationIDParameter, manufacturerIDParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLocationAccessorizationDeleteEF", locationIDParameter, manufacturerIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationAccessorizationInsertEF in the schema.
@@ -357,7 +357,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
 
         // Like the carrier insert, this returns a nullable decimal rather than an int.
-        return ((BaseContext)this).ExecuteFunction<Nullable<decimal>>("spLocationAccessorizationInsertEF", locationIDParameter, manufacturerIDParameter);
+        return this.ExecuteFunction<Nullable<decimal>>("spLocationAccessorizationInsertEF", locationIDParameter, manufacturerIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spEquipmentFetchIDByName in the schema.
@@ -388,7 +388,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The procedure yields a nullable int. No match and a null ID look the same to the caller
         // unless the result has no rows at all.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spEquipmentFetchIDByName", nameParameter);
+        return this.ExecuteFunction<Nullable<int>>("spEquipmentFetchIDByName", nameParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spManufacturerFetchByManufacturerName in the schema.
@@ -417,7 +417,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spManufacturerFetchByManufacturerName_Result>("spManufacturerFetchByManufacturerName", manufacturerNameParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spManufacturerFetchByManufacturerName_Result>("spManufacturerFetchByManufacturerName", manufacturerNameParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spTransportationModeFetchByDescription in the schema.
@@ -446,7 +446,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spTransportationModeFetchByDescription_Result>("spTransportationModeFetchByDescription", descriptionParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spTransportationModeFetchByDescription_Result>("spTransportationModeFetchByDescription", descriptionParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spParkZoneSelectByParkZoneID in the schema.
@@ -475,7 +475,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spParkZoneSelectByParkZoneID_Result>("spParkZoneSelectByParkZoneID", parkZoneIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spParkZoneSelectByParkZoneID_Result>("spParkZoneSelectByParkZoneID", parkZoneIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationFetchByDealerCodeManufacturerID in the schema.
@@ -522,7 +522,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // Both arguments are sent even when null, so the procedure always receives a dealer code
         // and a manufacturer ID, either of which may be null.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spLocationFetchByDealerCodeManufacturerID_Result>("spLocationFetchByDealerCodeManufacturerID", dealerCodeParameter, manufacturerIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spLocationFetchByDealerCodeManufacturerID_Result>("spLocationFetchByDealerCodeManufacturerID", dealerCodeParameter, manufacturerIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationSelectByIDMLocationRailEDICode in the schema.
@@ -569,7 +569,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // Both lookup keys are strings and are sent as typed string nulls when absent. The single
         // nullable int result has to be null-checked.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLocationSelectByIDMLocationRailEDICode", railEDICodeParameter, manufacturerCodeParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLocationSelectByIDMLocationRailEDICode", railEDICodeParameter, manufacturerCodeParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLoadUpdateLoadInstructions in the schema.
@@ -616,7 +616,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // A null loadInstructions is sent as a database null, not as an empty string. What the
         // stored value becomes in that case is up to the procedure.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLoadUpdateLoadInstructions", loadIDParameter, loadInstructionsParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLoadUpdateLoadInstructions", loadIDParameter, loadInstructionsParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spEquipmentSelectByEquipmentID in the schema.
@@ -645,7 +645,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The typed result class must match the columns the procedure returns. A change to the
         // procedure's columns needs a change to the result class too.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spEquipmentSelectByEquipmentID_Result>("spEquipmentSelectByEquipmentID", equipmentIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spEquipmentSelectByEquipmentID_Result>("spEquipmentSelectByEquipmentID", equipmentIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spManufacturerSelectByID in the schema.
@@ -674,7 +674,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The manufacturer ID alone selects the row; a null ID is still sent as a typed int
         // parameter.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spManufacturerSelectByID_Result>("spManufacturerSelectByID", manufacturerIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spManufacturerSelectByID_Result>("spManufacturerSelectByID", manufacturerIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spRouteCodeJunctionBorderFetchByRouteCode in the schema.
@@ -740,7 +740,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         // The function import name begins with a dbo_ prefix, unlike most here. The string must
         // keep that prefix even though the schema comment names
         // dbo.spRouteCodeJunctionBorderFetchByRouteCode.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.dbo_spRouteCodeJunctionBorderFetchByRouteCode_Result>("dbo_spRouteCodeJunctionBorderFetchByRouteCode", originRouteCodeParameter, destinationRouteCodeParameter, originSCACParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.dbo_spRouteCodeJunctionBorderFetchByRouteCode_Result>("dbo_spRouteCodeJunctionBorderFetchByRouteCode", originRouteCodeParameter, destinationRouteCodeParameter, originSCACParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spBOLCurrentNumberSelectByDescription in the schema.
@@ -809,7 +809,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // This uses the dbo_-prefixed function import name as well, and the string must keep that
         // prefix.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("dbo_spBOLCurrentNumberSelectByDescription", descriptionParameter, locationIDParameter, yearParameter);
+        return this.ExecuteFunction<Nullable<int>>("dbo_spBOLCurrentNumberSelectByDescription", descriptionParameter, locationIDParameter, yearParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLoadVehiclesSelectCountWithoutShippers in the schema.
@@ -838,7 +838,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The count comes back as one nullable int row. A missing row and a null count both need
         // handling by the caller.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLoadVehiclesSelectCountWithoutShippers", loadIDParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLoadVehiclesSelectCountWithoutShippers", loadIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLoadFetchByName1DepartureDateRangeOriginID in the schema.
@@ -926,7 +926,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The return value is a sequence of nullable ints, one per row, not a single value.
         // Callers should enumerate all rows.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLoadFetchByName1DepartureDateRangeOriginID", transportationName1Parameter, departureDateRangeStartParameter, departureDateRangeEndParameter, originLocationIDParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLoadFetchByName1DepartureDateRangeOriginID", transportationName1Parameter, departureDateRangeStartParameter, departureDateRangeEndParameter, originLocationIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLocationsFetchDestinationsForRailLoading in the schema.
@@ -936,7 +936,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
     {
 
         // This procedure takes no parameters, so the function name is the only argument.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spLocationsFetchDestinationsForRailLoading_Result>("spLocationsFetchDestinationsForRailLoading");
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spLocationsFetchDestinationsForRailLoading_Result>("spLocationsFetchDestinationsForRailLoading");
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleShippingInstructionsFetchByVehicleID in the schema.
@@ -963,7 +963,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spVehicleShippingInstructionsFetchByVehicleID_Result>("spVehicleShippingInstructionsFetchByVehicleID", vehicleIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spVehicleShippingInstructionsFetchByVehicleID_Result>("spVehicleShippingInstructionsFetchByVehicleID", vehicleIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleShippingInstructionsInsert in the schema.
@@ -1065,7 +1065,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
 
         // The insert result is a nullable decimal, like the other inserts here.
-        return ((BaseContext)this).ExecuteFunction<Nullable<decimal>>("spVehicleShippingInstructionsInsert", vehicleIDParameter, driverNameParameter, preferredModeExceptionCodeParameter, destinationStatesParameter, createdByUserIDParameter);
+        return this.ExecuteFunction<Nullable<decimal>>("spVehicleShippingInstructionsInsert", vehicleIDParameter, driverNameParameter, preferredModeExceptionCodeParameter, destinationStatesParameter, createdByUserIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleShippingInstructionsUpdate in the schema.
@@ -1150,7 +1150,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // Null text arguments are sent as database nulls. Whether a null leaves a column unchanged
         // or clears it depends on the procedure.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spVehicleShippingInstructionsUpdate", iDParameter, driverNameParameter, preferredModeExceptionCodeParameter, destinationStatesParameter);
+        return this.ExecuteFunction<Nullable<int>>("spVehicleShippingInstructionsUpdate", iDParameter, driverNameParameter, preferredModeExceptionCodeParameter, destinationStatesParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spLoadVehicleUpdateCopiedToAccountingDate in the schema.
@@ -1179,7 +1179,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spLoadVehicleUpdateCopiedToAccountingDate", loadVehicleIDListParameter);
+        return this.ExecuteFunction<Nullable<int>>("spLoadVehicleUpdateCopiedToAccountingDate", loadVehicleIDListParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleLocationUpdateCopiedToSCADate in the schema.
@@ -1208,7 +1208,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spVehicleLocationUpdateCopiedToSCADate", vehicleLocationIDListParameter);
+        return this.ExecuteFunction<Nullable<int>>("spVehicleLocationUpdateCopiedToSCADate", vehicleLocationIDListParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleUpdateManufacturerRouteCodeAndManufacturerRouteCode2 in the schema.
@@ -1293,7 +1293,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spVehicleUpdateManufacturerRouteCodeAndManufacturerRouteCode2", vINListParameter, originRouteCodeParameter, destinationRouteCodeParameter, overRideParameter);
+        return this.ExecuteFunction<Nullable<int>>("spVehicleUpdateManufacturerRouteCodeAndManufacturerRouteCode2", vINListParameter, originRouteCodeParameter, destinationRouteCodeParameter, overRideParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spRouteLocationFetchDestinationCodesByCustomerIDUserIDOriginRouteCode in the schema.
@@ -1358,7 +1358,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The customer and user IDs are both sent even when null, so the procedure always receives
         // three parameters.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spRouteLocationFetchDestinationCodesByCustomerIDUserIDOriginRouteCode_Result>("spRouteLocationFetchDestinationCodesByCustomerIDUserIDOriginRouteCode", customerIDParameter, userIDParameter, originRouteCodeParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spRouteLocationFetchDestinationCodesByCustomerIDUserIDOriginRouteCode_Result>("spRouteLocationFetchDestinationCodesByCustomerIDUserIDOriginRouteCode", customerIDParameter, userIDParameter, originRouteCodeParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spRouteLocationFetchOriginCodesByCustomerIDUserID in the schema.
@@ -1403,7 +1403,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
         }
 
 
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spRouteLocationFetchOriginCodesByCustomerIDUserID_Result>("spRouteLocationFetchOriginCodesByCustomerIDUserID", customerIDParameter, userIDParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spRouteLocationFetchOriginCodesByCustomerIDUserID_Result>("spRouteLocationFetchOriginCodesByCustomerIDUserID", customerIDParameter, userIDParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleEventMassInsert in the schema.
@@ -1543,7 +1543,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The mass insert returns one nullable decimal through ObjectResult. Read it before
         // disposing the context.
-        return ((BaseContext)this).ExecuteFunction<Nullable<decimal>>("spVehicleEventMassInsert", vinListParameter, eventIDParameter, userIDParameter, eventSourceIDParameter, eventSourceRecordIDParameter, workDateParameter, commentsParameter);
+        return this.ExecuteFunction<Nullable<decimal>>("spVehicleEventMassInsert", vinListParameter, eventIDParameter, userIDParameter, eventSourceIDParameter, eventSourceRecordIDParameter, workDateParameter, commentsParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spVehicleFetchRouteCodes in the schema.
@@ -1572,7 +1572,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // The result rows follow the procedure's output, so their order and count need not match
         // the order of VINs in the list.
-        return ((BaseContext)this).ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spVehicleFetchRouteCodes_Result>("spVehicleFetchRouteCodes", vINListParameter);
+        return this.ExecuteFunction<Melsabex.RALDERIA.EltaVik.Entity.spVehicleFetchRouteCodes_Result>("spVehicleFetchRouteCodes", vINListParameter);
 
     }/// <summary>
 /// There are no comments for dbo.spMigrationIDMVINModelCopyToRALDERIA_EF in the schema.
@@ -1583,7 +1583,7 @@ public partial class RALDERIA_dbo_Entities : BaseContext
 
         // This procedure takes no parameters and returns a nullable int through ObjectResult like
         // the others.
-        return ((BaseContext)this).ExecuteFunction<Nullable<int>>("spMigrationIDMVINModelCopyToRALDERIA_EF");
+        return this.ExecuteFunction<Nullable<int>>("spMigrationIDMVINModelCopyToRALDERIA_EF");
 
     }
 
