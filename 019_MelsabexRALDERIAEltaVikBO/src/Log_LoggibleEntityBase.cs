@@ -90,7 +90,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 		{
 			foreach (Log_EntityField fieldsOfInterest in this.FieldsOfInterest)
 			{
-				PropertyInfo propertyInfo = (from f in (IEnumerable<PropertyInfo>)this.ChildType.GetProperties()
+				PropertyInfo propertyInfo = (from f in this.ChildType.GetProperties()
 				where f.Name == fieldsOfInterest.ObjectKey
 				select f).FirstOrDefault<PropertyInfo>();
 				// As in SetCurrentFieldValues, a field with no matching property is skipped
@@ -107,7 +107,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 		{
 			foreach (Log_EntityField fieldsOfInterest in this.FieldsOfInterest)
 			{
-				PropertyInfo propertyInfo = (from f in (IEnumerable<PropertyInfo>)this.ChildType.GetProperties()
+				PropertyInfo propertyInfo = (from f in this.ChildType.GetProperties()
 				where f.Name == fieldsOfInterest.ObjectKey
 				select f).FirstOrDefault<PropertyInfo>();
 				if (propertyInfo == null)

@@ -71,11 +71,11 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 if(this.ManufacturerColorCodeID == 0)
                 {
                     this.ManufacturerColorCodeID = objDA.Insert(
-                        (Melsabex.RALDERIA.EltaVik.BusinessEntity.ManufacturerColorCode) this, this.EventSourceID);
+                        this, this.EventSourceID);
                 }
                 else
                 {
-                    objDA.Update((Melsabex.RALDERIA.EltaVik.BusinessEntity.ManufacturerColorCode) this);
+                    objDA.Update(this);
                 }
             } 
         }
@@ -89,11 +89,11 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 if (this.ManufacturerColorCodeTypeID == 0)
                 {
                     this.ManufacturerColorCodeTypeID = objDA.InsertType(
-                        (Melsabex.RALDERIA.EltaVik.BusinessEntity.ManufacturerColorCode)this);
+                        this);
                 }
                 else
                 {
-                    objDA.UpdateType((Melsabex.RALDERIA.EltaVik.BusinessEntity.ManufacturerColorCode)this);
+                    objDA.UpdateType(this);
                 }
             }
             else
@@ -122,7 +122,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             if(this.ManufacturerColorCodeID != 0)
             {
                 DA.ManufacturerColorCode objDA = new DA.ManufacturerColorCode();
-                objDA.Delete((Melsabex.RALDERIA.EltaVik.BusinessEntity.ManufacturerColorCode)this);
+                objDA.Delete(this);
             }
         }
         /// <summary>
@@ -135,7 +135,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 DA.ManufacturerColorCode objDA = new DA.ManufacturerColorCode();
                 try
                 {
-                    objDA.DeleteType((Melsabex.RALDERIA.EltaVik.BusinessEntity.ManufacturerColorCode)this);
+                    objDA.DeleteType(this);
                 }
                 catch (SqlException x)
                 {

@@ -304,7 +304,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             {
                 // A work date of DateTime.MinValue means unset, and the current time is used in
                 // its place for both date arguments.
-                int ret_logEvt = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.REMOVEDFROMLOAD, vehicleID, objEL.m_intUserID, (int)1, objEL.m_dtmWorkDate == DateTime.MinValue ? DateTime.Now.ToString() : objEL.m_dtmWorkDate.ToString(), String.Empty, String.Empty, String.Empty, 0, objEL.m_intEventSourceID, objEL.m_intEventSourceRecordID, objEL.m_dtmWorkDate == DateTime.MinValue ? DateTime.Now.ToString() : objEL.m_dtmWorkDate.ToString());
+                int ret_logEvt = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(EnumEvent.REMOVEDFROMLOAD, vehicleID, objEL.m_intUserID, 1, objEL.m_dtmWorkDate == DateTime.MinValue ? DateTime.Now.ToString() : objEL.m_dtmWorkDate.ToString(), String.Empty, String.Empty, String.Empty, 0, objEL.m_intEventSourceID, objEL.m_intEventSourceRecordID, objEL.m_dtmWorkDate == DateTime.MinValue ? DateTime.Now.ToString() : objEL.m_dtmWorkDate.ToString());
                 using (RALDERIAEntities efEltavik = new RALDERIAEntities())
                 {
                     int? ret_spDelVIN = efEltavik.spLoadVehicleDeleteVINFromLoad(loadID, vehicleID).FirstOrDefault();

@@ -354,8 +354,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 			if (intStatusID == 0)
 			{
 				/* query DB */
-				using(System.Data.DataSet ds = Melsabex.RALDERIA.DA.VehicleStatus.GetCurrentStatus(Convert.ToInt32(lc.VehicleID), 
-					Convert.ToString(this.Properties.VIN)))
+				using(System.Data.DataSet ds = Melsabex.RALDERIA.DA.VehicleStatus.GetCurrentStatus(lc.VehicleID, 
+					this.Properties.VIN))
 				{
 					if ((ds.Tables[0].Rows.Count > 0))
 					{
