@@ -64,12 +64,11 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
 		private void LoadFieldsOfInterest()
 		{
-			List<spEntityFieldsFetchAllByEntityTypeIDWithEvents_Result> spEntityFieldsFetchAllByEntityTypeIDWithEventsResults;
+			List<spEntityFieldsFetchAllByEntityTypeIDWithEvents_Result> allFieldEvents;
 			using (RALDERIAEntities entities = new RALDERIAEntities())
 			{
-				spEntityFieldsFetchAllByEntityTypeIDWithEventsResults = entities.log_spEntityFieldsFetchAllByEntityTypeIDWithEvents(new int?(this.EntityTypeID)).ToList<spEntityFieldsFetchAllByEntityTypeIDWithEvents_Result>();
+				allFieldEvents = entities.log_spEntityFieldsFetchAllByEntityTypeIDWithEvents(new int?(this.EntityTypeID)).ToList<spEntityFieldsFetchAllByEntityTypeIDWithEvents_Result>();
 			}
-			List<spEntityFieldsFetchAllByEntityTypeIDWithEvents_Result> allFieldEvents = spEntityFieldsFetchAllByEntityTypeIDWithEventsResults;
 			// The query yields one row per field and event pair, so each field's event codes are
 			// gathered from all rows and duplicates are then removed by the comparer.
 			this.FieldsOfInterest = (from info in allFieldEvents
@@ -163,8 +162,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 					{
 						continue;
 					}
-					object[] messageParts = new object[] { "unable to log event field change FieldID:", logEntityField.ID, " EventID:", logEvent.ID };
-					throw new Exception(string.Concat(messageParts));
+					throw new Exception(string.Concat(new object[] { "unable to log event field change FieldID:", logEntityField.ID, " EventID:", logEvent.ID }));
 				}
 				txScope.Complete();
 			}

@@ -119,8 +119,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         private int Update()
         {
             //Execute the procedure
-            int x = new RailLoading().RailString_LoadingCursor_Update(this.ID, this.CurrentLoadingPositionOnRailString, this.CurrentLoadingPositionOnRailCarDeck);
-            return x;
+            return new RailLoading().RailString_LoadingCursor_Update(this.ID, this.CurrentLoadingPositionOnRailString, this.CurrentLoadingPositionOnRailCarDeck);
         }
         #endregion
     }
