@@ -77,8 +77,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             : this()
         {
             this.Properties.MelsabexSPLC = splc;
-            DA.Location d = new DA.Location();
-            d.getObjectProperties(m_objLocation,splc);     
+            DA.Location objDA = new DA.Location();
+            objDA.getObjectProperties(m_objLocation,splc);     
         }
         #endregion
 

@@ -132,7 +132,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 
         public override int AddThreadSafe(LoadVehicle item)
         {
-            AdministratorLoadVehicle v = new AdministratorLoadVehicle(item.Type);
+            AdministratorLoadVehicle adminLV = new AdministratorLoadVehicle(item.Type);
             Type generalType = typeof(AdministratorLoadVehicle);
 
             // Same rules as Add; only the base call differs.

@@ -302,10 +302,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             RailLoading_RailString rstring = new RailLoading_RailString(RailStringID);
             // Only an existing load at exactly one position up is swapped. At the top of the
             // string this finds nothing, and the method does nothing and raises no error.
-            RailLoading_RailLoad h = rstring.RailLoads.Where(rl => rl.StringLoadingPosition == StringLoadingPosition - 1).FirstOrDefault();
-            if (h != null)
+            RailLoading_RailLoad targetLoad = rstring.RailLoads.Where(rl => rl.StringLoadingPosition == StringLoadingPosition - 1).FirstOrDefault();
+            if (targetLoad != null)
             {
-                GenericLoad gLoad = new GenericLoad(h.LoadID);
+                GenericLoad gLoad = new GenericLoad(targetLoad.LoadID);
                 // Both loads must be empty before a swap; if either one already has vehicles, the
                 // positions stay as they are.
                 if (gLoad.Count > 0)
@@ -314,7 +314,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
                 if (g.Count > 0)
                     throw new Exception("Unable to change the position of the railcar when vehicles have already been loaded.");
                 //update target row first.
-                h.UpdateLoadForSwap(h.RailCarIdentifier, this.StringLoadingPosition, h.DestinationLocationID, userID, h.RailEquipmentID);
+                targetLoad.UpdateLoadForSwap(targetLoad.RailCarIdentifier, this.StringLoadingPosition, targetLoad.DestinationLocationID, userID, targetLoad.RailEquipmentID);
                 //update our row second.
                 this.UpdateLoadForSwap(this.RailCarIdentifier, this.StringLoadingPosition - 1, this.DestinationLocationID, userID, this.RailEquipmentID);
                 // UpdateLoadForSwap has already set the local position to the saved value.
@@ -328,17 +328,17 @@ namespace Melsabex.RALDERIA.EltaVik.BO
             RailLoading_RailString rstring = new RailLoading_RailString(RailStringID);
             // Only an existing load at exactly one position down is swapped. At the end of the
             // string this finds nothing, and the method does nothing and raises no error.
-            RailLoading_RailLoad h = rstring.RailLoads.Where(rl => rl.StringLoadingPosition == StringLoadingPosition + 1).FirstOrDefault();
-            if (h != null)
+            RailLoading_RailLoad targetLoad = rstring.RailLoads.Where(rl => rl.StringLoadingPosition == StringLoadingPosition + 1).FirstOrDefault();
+            if (targetLoad != null)
             {
-                GenericLoad gLoad = new GenericLoad(h.LoadID);
+                GenericLoad gLoad = new GenericLoad(targetLoad.LoadID);
                 if (gLoad.Count > 0)
                     throw new Exception("Unable to change the position of the railcar, the target already has vehicles on it.");
                 GenericLoad g = new GenericLoad(this.LoadID);
                 if (g.Count > 0)
                     throw new Exception("Unable to change the position of the railcar when vehicles have already been loaded.");
                 //update target row first.
-                h.UpdateLoadForSwap(h.RailCarIdentifier, this.StringLoadingPosition, h.DestinationLocationID, userID, h.RailEquipmentID);
+                targetLoad.UpdateLoadForSwap(targetLoad.RailCarIdentifier, this.StringLoadingPosition, targetLoad.DestinationLocationID, userID, targetLoad.RailEquipmentID);
                 //update our row second.
                 this.UpdateLoadForSwap(this.RailCarIdentifier, this.StringLoadingPosition + 1, this.DestinationLocationID, userID, this.RailEquipmentID);
                 // UpdateLoadForSwap has already set the local position to the saved value.

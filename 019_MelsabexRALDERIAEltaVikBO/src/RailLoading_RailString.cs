@@ -24,7 +24,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 		private int railStringID;
 		private RailLoading_Track _track;
 		private int _loadingCursorID;
-		private RailLoading_RailString_LoadingCursor lzyLoadCursor;
+		private RailLoading_RailString_LoadingCursor _loadingCursor;
 		private List<RailLoading_RailLoad> _railLoads;
 		private List<RailLoading_RailLoad_Display> _railLoadsForDisplay;
 
@@ -81,12 +81,12 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 		/// <summary>
 		/// Each call builds a fresh cursor from the stored values for this string and deck, so the
 		/// result reflects saves made by earlier steps in the same operation. The returned object
-		/// is also kept in lzyLoadCursor, but every call replaces it.
+		/// is also kept in _loadingCursor, but every call replaces it.
 		/// </summary>
 		public RailLoading_RailString_LoadingCursor FetchLoadingCursor(string deckLetter)
 		{
-			lzyLoadCursor = new RailLoading_RailString_LoadingCursor(this.ID, deckLetter);
-			return lzyLoadCursor;
+			_loadingCursor = new RailLoading_RailString_LoadingCursor(this.ID, deckLetter);
+			return _loadingCursor;
 		}
 
 		public DateTime DepartureDate
@@ -398,7 +398,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 				// writes share the transaction scope, so an exception in either step undoes both.
 				reservation.CancelReservation(cancellationDate);
 
-				var l = FetchLoadingCursor(reservation.DeckLetter);
+				var loadingCursor = FetchLoadingCursor(reservation.DeckLetter);
 
 				var rLdRail = RailLoads.Where(rl => rl.StringLoadingPosition == reservation.ReservedTrackStringLoadingPosition).FirstOrDefault();
 
@@ -413,10 +413,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 				// The cursor moves back to the root reservation's deck and string positions. For
 				// example, if the root was railcar 2, slot 3, the next ReserveVIN on this deck
 				// targets railcar 2, slot 3 again.
-				l.CurrentLoadingPositionOnRailCarDeck = reservation.ReservedPositionOnDeck;
-				l.CurrentLoadingPositionOnRailString = reservation.ReservedTrackStringLoadingPosition;
+				loadingCursor.CurrentLoadingPositionOnRailCarDeck = reservation.ReservedPositionOnDeck;
+				loadingCursor.CurrentLoadingPositionOnRailString = reservation.ReservedTrackStringLoadingPosition;
 
-				l.SaveCursorValues();
+				loadingCursor.SaveCursorValues();
 
 				scope.Complete();
 			}

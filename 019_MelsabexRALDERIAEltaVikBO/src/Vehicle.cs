@@ -368,10 +368,10 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 				lc.StatusID = intStatusID;
 			}
 
-			Melsabex.RALDERIA.BO.ParkZoneRowBay zf = new Melsabex.RALDERIA.BO.ParkZoneRowBay(intParkZoneID, strBayLocation);
+			Melsabex.RALDERIA.BO.ParkZoneRowBay objParkZoneRowBay = new Melsabex.RALDERIA.BO.ParkZoneRowBay(intParkZoneID, strBayLocation);
 			
 			Melsabex.RALDERIA.BO.Vehicle.ValidateVehicleForMove(this.Properties.VIN, dtm, intLocationID, 
-				zf, lc.StatusID);
+				objParkZoneRowBay, lc.StatusID);
 			//__________________PARAMETER VALIDATION END____________________//
 		
 			lc.VehicleEventID = (int)Melsabex.RALDERIA.DA.VehicleEvent.Insert(

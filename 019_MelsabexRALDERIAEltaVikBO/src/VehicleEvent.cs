@@ -64,9 +64,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 		{
 			ValidateInsert();
 			
-			Melsabex.RALDERIA.EltaVik.DA.VehicleEvent del = new Melsabex.RALDERIA.EltaVik.DA.VehicleEvent();
+			Melsabex.RALDERIA.EltaVik.DA.VehicleEvent objVE = new Melsabex.RALDERIA.EltaVik.DA.VehicleEvent();
 		
-			Properties.VehicleEventID = del.Insert(this.Properties);
+			Properties.VehicleEventID = objVE.Insert(this.Properties);
 
 			if (Properties.VehicleEventID == 0)
 			{
