@@ -87,7 +87,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
         {
             // Both conditions are required: the type ID must be 2 and MelsabexSite must be set.
             // Either one alone returns false.
-            if ((this.Properties.LocationTypeID == 2) && (this.Properties.MelsabexSite))
+            if ((this.Properties.LocationTypeID == (int)Melsabex.RALDERIA.DA.EnumLocationType.Yard) && (this.Properties.MelsabexSite))
                 return true;
             else
                 return false;
