@@ -71,13 +71,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             }
         }
 
-        public static int InsertDriveawayBillRate(int originLocationID, int destLocationID, decimal rate, DateTime beginDate, string acuityItemID, int batchTypeID, int currentID)
+        public static int InsertDriveawayBillRate(int originLocationID, int destLocationID, decimal rate, DateTime beginDate, string acuityItemID, int batchTypeID, int currencyID)
         {
             using (var dm = new RALDERIAEntities())
             {
                 // The procedure's single scalar result is returned. With no row or a null value,
                 // Value throws.
-                int? insertedRow = dm.spAccountingTransportationBillRateInsert(originLocationID, destLocationID, rate, beginDate, acuityItemID, batchTypeID, currentID).FirstOrDefault();
+                int? insertedRow = dm.spAccountingTransportationBillRateInsert(originLocationID, destLocationID, rate, beginDate, acuityItemID, batchTypeID, currencyID).FirstOrDefault();
                 return insertedRow.Value;
             }
         }

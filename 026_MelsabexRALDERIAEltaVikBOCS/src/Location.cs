@@ -815,13 +815,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             // Always true. It fills the procedure's third argument and does not come from a
             // parameter.
-            var manufacturerIDs = true;
+            var like = true;
 
             using (var ralderia = new RALDERIAEntities())
             {
                 // Both the 500 and the fixed true flags are passed unchanged on every call. Only
                 // locationName, userID, customerIDs and showDealers come from the caller.
-                return ralderia.spLocationSearchByCustomerIDList(locationName, 500, manufacturerIDs, true, userID, customerIDs, showDealers).ToList();
+                return ralderia.spLocationSearchByCustomerIDList(locationName, 500, like, true, userID, customerIDs, showDealers).ToList();
             }
         }
         /// <summary>
@@ -1247,11 +1247,11 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         /// <returns></returns>
         private int CreateLocationPrivAndDefaultGroups()
         {
-            Melsabex.SecurityManager.BO.Privilege proc = new Melsabex.SecurityManager.BO.Privilege();
+            Melsabex.SecurityManager.BO.Privilege privilege = new Melsabex.SecurityManager.BO.Privilege();
             // The privilege gets fixed customer and manufacturer IDs and parent 0. Its name and
             // report path are both "IDM Location-" plus the location name, with no space after the
             // hyphen, unlike the group name below.
-            proc.Insert(customerID: 3,
+            privilege.Insert(customerID: 3,
                       manufacturerID: 4,
                       parentPrivilegeID: 0,
                       privilegeName: "IDM Location-" + this.LocationName,
@@ -1261,7 +1261,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                       );
             // The new ID is read from the Privilege object after Insert. It is what this method
             // returns and what Insert(src) stores in PrivilegeID.
-            var privID = proc.PrivilegeID;
+            var privID = privilege.PrivilegeID;
 
             //bind to a default group that is created for all locations
             var _idmGroup = new Melsabex.SecurityManager.BO.Group("IDM Location- " + this.LocationName);

@@ -163,24 +163,24 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 		{
 			using (SqlConnection vSQL = new SqlConnection(ConfigCache.GetConStr("RALDERIA")))
 			{
-				dynamic vInsertParams = new System.Dynamic.ExpandoObject();
-				vInsertParams.VehicleInventoryID = this.fdVehicleInventoryID;
-				vInsertParams.PONumber = poNumber;
-				vInsertParams.Model = model;
-				vInsertParams.CarrierAccessoryCode = carrierAccessoryCode;
-				vInsertParams.ColorCode = colorCode;
-				vInsertParams.PFD = pfd;
-				vInsertParams.UCode = uCode;
-				vInsertParams.UCodeCreateDate = uCodeCreateDate;
-				vInsertParams.Region = region;
-				vInsertParams.District = district;
-				vInsertParams.Zone = zone;
-				vInsertParams.OriginVPC = originVPC;
+				dynamic vUpdateParams = new System.Dynamic.ExpandoObject();
+				vUpdateParams.VehicleInventoryID = this.fdVehicleInventoryID;
+				vUpdateParams.PONumber = poNumber;
+				vUpdateParams.Model = model;
+				vUpdateParams.CarrierAccessoryCode = carrierAccessoryCode;
+				vUpdateParams.ColorCode = colorCode;
+				vUpdateParams.PFD = pfd;
+				vUpdateParams.UCode = uCode;
+				vUpdateParams.UCodeCreateDate = uCodeCreateDate;
+				vUpdateParams.Region = region;
+				vUpdateParams.District = district;
+				vUpdateParams.Zone = zone;
+				vUpdateParams.OriginVPC = originVPC;
 
-				var vInsert = vSQL.Query<int>("MB.spVehicleInventoryUpdate", (object)vInsertParams, null, true, null, CommandType.StoredProcedure);
+				var vUpdate = vSQL.Query<int>("MB.spVehicleInventoryUpdate", (object)vUpdateParams, null, true, null, CommandType.StoredProcedure);
 
 				// Returns the procedure's first integer result, or 0 if it returns none.
-				return vInsert.FirstOrDefault();
+				return vUpdate.FirstOrDefault();
 			}
 		}
 

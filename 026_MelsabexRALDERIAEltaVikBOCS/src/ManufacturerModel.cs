@@ -32,14 +32,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 
         public string FetchModelYearByVIN(string VIN)
         {
-            string modelCode = "";
+            string modelYear = "";
             using (RALDERIAEntities dataModel = new RALDERIAEntities())
             {
-                // The variable name comes from FetchModelCodeByVIN, but this holds the year
-                // string; it is null when there is no match.
-                modelCode = dataModel.spManufacturerModelFetchVINYearByVIN(VIN).FirstOrDefault();
+                // This holds the year string; it is null when there is no match.
+                modelYear = dataModel.spManufacturerModelFetchVINYearByVIN(VIN).FirstOrDefault();
             }
-            return modelCode;
+            return modelYear;
         }
 
 

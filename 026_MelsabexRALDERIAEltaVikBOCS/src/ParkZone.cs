@@ -61,9 +61,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             // Static methods open their own short-lived context per call, apart from the instance
             // context.
-            using (var security = new RALDERIAEntities())
+            using (var ralderia = new RALDERIAEntities())
             {
-                var parkZones = security.spParkZoneSelectByLocationID(locationID);
+                var parkZones = ralderia.spParkZoneSelectByLocationID(locationID);
 
                 // ToList runs the procedure while the context is still open, because enumerating
                 // after the using block would hit a disposed context.
@@ -115,9 +115,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         /// <returns>List of Zone objects</returns>
         public static List<Entity.spZoneFetchAll_Result> ZoneList()
         {
-            using (var security = new RALDERIAEntities())
+            using (var ralderia = new RALDERIAEntities())
             {
-                return security.spZoneFetchAll().ToList();
+                return ralderia.spZoneFetchAll().ToList();
             }
         }
 
@@ -128,9 +128,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         /// <returns>List of ParkZones</returns>
         public static List<Entity.spParkZoneFetchAnyByLocationID_Result> ParkZoneFetchByLocationID(int locationID)
         {
-            using (var security = new RALDERIAEntities())
+            using (var ralderia = new RALDERIAEntities())
             {
-                return security.spParkZoneFetchAnyByLocationID(locationID).ToList();
+                return ralderia.spParkZoneFetchAnyByLocationID(locationID).ToList();
             }
         }
 

@@ -64,7 +64,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             BO.EventSource eventSource = new BO.EventSource();
             int eventSourceID = eventSource.FetchID(@"EDI-TdM Customs Documents Exporter");
-            int max = 0;
+            int vehiclesAdded = 0;
 
             using (var ralderiaEntities = new RALDERIAEntities())
             {
@@ -102,7 +102,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                 int iResult = TdMInvoice.InsertInvoiceVehicle(invoiceID, rail.fdVehicleInventoryID.Value, rail.fdVehicleID);
                                 if (iResult != 0)
                                 {
-                                    max++;
+                                    vehiclesAdded++;
                                     int eventLogged = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(Melsabex.RALDERIA.DA.EnumEvent.TdMVehicleInvoiceGenerated, rail.fdVehicleID, 0, 0, "", string.Empty, "", "TdM Vehicle Invoice Generated", 0, eventSourceID, invoiceID, DateTime.Now.ToString());
                                 }
                                 else
@@ -128,7 +128,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             // this run's vehicles. Its result is not added to the return value.
             ReleaseRailInvoices();
 
-            return max;
+            return vehiclesAdded;
         }
 
         /// <summary>
@@ -178,7 +178,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         {
             BO.EventSource eventSource = new BO.EventSource();
             int eventSourceID = eventSource.FetchID(@"EDI-TdM Customs Documents Exporter");
-            int max = 0;
+            int vehiclesAdded = 0;
 
             using (var ralderiaEntities = new RALDERIAEntities())
             {
@@ -209,7 +209,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                                 int iResult = TdMInvoice.InsertInvoiceVehicle(invoiceID, vessel.fdVehicleInventoryID.Value, vessel.fdVehicleID);
                                 if (iResult != 0)
                                 {
-                                    max++;
+                                    vehiclesAdded++;
                                     int eventLogged = (int)Melsabex.RALDERIA.BO.Vehicle.LogEvent(Melsabex.RALDERIA.DA.EnumEvent.TdMVehicleInvoiceGenerated, vessel.fdVehicleID, 0, 0, "", string.Empty, "", "TdM Vehicle Invoice Generated", 0, eventSourceID, invoiceID, DateTime.Now.ToString());
                                 }
                                 else
@@ -228,7 +228,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             }
 
             ReleaseVesselInvoices();
-            return max;
+            return vehiclesAdded;
         }
 
         /// <summary>
