@@ -245,22 +245,22 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                     var result = _ralderia.spEstimatedTransitTimeFetchAllByCustomerList(customerIDList);
                     // Each join reads its own user list, so the three lists are enumerated
                     // independently.
-                    var result1 = _securityManager.GetAllUsers(false);
-                    var result2 = _securityManager.GetAllUsers(false);
-                    var result3 = _securityManager.GetAllUsers(false);
+                    var createdUsers = _securityManager.GetAllUsers(false);
+                    var modifiedUsers = _securityManager.GetAllUsers(false);
+                    var disabledUsers = _securityManager.GetAllUsers(false);
 
 
                     // Both contexts must stay open until ToList runs, because the query is
                     // deferred; enumerating after the using blocks would read from disposed
                     // contexts.
                     liEstimatedTransitTime = (from   res in result
-                                              join   created in result1
+                                              join   created in createdUsers
                                               on     res.fdUserID equals (int?)created.UserId into gCreated
                                                      from   usrCreated in gCreated.DefaultIfEmpty()
-                                              join   mod in result2
+                                              join   mod in modifiedUsers
                                               on     res.fdModifiedLastByUserID equals (int?)mod.UserId into gMod
                                                      from   userModified in gMod.DefaultIfEmpty()
-                                              join   dis in result3
+                                              join   dis in disabledUsers
                                               on     res.fdEndEffectiveDateUserID equals (int?)dis.UserId into gDis
                                                      from   userDisabled in gDis.DefaultIfEmpty()
 

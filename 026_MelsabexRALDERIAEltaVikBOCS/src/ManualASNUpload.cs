@@ -125,18 +125,18 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             }                       
         }
 
-        private void UpdateFieldIndex(spManualASNFieldConfigurationFetchByCustomerID_Result v, spManualASNPreUploadFetchByUserFileID_Result actualRow)
+        private void UpdateFieldIndex(spManualASNFieldConfigurationFetchByCustomerID_Result fieldConfiguration, spManualASNPreUploadFetchByUserFileID_Result actualRow)
         {
             //set the index
             var props = typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperties().AsParallel()
                         .Select(p => new { p, val = ((p.GetValue(actualRow, null) ?? "").ToString().ToUpper()) })
-                        .Where(a => a.val == v.fdFieldCode.ToUpper())
+                        .Where(a => a.val == fieldConfiguration.fdFieldCode.ToUpper())
                         .Select(a => new { index = a.p.Name.Substring(9, 1).To<int>(), name = a.p.Name })
                         .FirstOrDefault();
 
             // Zero means the field code was not found in any column. GetFieldValue then returns an
             // empty string for it, and PopulateUserFileFieldMapppings leaves it out of FileFields.
-            v.fdFieldDefaultUploadIndex = props == null ? 0 : props.index;
+            fieldConfiguration.fdFieldDefaultUploadIndex = props == null ? 0 : props.index;
         }
 
         public async Task<int> ProcessFileAsync(int fileID, int manufacturerID)

@@ -100,7 +100,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 else
                 {
                     bool adjust = false;
-                    decimal d = 0;
+                    decimal days = 0;
                     DateTime? adjustETA = null;
                     // Legs are walked in the order SelectVehicleRouteLegs returns them. Only legs
                     // after the one matching lastUpdateVehicleRouteLegID are re-estimated, so the
@@ -116,13 +116,13 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                             // ATD is null.
                             if(eventID == (int)EnumEvent.Arrival)
                             {
-                                d = 0;
+                                days = 0;
                                 adjustETA = ((DateTime)leg.fdATA);
                             }
                             else
                             {
-                                d = leg.fdPlannedDaysTransit ?? 0;
-                                adjustETA = ((DateTime)leg.fdATD).AddDays(Convert.ToDouble(d));
+                                days = leg.fdPlannedDaysTransit ?? 0;
+                                adjustETA = ((DateTime)leg.fdATD).AddDays(Convert.ToDouble(days));
                                 // Only this leg's arrival estimate is set here. Its departure
                                 // estimate is left unchanged because the departure has already
                                 // happened.
@@ -136,11 +136,11 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                             // plans count as zero days. For example, an anchor of the 1st, with 2
                             // dwell days and 3.5 transit days, departs on the 3rd and arrives at
                             // midday on the 6th.
-                            d = leg.fdPlannedDaysDwell ?? 0;
-                            adjustETA = ((DateTime)adjustETA).AddDays(Convert.ToDouble(d));
+                            days = leg.fdPlannedDaysDwell ?? 0;
+                            adjustETA = ((DateTime)adjustETA).AddDays(Convert.ToDouble(days));
                             DateTime? departETA = adjustETA;
-                            d = leg.fdPlannedDaysTransit ?? 0;
-                            adjustETA = ((DateTime)adjustETA).AddDays(Convert.ToDouble(d));
+                            days = leg.fdPlannedDaysTransit ?? 0;
+                            adjustETA = ((DateTime)adjustETA).AddDays(Convert.ToDouble(days));
                             leg.UpdateEstimates(departETA, adjustETA);
                         }
                     }

@@ -52,31 +52,31 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 {
                     foreach (Entity.dbo_spVesselVoyageSelectTransitEDIUnsent_Result sp in rs)
                     {
-                        VesselVoyage o = new VesselVoyage();
-                        o.VesselVoyageID = sp.fdVesselVoyageID;
-                        o.VesselID = sp.fdVesselID;
-                        o.Voyage = sp.fdVoyage;
-                        o.LocationID = sp.fdLocationID;
-                        o.ScheduledArrivalDate = sp.fdScheduledArrivalDate;
-                        o.ScheduledDepartureDate = sp.fdScheduledDepartureDate;
-                        o.BookingNumber = sp.fdBookingNumber;
+                        VesselVoyage vesselVoyage = new VesselVoyage();
+                        vesselVoyage.VesselVoyageID = sp.fdVesselVoyageID;
+                        vesselVoyage.VesselID = sp.fdVesselID;
+                        vesselVoyage.Voyage = sp.fdVoyage;
+                        vesselVoyage.LocationID = sp.fdLocationID;
+                        vesselVoyage.ScheduledArrivalDate = sp.fdScheduledArrivalDate;
+                        vesselVoyage.ScheduledDepartureDate = sp.fdScheduledDepartureDate;
+                        vesselVoyage.BookingNumber = sp.fdBookingNumber;
 
                         // This runs one more database call per voyage, so ten voyages cost eleven
                         // round trips in all.
                         List<Entity.dbo_spVehicleVesselVoyageSelectTransitEDIUnsentByVesselVoyageID_Result> vehicleResult = Melsabex.RALDERIA.EltaVik.BO.CS.VehicleVesselVoyageXref.SelectTransitEDIUnsentByVesselVoyageID(sp.fdVesselVoyageID);
                         if ((vehicleResult != null) && (vehicleResult.Count > 0))
                         {
-                            foreach (Entity.dbo_spVehicleVesselVoyageSelectTransitEDIUnsentByVesselVoyageID_Result x in vehicleResult)
+                            foreach (Entity.dbo_spVehicleVesselVoyageSelectTransitEDIUnsentByVesselVoyageID_Result vehicleRow in vehicleResult)
                             {
-                                VehicleVesselVoyageXref v = new VehicleVesselVoyageXref();
-                                v.VehicleVesselVoyageXrefID = x.fdVehicleVesselVoyageXrefID;
-                                v.VehicleID = x.fdVehicleID;
-                                v.VehicleEventID = x.fdVehicleEventID;
-                                v.VesselVoyageID = x.fdVesselVoyageID;
-                                o.Vehicles.Add(v);
+                                VehicleVesselVoyageXref vehicleXref = new VehicleVesselVoyageXref();
+                                vehicleXref.VehicleVesselVoyageXrefID = vehicleRow.fdVehicleVesselVoyageXrefID;
+                                vehicleXref.VehicleID = vehicleRow.fdVehicleID;
+                                vehicleXref.VehicleEventID = vehicleRow.fdVehicleEventID;
+                                vehicleXref.VesselVoyageID = vehicleRow.fdVesselVoyageID;
+                                vesselVoyage.Vehicles.Add(vehicleXref);
                             }
                         }
-                        outputList.Add(o);
+                        outputList.Add(vesselVoyage);
                     }
                 }
             }
