@@ -196,7 +196,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 // An unset work date falls back to the current local time.
                 if (eventLogItem.m_dtmWorkDate != default(DateTime))
                 {
-                    correctionVehicleEvent.Properties.EventDate = (DateTime)eventLogItem.m_dtmWorkDate;
+                    correctionVehicleEvent.Properties.EventDate = eventLogItem.m_dtmWorkDate;
                 }
                 else
                 {

@@ -408,7 +408,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
         //Logs the completion of the work order.
         private void LogWorkOrderCompleteVehicleEvent(EventLogItem eventLogItem)
         {
-            LogWorkOrderCompleteVehicleEvent(eventLogItem, (int)0);
+            LogWorkOrderCompleteVehicleEvent(eventLogItem, 0);
         }
         private void LogWorkOrderCompleteVehicleEvent(EventLogItem eventLogItem, int locationID)
         {
