@@ -151,7 +151,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                         // Location type 2 is treated as a company yard. If the vehicle was in such
                         // a yard at the event time, the drive-away must start from that same yard,
                         // or the whole transaction is rejected.
-                        if (iDatedLocationTypeID == 2 && (DatedLocationID != originLocationID))
+                        if (iDatedLocationTypeID == (int)Melsabex.RALDERIA.DA.EnumLocationType.Yard && (DatedLocationID != originLocationID))
                         {
                             string StrOriginLocationName = "";
                             var oLocation = new BO.Location(originLocationID);
@@ -174,7 +174,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 {
                     // Vehicles are never auto-departed from a company yard. Someone must outgate
                     // them by hand first.
-                    if (iLocationTypeID == 2)
+                    if (iLocationTypeID == (int)Melsabex.RALDERIA.DA.EnumLocationType.Yard)
                     {
                         throw new ValidationException("Cannot auto outgate from a MELSABEX yard! Please contact Yard manager to outgate VIN: " + vin);
                     }

@@ -30,7 +30,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             // location with every flag off adds nothing.
             int NumberOfShippersCreated = 0;
             // Shipping document locations are read for customer ID 2 only.
-            List<cdm_spCustomerLocationSelectShippingDocumentLocations_Result> Locations = SelectShipperLocations(2);
+            List<cdm_spCustomerLocationSelectShippingDocumentLocations_Result> Locations = SelectShipperLocations((int)Melsabex.RALDERIA.DA.EnumCustomer.LANRERIA);
 
             #region Process Shippers by Location
             if (Locations != null && Locations.Count > 0)

@@ -75,7 +75,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
 													LogItemDetails.StatusID, EventData.Operator, 
 													string.IsNullOrEmpty(EventData.Driver) ? EventData.Operator : EventData.Driver /*Value can not be null, send the driver if passed otherwise default to operator*/, EventData.Shift.ToString(),
 													EventData.Comment, EnumEvent.Correction);
-				using (DataAuthority da = new DataAuthority(46, EventData.EventSourceID, EventData.LocationID, 0))
+				using (DataAuthority da = new DataAuthority((int)EnumEvent.Correction, EventData.EventSourceID, EventData.LocationID, 0))
 				{
 					// Production status is written only when the data authority allows that field.
 					if (da.IsAnyWritable && da.IsAuth("fdProductionStatus"))
