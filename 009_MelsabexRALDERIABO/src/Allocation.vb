@@ -269,7 +269,7 @@ Public Class Allocation
         Dim dstHolds As DataSet
         Dim objAccessorization As Accessorization
         Dim objVehicle As Vehicle
-        Dim cboOption As Accessorization.NewWorkOrderItemResult = New Accessorization.NewWorkOrderItemResult()
+        Dim enmWorkOrderItemResult As Accessorization.NewWorkOrderItemResult = New Accessorization.NewWorkOrderItemResult()
         Dim strCurrentLocation As String
 
         Try
@@ -376,13 +376,13 @@ Public Class Allocation
                         If Melsabex.RALDERIA.DA.CustomerOptionIgnore.FetchCount(intManufacturerID, strEachOption) = 0 Then
                             intCustomerOptionID = 0
                             intCustomerOptionID = objAccessorization.SaveOptions(intCustomerOptionID, intManufacturerID, strEachOption, "", "UNKNOWN: Auto-Generated", True, strModelYear, strModel)
-                            objAccessorization.NewWorkOrderItem(strWholeVIN, intCurrentLocationID, intCustomerOptionID, intQuantity, "", cboOption, 0)
+                            objAccessorization.NewWorkOrderItem(strWholeVIN, intCurrentLocationID, intCustomerOptionID, intQuantity, "", enmWorkOrderItemResult, 0)
 
                             strOperatorLog &= "<tr><td>" & strWholeVIN & "</td><td>" & strCurrentLocation & "</td><td>" & strEachOption & _
                                 "</td><td>" & strModelYear & "</td><td>" & strModel & "</td><td>Customer Option Added.  Please Update option in Option Maint and Accessory Rate Maint</td></tr>"
                         End If
                     Else
-                        objAccessorization.NewWorkOrderItem(strWholeVIN, intCurrentLocationID, intCustomerOptionID, intQuantity, "", cboOption, 0)
+                        objAccessorization.NewWorkOrderItem(strWholeVIN, intCurrentLocationID, intCustomerOptionID, intQuantity, "", enmWorkOrderItemResult, 0)
                     End If
                 Next
 

@@ -142,10 +142,10 @@ Public Class ClaimsEDI
 
         If IsDate(strDate) = False Then Return False
 
-        Dim strDertmin As DateTime = New DateTime()
-        strDertmin = CDate(strDate)
+        Dim dtmDate As DateTime = New DateTime()
+        dtmDate = CDate(strDate)
 
-        If DateAdd(DateInterval.Month, 9, strDertmin) < Now() AndAlso Right(strClaimNumber, 1) = "0" Then
+        If DateAdd(DateInterval.Month, 9, dtmDate) < Now() AndAlso Right(strClaimNumber, 1) = "0" Then
 
             Return True
 

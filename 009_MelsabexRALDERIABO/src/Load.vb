@@ -829,7 +829,7 @@ Public Class Load
         Dim drwVehicleInLoad As DataRow
         Dim dtrVehicleLocation As DataSet
         Dim lngEventID As Int64
-        Dim linkSource As String
+        Dim strErrorMsg As String
         Dim strLoadName As String
         Dim objVehicle As BO.Vehicle
         Dim objLoad As BO.Load
@@ -852,9 +852,9 @@ Public Class Load
             ' departure date.
             If intVehicleID > 0 Then
                 dstLoadInfo = Melsabex.RALDERIA.DA.Load.SelectByLoadID(lngLoadID, 0, 0, "", "", False, Melsabex.RALDERIA.DA.ResultSetType.DataSet, intVehicleID)
-                ' linkSource receives the message thrown when the work order check returns False.
-                If Not (IsWorkOrderOpen(lngLocationID, linkSource, intVehicleID)) Then
-                    Throw New ValidationException(linkSource)
+                ' strErrorMsg receives the message thrown when the work order check returns False.
+                If Not (IsWorkOrderOpen(lngLocationID, strErrorMsg, intVehicleID)) Then
+                    Throw New ValidationException(strErrorMsg)
                 End If
             Else
                 If blnDepartInGroup = False Then
@@ -862,8 +862,8 @@ Public Class Load
                 Else
                     dstLoadInfo = Melsabex.RALDERIA.DA.Load.SelectByLoadID(lngLoadID, lngLocationID, 0, strScheduledDepartureDate, "", False, Melsabex.RALDERIA.DA.ResultSetType.DataSet, 0)
                 End If
-                If Not (IsWorkOrderOpen(lngLocationID, linkSource, 0, lngLoadID)) Then
-                    Throw New ValidationException(linkSource)
+                If Not (IsWorkOrderOpen(lngLocationID, strErrorMsg, 0, lngLoadID)) Then
+                    Throw New ValidationException(strErrorMsg)
                 End If
             End If
             dstLoadInfo.Tables(0).TableName = "tbLoadInfo"

@@ -452,7 +452,7 @@ Public Class LoadVehicle
                     ' These carry the last row's work date and operator into the next row. The
                     ' first row relies on the values set before the loop.
                     strWorkDate = drwList("fdWorkDate")
-                    Dim PEE As Integer = drwList("fdManufacturerID")
+                    Dim intManufacturerID As Integer = drwList("fdManufacturerID")
                     strOperator = drwList("fdOperator")
                 Next
                 tx.Complete()
@@ -741,7 +741,7 @@ Public Class LoadVehicle
             Using tx As New Melsabex.Transactions.TxScope(TransactionScopeOption.Required)
                 For Each drwList In dstVehicles.Tables("List").Rows
                     strWorkDate = drwList("fdWorkDate")
-                    Dim PEE As Integer = drwList("fdManufacturerID")
+                    Dim intManufacturerID As Integer = drwList("fdManufacturerID")
                     strOperator = drwList("fdOperator")
                     longVehicleID = drwList("fdVehicleID")
                     ' An unknown VIN is inserted with the caller's dealer, and the new ID is

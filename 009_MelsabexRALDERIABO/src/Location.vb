@@ -108,7 +108,7 @@ Partial Public Class Location
         Dim eventID As Integer
         Dim objBulletin As Melsabex.RALDERIA.BO.Bulletin = Nothing
 
-        Using o = New TxScope()
+        Using objScope = New TxScope()
             ' Both the release and the apply branch share the one customer request created here,
             ' so its ID links every hold change from this call.
             If releaseCodesTable.Rows.Count > 0 Or lockDownCodesTable.Rows.Count > 0 Then
@@ -189,7 +189,7 @@ Partial Public Class Location
             End If
             ' This is reached only when no step above has thrown, and any exception rolls back the
             ' whole scope.
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -208,12 +208,12 @@ Partial Public Class Location
                           ByVal strCapacity As String, ByVal strRampCode As String, ByVal strSPLC As String, ByVal strMelsabexLocationCode As String, ByVal strMelsabexLocationCodeShortcut As String, _
                           ByVal strAddress As String, ByVal strCity As String, ByVal strState As String, ByVal strZipCode As String, ByVal strCountry As String, _
                           ByVal enmLocationType As EnumLocationType, ByVal intLocationID As Integer, ByVal blnActive As Boolean, ByVal blnSendEDI As Boolean, ByVal blnMelsabexSite As Boolean, ByVal strPhone As String, ByVal strFax As String, ByVal strContact As String, ByVal intPDTDestinationApplicationID As Integer, ByVal blnRailEDI As Boolean, ByVal blnUsePrebay As Boolean, Optional ByVal intTimeZoneID As Integer = 0, Optional ByVal strAddress2 As String = "", Optional ByVal intCountryID As Integer = 0, Optional ByVal blnExcludeArrivalInspection As Boolean = True, Optional ByVal dblLongitude As Double = 0.0, Optional ByVal dblLatitude As Double = 0.0)
-        Using o = New TxScope
+        Using objScope = New TxScope
             DA.Location.SaveLocation(strLocationName, strDescription, lngRegionID, strCapacity, strRampCode, strSPLC, strMelsabexLocationCode, strMelsabexLocationCodeShortcut, strAddress, strCity, strState, strZipCode, strCountry, enmLocationType, intLocationID, blnActive, blnSendEDI, blnMelsabexSite, strPhone, strFax, strContact, intPDTDestinationApplicationID, blnUsePrebay, intTimeZoneID, strAddress2, intCountryID, blnExcludeArrivalInspection, dblLongitude, dblLatitude)
             ' This runs after the save inside the same scope, so a failure here also undoes the
             ' location save.
             MirrorUpdateToIDM(intLocationID, enmLocationType, blnRailEDI)
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -221,10 +221,10 @@ Partial Public Class Location
                           ByVal strCapacity As String, ByVal strRampCode As String, ByVal strSPLC As String, ByVal strMelsabexLocationCode As String, ByVal strMelsabexLocationCodeShortcut As String, _
                           ByVal strAddress As String, ByVal strCity As String, ByVal strState As String, ByVal strZipCode As String, ByVal strCountry As String, _
                           ByVal enmLocationType As EnumLocationType, ByVal blnActive As Boolean, ByVal blnSendEDI As Boolean, ByVal blnMelsabexSite As Boolean, ByVal strPhone As String, ByVal strFax As String, ByVal strContact As String, ByVal blnRailEDI As Boolean, ByVal blnUsePrebay As Boolean, Optional ByVal intPDTDestinationApplicationID As Integer = 0, Optional ByVal intTimeZoneID As Integer = 0, Optional ByVal strAddress2 As String = "", Optional ByVal intCountryID As Integer = 0, Optional ByVal blnExcludeArrivalInspection As Boolean = True, Optional ByVal dblLongitude As Double = 0.0, Optional ByVal dblLatitude As Double = 0.0) As Long
-        Using o = New TxScope
+        Using objScope = New TxScope
             NewLocation = DA.Location.NewLocation(strLocationName, strDescription, lngRegionID, strCapacity, strRampCode, strSPLC, strMelsabexLocationCode, strMelsabexLocationCodeShortcut, strAddress, strCity, strState, strZipCode, strCountry, enmLocationType, blnActive, blnSendEDI, blnMelsabexSite, strPhone, strFax, strContact, intPDTDestinationApplicationID, blnUsePrebay, intTimeZoneID, strAddress2, intCountryID, blnExcludeArrivalInspection, dblLongitude, dblLatitude)
             MirrorUpdateToIDM(NewLocation, enmLocationType, blnRailEDI)
-            o.Complete()
+            objScope.Complete()
         End Using
     End Function
 
@@ -316,11 +316,11 @@ Partial Public Class Location
     ''' unchanged.
     ''' </summary>
     Public Sub InsertLocationAccessorizations(ByVal intLocationID As Integer, ByVal aryManufacturerIDs() As Integer)
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To aryManufacturerIDs.Length - 1
                 LocationAccessorization.Insert(intLocationID, aryManufacturerIDs(i))
             Next
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -329,11 +329,11 @@ Partial Public Class Location
     End Sub
 
     Public Sub InsertCarriers(ByVal intLocationID As Integer, ByVal aryCarrierIDs() As Integer)
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To aryCarrierIDs.Length - 1
                 DA.CarrierLocation.Insert(aryCarrierIDs(i), intLocationID)
             Next
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -341,11 +341,11 @@ Partial Public Class Location
     ''' Deletes only the listed carriers for this location, all or none.
     ''' </summary>
     Public Sub DeleteCarriers(ByVal intLocationID As Integer, ByVal aryCarrierIDs() As Integer)
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To aryCarrierIDs.Length - 1
                 DA.CarrierLocation.Delete(aryCarrierIDs(i), intLocationID)
             Next
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -360,7 +360,7 @@ Partial Public Class Location
 
         Dim blnSendUpdate As Boolean = False
 
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To dtbIDM.Rows.Count - 1
                 With dtbIDM.Rows(i)
                     Dim intLocationID As Integer = .Item("fdLocationID")
@@ -394,7 +394,7 @@ Partial Public Class Location
             If blnSendUpdate Then
                 MirrorUpdateToIDM(intRalderiaLocationID, enmLocationType, blnRailEDI)
             End If
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -403,7 +403,7 @@ Partial Public Class Location
     ''' leaves fdActive unused, and the new ID is written back into the row.
     ''' </summary>
     Public Sub SaveParkZones(ByVal intLocationID As Integer, ByVal dtbParkZones As DataTable)
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To dtbParkZones.Rows.Count - 1
                 With dtbParkZones.Rows(i)
                     Dim intParkZoneID As Integer = .Item("fdParkZoneID")
@@ -417,7 +417,7 @@ Partial Public Class Location
             ' This runs even when the table is empty, so IDM park zones are refreshed on every
             ' call.
             IDMParkZone.UpdateByRalderiaLocation(intLocationID)
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
@@ -426,22 +426,22 @@ Partial Public Class Location
     ''' dealer row.
     ''' </summary>
     Public Sub SaveDealers(ByVal intLocationID As Integer, ByVal dtbDealers As DataTable)
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To dtbDealers.Rows.Count - 1
                 With dtbDealers.Rows(i)
                     .Item("fdDealerManufacturerID") = LocationDealerManufacturer.InsertUpdate(intLocationID, .Item("fdManufacturerID"), .Item("fdDealerCode"))
                 End With
             Next
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 
     Public Sub DeleteDealers(ByVal aryDealerManufacturerIDs() As Integer)
-        Using o = New TxScope
+        Using objScope = New TxScope
             For i As Integer = 0 To aryDealerManufacturerIDs.Length - 1
                 LocationDealerManufacturer.Delete(aryDealerManufacturerIDs(i))
             Next
-            o.Complete()
+            objScope.Complete()
         End Using
     End Sub
 

@@ -207,10 +207,10 @@ Partial Public Class PrebayRule
             '* Row Bays
             If Not IsNothing(dstSource) AndAlso dstSource.Tables.Contains("ParkZoneRowBay") Then
                 m_objRuleRowBays = New ParkZoneRowBays
-                For Each dtrRule As DataRow In dtrMain.GetChildRows("PrebayRule_ParkZoneRowBay")
+                For Each dtrRowBay As DataRow In dtrMain.GetChildRows("PrebayRule_ParkZoneRowBay")
                     ' Each bay is built from its row's index in its own table, not from the rule's
                     ' row index.
-                    m_objRuleRowBays.Add(New Melsabex.RALDERIA.BO.ParkZoneRowBay(dstSource, dtrRule.Table.Rows.IndexOf(dtrRule)))
+                    m_objRuleRowBays.Add(New Melsabex.RALDERIA.BO.ParkZoneRowBay(dstSource, dtrRowBay.Table.Rows.IndexOf(dtrRowBay)))
                 Next
             End If
         End With

@@ -75,15 +75,15 @@ Public Class RepuveInventory
 
                 ' If start is greater than end, this loop runs zero times. An entry without a
                 ' hyphen, or with parts that are not numbers, throws.
-                For a As Integer = CInt(strStart) To CInt(strEnd)
+                For intFCI As Integer = CInt(strStart) To CInt(strEnd)
 
                     ' Pads to eight digits without truncating: 5 becomes "00000005", while a
                     ' nine-digit number stays nine digits.
-                    Dim strLastDigit As String = a.ToString().PadLeft(8, "0"c)
+                    Dim strFCI As String = intFCI.ToString().PadLeft(8, "0"c)
 
                     ' The padded number is stored on the new record and is also passed as the FCI
                     ' of its first status entry, with user 0.
-                    RFIDVehicle.LogTagStatus(Melsabex.RALDERIA.DA.RepuveInventory.RepuveInventoryRecordInsert(intCustomerID, String.Empty, strLastDigit, intWebSourceEventSourceId, -1), intReceiveStatusID, 0, "", "", intWebSourceEventSourceId, 0, 0, 0, "", "", 0, String.Empty, strLastDigit)
+                    RFIDVehicle.LogTagStatus(Melsabex.RALDERIA.DA.RepuveInventory.RepuveInventoryRecordInsert(intCustomerID, String.Empty, strFCI, intWebSourceEventSourceId, -1), intReceiveStatusID, 0, "", "", intWebSourceEventSourceId, 0, 0, 0, "", "", 0, String.Empty, strFCI)
 
                 Next
 
