@@ -84,7 +84,7 @@ Public Class Carrier
 
             'Update value in carrier table
             If Melsabex.RALDERIA.DA.Carrier.Update(lngCarrierID, strCarrierName, strSCAC, bolActive, strDescription, strAddress, strCity, strState, strZip, strCountry, strPhone, strContact, strFax, intCountryID) = 1 Then
-                htbEnumerator = CType(htbLocationIDs.GetEnumerator(), IDictionaryEnumerator)
+                htbEnumerator = htbLocationIDs.GetEnumerator()
                 While htbEnumerator.MoveNext()
                     ' Keys must convert to Long through CStr, e.g. "42". Values other than
                     ' "new" or "delete" are ignored.
@@ -138,7 +138,7 @@ Public Class Carrier
             'Insert value in carrier table
             intCarrierIDPK = Melsabex.RALDERIA.DA.Carrier.Insert(strCarrierName, strSCAC, bolActive, strDescription, strAddress, strCity, strState, strZip, strCountry, strPhone, strContact, strFax, intCountryID)
             If intCarrierIDPK > 0 Then
-                htbEnumerator = CType(htbLocationIDs.GetEnumerator(), IDictionaryEnumerator)
+                htbEnumerator = htbLocationIDs.GetEnumerator()
                 While htbEnumerator.MoveNext()
                     ' A new carrier has no links yet, so only "new" entries are applied and
                     ' "delete" entries are skipped.

@@ -130,8 +130,8 @@ Partial Public Class Location
                 Dim vehicleList As Object
                 ' This reads only vehicles on hold for this customer, manufacturer and location,
                 ' so held vehicles elsewhere are not released.
-                Dim lockDownCodeList As DataTable = CType(CType(VehicleHoldCode.VehicleOnHoldByCustomerManufactuerAndLocation _
-                        (customerID, manufacturerID, locationID, ResultSetType.DataSet), DataSet).Tables(0), DataTable)
+                Dim lockDownCodeList As DataTable = CType(VehicleHoldCode.VehicleOnHoldByCustomerManufactuerAndLocation _
+                        (customerID, manufacturerID, locationID, ResultSetType.DataSet), DataSet).Tables(0)
                 ' The join yields one row per pair of released code and vehicle holding that code.
                 ' A vehicle holding two released codes appears twice and gets two vehicle events,
                 ' and a code no vehicle holds yields no rows. fdScheduledEndDate must be a string
@@ -164,8 +164,8 @@ Partial Public Class Location
                 Next
 
                 'apply holds individual vehicles
-                Dim dtvVehicles As DataTable = CType(CType(DA.VehicleLocation.CurrentInventoryByLocationCustomerAndManufacturer _
-                        (locationID, customerID, manufacturerID, ResultSetType.DataSet), DataSet).Tables(0), DataTable)
+                Dim dtvVehicles As DataTable = CType(DA.VehicleLocation.CurrentInventoryByLocationCustomerAndManufacturer _
+                        (locationID, customerID, manufacturerID, ResultSetType.DataSet), DataSet).Tables(0)
                 ' Every vehicle in current inventory gets one event and then one hold row per
                 ' code. For example, 3 vehicles and 2 codes give 3 vehicle events and 6 inserts.
                 For index As Integer = 0 To dtvVehicles.Rows.Count - 1
