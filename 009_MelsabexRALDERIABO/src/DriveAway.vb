@@ -80,7 +80,7 @@ Public Class DriveAway
                             End With
                         End While
                     End Using
-                    If intLocationDAtCurrentEventDateTypeID = 2 And intLocationDAtCurrentEventDateID <> intOriginLocationID Then
+                    If intLocationDAtCurrentEventDateTypeID = EnumLocationType.Yard And intLocationDAtCurrentEventDateID <> intOriginLocationID Then
                         Dim strOrigin As String = Nothing
                         ' Only used for the error text. strOrigin stays Nothing if the origin ID
                         ' has no location row.

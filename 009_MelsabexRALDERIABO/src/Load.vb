@@ -755,7 +755,7 @@ Public Class Load
                         ' Locations of type 3 skip the drop-zone rule. Every other location needs
                         ' a park zone, so the arrival is refused before any vehicle moves when
                         ' none is found.
-                        If Not dtrLocation("fdLocationTypeID") = 3 Then
+                        If Not dtrLocation("fdLocationTypeID") = EnumLocationType.Dealer Then
                             ' A non-zero intParkZoneID from the caller wins; otherwise the
                             ' location's zone "D" is looked up.
                             intParkZoneID = If(intParkZoneID = 0, DA.ParkZone.FetchIDByLocationIDParkZone(lngLocationID, "D"), intParkZoneID)

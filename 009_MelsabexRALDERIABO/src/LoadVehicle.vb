@@ -290,7 +290,7 @@ Public Class LoadVehicle
             intParkZoneID = If(intParkZoneID = 0, Melsabex.RALDERIA.DA.ParkZone.FetchIDByLocationIDParkZone(intLocationID, "D"), intParkZoneID)
 
             ' A location without a Drop Zone "D" is accepted only when its location type is 3.
-            If intParkZoneID = 0 And dtrLocationData("fdLocationTypeID") <> 3 Then
+            If intParkZoneID = 0 And dtrLocationData("fdLocationTypeID") <> EnumLocationType.Dealer Then
                 Throw New Melsabex.Library.ValidationException("Location does not have zone D - Drop Zone")
             End If
 
@@ -320,7 +320,7 @@ Public Class LoadVehicle
                         ' Only a current location of type 2 (Melsabex Yard) blocks the arrival. Any
                         ' other current location is departed automatically, and the vehicle is
                         ' taken off its load rather than left on it to form a mixed load.
-                        If dstCurrentLocation.Tables(0).Rows(0)("fdLocationTypeID") <> 2 Then ' Melsabex Yard
+                        If dstCurrentLocation.Tables(0).Rows(0)("fdLocationTypeID") <> EnumLocationType.Yard Then ' Melsabex Yard
                             ' Save the comment - we will need to replace it when arriving the vehicle
                             Dim strCurrentComment As String = dstVehicles.Tables(0).Rows(0)("fdComment")
 
@@ -567,7 +567,7 @@ Public Class LoadVehicle
 
                             With objParkZoneRowBay.ParkZoneRow
                                 If .ParkZone.ID = 0 Then .ParkZone.ID = Melsabex.RALDERIA.DA.ParkZone.FetchIDByLocationIDParkZone(intLocationID, "D")
-                                If .ParkZone.ID = 0 AndAlso dtrLocationData("fdLocationTypeID") <> 3 Then
+                                If .ParkZone.ID = 0 AndAlso dtrLocationData("fdLocationTypeID") <> EnumLocationType.Dealer Then
                                     Throw New Melsabex.Library.ValidationException(
                                         $"Location {intLocationID} does not have zone D - Drop Zone or no Park Zone ID was provided for VIN {strVIN}.")
                                 End If
@@ -605,7 +605,7 @@ Public Class LoadVehicle
                     Throw New Exception($"{strVIN} (ID={objLCER.VehicleID}) has more than one current location which violates data integrity rules.")
                 End If
                 If dstCurrentLocation.Tables(0).Rows.Count = 1 Then
-                    If dstCurrentLocation.Tables(0).Rows(0)("fdLocationTypeID") <> 2 Then ' Melsabex Yard
+                    If dstCurrentLocation.Tables(0).Rows(0)("fdLocationTypeID") <> EnumLocationType.Yard Then ' Melsabex Yard
                         Dim objLoadVehicle As New LoadVehicle()
                         ' The auto outgate is placed one minute before the arrival event date so
                         ' the departure sorts ahead of the arrival. For example, an event at 10:30
@@ -1002,7 +1002,7 @@ Public Class LoadVehicle
                 If Not objParkZoneRowBay.IsValidMinimum Then
                     With objParkZoneRowBay.ParkZoneRow
                         If .ParkZone.ID = 0 Then .ParkZone.ID = Melsabex.RALDERIA.DA.ParkZone.FetchIDByLocationIDParkZone(mintDestinationLocationID, "D")
-                        If .ParkZone.ID = 0 AndAlso dtrDestinationData("fdLocationTypeID") <> 3 Then
+                        If .ParkZone.ID = 0 AndAlso dtrDestinationData("fdLocationTypeID") <> EnumLocationType.Dealer Then
                             Throw New Melsabex.Library.ValidationException(
                                 $"Location ID {mintDestinationLocationID} does not have zone D - Drop Zone or no Park Zone ID was provided for Vehicle ID {mintVehicleID} on Load ID {mobjLoad.ID}.")
                         End If
@@ -1074,7 +1074,7 @@ Public Class LoadVehicle
                             If r.ReplaceNull(Of DateTime)("fdActualDepartureDate") <> Nothing Then
                                 Dim dtrDestinationData As IDataReader = Location.Fetch(r.ReplaceNull(Of Int32)("fdDestinationID"))
                                 While dtrDestinationData.Read()
-                                    If dtrDestinationData.ReplaceNull(Of Int32)("fdLocationTypeID") = 2 Then
+                                    If dtrDestinationData.ReplaceNull(Of Int32)("fdLocationTypeID") = EnumLocationType.Yard Then
 
                                         Throw New Melsabex.Library.ValidationException(
                                             "VehicleID " & mintVehicleID.ToString & ", VIN: " & strVIN & " is on more than one Load in transit, and destination is a melsabex yard. Please contact support to correct.")
