@@ -69,9 +69,9 @@ Public Class RemarketedVehicle
                 ' A result of 0 or less means the insert failed. -1 and -2 get their own messages,
                 ' and any other value gets the generic message.
                 If intVehicleID <= 0 Then
-                    If intVehicleID = -1 Then
+                    If intVehicleID = DA.ErrorCode.VINInvalid Then
                         Throw New Exception("Unable to insert VIN:  VIN Invalid")
-                    ElseIf intVehicleID = -2 Then
+                    ElseIf intVehicleID = DA.ErrorCode.VINModelInvalid Then
                         Throw New Exception("Unable to insert VIN:  VIN Model Invalid")
                     Else
                         Throw New Exception("Unable to insert VIN.")

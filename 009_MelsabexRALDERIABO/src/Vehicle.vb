@@ -809,10 +809,10 @@ Public Class Vehicle
                 ' model gives -2, which is True, and -2 is returned. A known model gives 0, which
                 ' is False, and the insert goes ahead.
                 If VINModelValidate(strVIN) Then
-                    Return -2
+                    Return ErrorCode.VINModelInvalid
                 End If
             Else
-                Return -1
+                Return ErrorCode.VINInvalid
             End If
 
             'Start Transaction scope
@@ -992,7 +992,7 @@ Public Class Vehicle
         ' is -2 for an unknown model and 0 otherwise.
         Dim intVINModelID As Integer = RALDERIA.DA.VINModel.VINModelIDSelectByVINModel(Left(strVINNumber, 8))
         If intVINModelID = 0 Then
-            Return -2
+            Return ErrorCode.VINModelInvalid
         Else
             Return 0
         End If
@@ -1564,10 +1564,10 @@ Public Class Vehicle
                 ' digit and -2 an unknown model.
                 intVehicleID = Insert(dstNew, intUserID)
 
-                If intVehicleID = -1 Then
+                If intVehicleID = ErrorCode.VINInvalid Then
                     Throw New Library.ValidationException("Unable to process:Invalid VIN")
                 End If
-                If intVehicleID = -2 Then
+                If intVehicleID = ErrorCode.VINModelInvalid Then
                     Throw New Library.ValidationException("Unable to process:Invalid VIN Model or VIN Model not found in our system")
                 End If
 
@@ -1611,10 +1611,10 @@ Public Class Vehicle
 
                 intVehicleID = Insert(dstNew, intUserID)
 
-                If intVehicleID = -1 Then
+                If intVehicleID = ErrorCode.VINInvalid Then
                     Throw New Library.ValidationException("Invalid VIN")
                 End If
-                If intVehicleID = -2 Then
+                If intVehicleID = ErrorCode.VINModelInvalid Then
                     Throw New Library.ValidationException("Invalid VIN Model")
                 End If
 
@@ -2423,10 +2423,10 @@ Public Class Vehicle
 
                 intVehicleID = Insert(dstNew, intUserID)
 
-                If intVehicleID = -1 Then
+                If intVehicleID = ErrorCode.VINInvalid Then
                     Throw New Library.ValidationException("Unable to process:Invalid VIN")
                 End If
-                If intVehicleID = -2 Then
+                If intVehicleID = ErrorCode.VINModelInvalid Then
                     Throw New Library.ValidationException("Unable to process:Invalid VIN Model or VIN Model not found in our system")
                 End If
 
@@ -2461,10 +2461,10 @@ Public Class Vehicle
 
                 intVehicleID = Insert(dstNew, intUserID)
 
-                If intVehicleID = -1 Then
+                If intVehicleID = ErrorCode.VINInvalid Then
                     Throw New Library.ValidationException("Invalid VIN")
                 End If
-                If intVehicleID = -2 Then
+                If intVehicleID = ErrorCode.VINModelInvalid Then
                     Throw New Library.ValidationException("Unable to process:Invalid VIN Model or VIN Model not found in our system")
                 End If
 
