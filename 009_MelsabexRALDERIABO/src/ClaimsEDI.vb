@@ -24,7 +24,7 @@ Public Class ClaimsEDI
 
         Dim dstHeaders As DataSet = ClaimEDI.FetchHeaders(intEDI924HeaderID)
 
-        Process924(dstHeaders, 2)
+        Process924(dstHeaders, EnumCustomer.LANRERIA)
 
         UpdateImportedDate(intEDI924HeaderID)
 
@@ -75,7 +75,7 @@ Public Class ClaimsEDI
                 strReasonDenied = "VIN Not in System"
                 ' Rows(0) throws if this declination lookup returns no rows, which aborts the
                 ' whole import.
-                intClaimDeclinationID = ClaimDeclination.Fetch(2, "CDI").Tables(0).Rows(0).Item("fdClaimDeclinationID")
+                intClaimDeclinationID = ClaimDeclination.Fetch(EnumCustomer.LANRERIA, "CDI").Tables(0).Rows(0).Item("fdClaimDeclinationID")
                 ' The denied date is today's date as a short string in the current culture's
                 ' format.
                 strDateDenied = Now().ToShortDateString()

@@ -980,7 +980,7 @@ Public Class Prebay
                         If Not IsNothing(dstVehicleHistory) AndAlso dstResults.Tables.Count > 0 AndAlso dstResults.Tables(0).Rows.Count > 0 Then
 
                             Using dtResults As DataTable = dstResults.Tables(0)
-                                Dim intPrereleaseEventID As Integer = 72 ' When the vehicle is released from the plant
+                                Dim intPrereleaseEventID As Integer = EnumEvent.PlantRelease ' When the vehicle is released from the plant
                                 ' A carrier-100 arrival is refused when the vehicle's event
                                 ' history already holds event 72.
                                 If dtResults.Select("fdEventID=" & intPrereleaseEventID.ToString).Length > 0 Then

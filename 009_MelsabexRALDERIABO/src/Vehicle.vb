@@ -2103,7 +2103,7 @@ Public Class Vehicle
                     ' Stores the new and old priority under the master event.
                     RALDERIA.DA.VehiclePriority.Insert(intVehicleID, intAuditVehicleEventId, strPriority, strPriorityCode)
                     'KLUDGE 2/1/2010 Per request put vehicle on test hold if the priority is change to 3 or 5
-                    If intManufacturerID = 50 Then
+                    If intManufacturerID = EnumManufacturer.Belviria Then
                         ' This hold rule applies only to manufacturer 50. Priority "3" or "5" puts
                         ' the vehicle on hold code "HH" from now, with Date.MaxValue as the end.
                         If strPriority = "3" Or strPriority = "5" Then
