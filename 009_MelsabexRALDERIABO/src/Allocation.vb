@@ -346,7 +346,7 @@ Public Class Allocation
             'INSERT FVS VEHICLE MODEL XREF (MODEL, MODEL YEAR)
             Melsabex.RALDERIA.DA.VehicleManufacturerModelXRef.InsertUpdate(intVehicleID, intManufacturerID, strModel, strModelYear)
 
-            'INSERT FVS VEHICLE NOTES (SHIP NAME 1 (CASE)) USED FOR CLAAB REQ'S 87 AND 110
+            'INSERT FVS VEHICLE NOTES (SHIP NAME 1 (CASE))
             If Not strShipToAddress1.Trim() = "" OrElse Not strShipToAddress2.Trim() = "" OrElse Not strShipToAddress3.Trim() = "" Then
                 ' Notes are written only when at least one ship-to line is non-blank, so an
                 ' all-blank message leaves existing notes alone.

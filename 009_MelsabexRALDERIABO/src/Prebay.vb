@@ -527,7 +527,7 @@ Public Class Prebay
 
                 Using objTxScope As New Melsabex.Transactions.TxScope(System.Transactions.TransactionScopeOption.Required)
 
-                    ' TKT#3967: Needed to account for Match in db view:
+                    ' Needed to account for Match in db view:
                     ' Match = '^' + rp.fdDealerCode + IsNull(rp.fdVINPlant,'') + IsNull(rp.fdRouteCode,'') + '$'
                     Dim strRouteCode As String = m_strRouteCode
                     ' The first character of the route code is split off as the VIN plant so
