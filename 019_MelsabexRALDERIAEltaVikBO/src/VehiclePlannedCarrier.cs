@@ -145,7 +145,6 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 			{
 				while (dr.Read())
 				{		
-			//PRB0036627:Changes
 					Melsabex.RALDERIA.EltaVik.BusinessEntity.VehiclePlannedCarrierDashboard		objRDI = new Melsabex.RALDERIA.EltaVik.BusinessEntity.VehiclePlannedCarrierDashboard();
 					
 					objRDI.VehicleID = dr.ReplaceNull<int>("fdVehicleID");
@@ -192,7 +191,6 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 					//No pending load event for the vehicle
 					if (objRDI.PendingLoadEvent == null || objRDI.PendingLoadEvent.Trim() == "")
 					{
-//					PRB0034049: Changes
 						if (objRDI.PlannedLoadID == 0)
 						{
 							objRDI.PendingLoadEvent = "<font color=\"red\">Pending Release</font>";
@@ -216,7 +214,6 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 			{
 				while (dr.Read())
 				{		
-//PRB0036627:Changes
 					Melsabex.RALDERIA.EltaVik.BusinessEntity.VehiclePlannedCarrierDashboard		objRDI = new Melsabex.RALDERIA.EltaVik.BusinessEntity.VehiclePlannedCarrierDashboard();
 					
 					objRDI.VehicleID = dr.ReplaceNull<int>("fdVehicleID");
@@ -246,9 +243,7 @@ namespace Melsabex.RALDERIA.EltaVik.BO
 					objRDI.BayLocation = dr.ReplaceNull<string>("fdBayLocation");
 					objRDI.RouteCode = dr.ReplaceNull<string>("fdRouteCode");
 					objRDI.Intermediate = dr.ReplaceNull<string>("fdIntermediate");
-//PRB0036627:Begin
 					objRDI.ProductionStatusCode = dr.ReplaceNull<string>("fdProductionStatus");
-					//PRB0036627:End
 					Vehicle  v = new Vehicle( objRDI.VehicleID );	//Only hit database for location if the vehicle's current location is available as indicated by another call to the database
 					if (v.Properties.CurrentLocationID != 0)
 					{
