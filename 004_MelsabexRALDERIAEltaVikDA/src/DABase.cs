@@ -18,8 +18,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
   public abstract class DABase
   {
     /// <summary>
-    /// Subclasses fill these tables with Add and never clear them, except CustomerCurrency. That
-    /// makes each instance single-use per parameter name.
+    /// Subclasses fill these tables with Add. Where a method does not clear its table first, the
+    /// instance is single-use per parameter name.
     /// </summary>
     protected Hashtable m_htbUpdateParams;
     protected Hashtable m_htbInsertParams;
