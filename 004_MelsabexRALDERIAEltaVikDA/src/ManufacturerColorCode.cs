@@ -52,9 +52,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             {
                 //found it, set the ID and then call select based on ID (easier since we want to do the same things)
                 objManufacturerColorCode.ManufacturerColorCodeID = intnew;
-                // The lookup parameters are removed here so that they do not go to the
+                // Select by ID clears the lookup parameters, so they do not go to the
                 // by-ID procedure.
-                m_htbSelectParams.Clear();
                 Select(intnew, objManufacturerColorCode);
             }
             else
