@@ -529,13 +529,12 @@ namespace Melsabex.Enterprise.ECM.BO
             if (rows > 0) 
             {
                 //add a count to the filename if the filename is already in use
-                String baseName = f.FileName;
                 String candidate;
                 do
                 {
-                    candidate = Path.GetFileNameWithoutExtension(baseName) +
+                    candidate = Path.GetFileNameWithoutExtension(f.FileName) +
                         "_" + rows.ToString() +
-                        Path.GetExtension(baseName);
+                        Path.GetExtension(f.FileName);
                     rows++;
                 } while (allFiles.Any(fi => fi.fdFileName == candidate));
                 f.FileName = candidate;
