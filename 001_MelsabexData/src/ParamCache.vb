@@ -42,16 +42,17 @@ Public Class ParamCache
 
         Dim aryRet() As String
         Dim aryKeyParts() As String = {Nothing, Nothing}
-        Dim Enumerator As IDictionaryEnumerator = Cache.GetEnumerator
+        Dim Enumerator As IDictionaryEnumerator
 
         '*******************************************************************************
         '*  Possible contributer to Duplicate gDAPPER$StoredProcedures column PK...  Be mindful
         '******************************************************************************
-        Try
-            Dim cc As New ConfigCache
-            Dim strConStr As String = ConfigCache.GetConStr(ApplicationName)
+        Dim cc As New ConfigCache
+        Dim strConStr As String = ConfigCache.GetConStr(ApplicationName)
 
+        Try
             CacheReadWriteLock.AcquireReaderLock(Timeout.Infinite)
+            Enumerator = Cache.GetEnumerator
             While Enumerator.MoveNext
                 Dim booItemCameFromDesiredApplication As Boolean = False
 
