@@ -365,7 +365,7 @@ As DataSet
         For Each p As SqlParameter In Parameters
             ' This changes only the clones from ParamCache, never the cached array. OutParameters
             ' still returns these because it takes every non-Input direction.
-            If p.Direction = ParameterDirection.InputOutput Then p.Direction = ParameterDirection.Output
+            If p.Direction = ParameterDirection.InputOutput AndAlso (ParameterValues Is Nothing OrElse Not ParameterValues.Contains(p.ParameterName)) Then p.Direction = ParameterDirection.Output
             Command.Parameters.Add(p)
         Next
 
