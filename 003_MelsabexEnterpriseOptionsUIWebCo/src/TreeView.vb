@@ -13,6 +13,8 @@ Public Class TreeView
     Private mselectedNodeBackColor As String
     Private minnerHTML As String
     Private mselectedNodeID As String
+    Private mrecolouredNode As Node
+    Private moriginalBackColor As String
     ''' <summary>
     ''' The root is never rendered as a row. Its Id "root" is the parent name callers pass to
     ''' AddNode for top-level nodes.
@@ -66,6 +68,10 @@ Public Class TreeView
             ' can be set in either order.
             Dim Node As Node = mnodeRoot.FindDescendant(mselectedNodeID)
             If Node IsNot Nothing Then
+                If mrecolouredNode IsNot Node Then
+                    moriginalBackColor = Node.BGColor
+                    mrecolouredNode = Node
+                End If
                 Node.BGColor = mselectedNodeBackColor
             End If
         End Set
@@ -77,12 +83,18 @@ Public Class TreeView
             Return mselectedNodeID
         End Get
         Set(ByVal value As String)
+            If mrecolouredNode IsNot Nothing Then
+                mrecolouredNode.BGColor = moriginalBackColor
+                mrecolouredNode = Nothing
+            End If
             mselectedNodeID = value
             'Find node: mselectedNodeID
             Dim Node As Node = mnodeRoot.FindDescendant(mselectedNodeID)
             If Node IsNot Nothing Then
                 ' A Nothing colour leaves the BackColor given to AddNode in place.
                 If mselectedNodeBackColor IsNot Nothing Then
+                    moriginalBackColor = Node.BGColor
+                    mrecolouredNode = Node
                     Node.BGColor = mselectedNodeBackColor
                 End If
                 'expand it's parents
