@@ -12,6 +12,8 @@ Public Class TreeViewV2
     Private mselectedNodeBackColor As String
     Private minnerHTML As String
     Private mselectedNodeID As String
+    Private mrecolouredNode As Node
+    Private moriginalBackColor As String
     Private mnodeRoot As New Node(Me)
 
     Public Sub New()
@@ -73,6 +75,10 @@ Public Class TreeViewV2
             ' either order.
             Dim Node As Node = mnodeRoot.FindDescendant(mselectedNodeID)
             If Node IsNot Nothing Then
+                If mrecolouredNode IsNot Node Then
+                    moriginalBackColor = Node.BGColor
+                    mrecolouredNode = Node
+                End If
                 Node.BGColor = mselectedNodeBackColor
             End If
         End Set
@@ -83,12 +89,18 @@ Public Class TreeViewV2
             Return mselectedNodeID
         End Get
         Set(ByVal value As String)
+            If mrecolouredNode IsNot Nothing Then
+                mrecolouredNode.BGColor = moriginalBackColor
+                mrecolouredNode = Nothing
+            End If
             mselectedNodeID = value
             'Find node: mselectedNodeID
             Dim Node As Node = mnodeRoot.FindDescendant(mselectedNodeID)
             If Node IsNot Nothing Then
                 ' A Nothing colour leaves the BackColor given to AddNode in place.
                 If mselectedNodeBackColor IsNot Nothing Then
+                    moriginalBackColor = Node.BGColor
+                    mrecolouredNode = Node
                     Node.BGColor = mselectedNodeBackColor
                 End If
                 'expand it's parents
@@ -406,16 +418,16 @@ Public Class TreeViewV2
                     ' as a link. The mouse handlers get mnodeIndex, which also names this node's
                     ' MenuParExp block.
                     If mhasChildren Then
-                        ss.Append("<div class=""MenuParent"" ID=""MenuParent" & mnodeIndex & """ onmouseover=""ParentMouseOver('" & mnodeIndex & "')"" onmouseout=""ParentMouseOut('" & mnodeIndex & "')"" ><label>" & WebUtility.HtmlEncode(Text) & "</label></div>")
+                        ss.Append("<div class=""MenuParent"" ID=""MenuParent" & mnodeIndex & """" & NodeAttributes() & " onmouseover=""ParentMouseOver('" & mnodeIndex & "')"" onmouseout=""ParentMouseOut('" & mnodeIndex & "')"" ><label>" & IconHTML() & WebUtility.HtmlEncode(Text) & "</label></div>")
                     Else
-                        ss.Append("<div class=""MenuChild"" ID=""MenuChild" & mnodeIndex & """ onmouseover=""ChildMouseOver('" & mnodeIndex & "')"" onmouseout=""ChildMouseOut('" & mnodeIndex & "')""><a " & Target & " href=""" & WebUtility.HtmlEncode(Link) & """ ID=""Child" & mnodeIndex & """>" & WebUtility.HtmlEncode(Text) & "</a></div>")
+                        ss.Append("<div class=""MenuChild"" ID=""MenuChild" & mnodeIndex & """" & NodeAttributes() & " onmouseover=""ChildMouseOver('" & mnodeIndex & "')"" onmouseout=""ChildMouseOut('" & mnodeIndex & "')""><a " & Target & " href=""" & WebUtility.HtmlEncode(Link) & """ ID=""Child" & mnodeIndex & """>" & IconHTML() & WebUtility.HtmlEncode(Text) & "</a></div>")
                     End If
                 End If
 
                 ' The root adds no wrapper, so top-level items sit directly inside the Menu div.
                 If mhasChildren Then
                     If mid <> "root" Then
-                        ss.Append("<div ID=""MenuParExp" & mnodeIndex & """ class=""MenuParExp""><div class=""MenuParExpTop""></div><div class=""MenuChildren"">")
+                        ss.Append("<div ID=""MenuParExp" & mnodeIndex & """ class=""MenuParExp""" & If(mdisplayStyle = DisplayStyle.Block, " style=""display:block""", "") & "><div class=""MenuParExpTop""></div><div class=""MenuChildren"">")
                     End If
                     For Each de As DictionaryEntry In mslChildren
                         Dim Node As Node = CType(de.Value, Node)
@@ -428,6 +440,21 @@ Public Class TreeViewV2
                 Return ss.ToString
             End Get
         End Property
+
+        Private Function NodeAttributes() As String
+            Dim s As String = ""
+            If Not String.IsNullOrEmpty(mbackgroundColor) Then s &= "background-color:" & mbackgroundColor & ";"
+            If Not String.IsNullOrEmpty(mForeColor) Then s &= "color:" & mForeColor & ";"
+            Dim a As String = ""
+            If s <> "" Then a &= " style=""" & WebUtility.HtmlEncode(s) & """"
+            If Not String.IsNullOrEmpty(mtoolTip) Then a &= " title=""" & WebUtility.HtmlEncode(mtoolTip) & """"
+            Return a
+        End Function
+
+        Private Function IconHTML() As String
+            If String.IsNullOrEmpty(micon) OrElse micon.EndsWith("/") Then Return ""
+            Return "<img src=""" & WebUtility.HtmlEncode(micon) & """ alt="""" /> "
+        End Function
     End Class
 
 End Class
