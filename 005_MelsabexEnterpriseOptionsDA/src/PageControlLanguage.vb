@@ -198,11 +198,12 @@ Public Class PageControlLanguage
         hst.Add("@PageControlID", intPageControlID)
         hst.Add("@ControlName", strControlName)
 
-        SqlData.RunSql(Constants.SQL_APP_EO, _
+        Dim res As Hashtable = SqlData.RunSql(Constants.SQL_APP_EO, _
                         "spPageControlUpdate", _
                         hst, _
                         CommandType.StoredProcedure)
 
+        Return CInt(res.Item("@RETURN_VALUE"))
     End Function
 
 #End Region
