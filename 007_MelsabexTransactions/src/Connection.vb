@@ -350,10 +350,10 @@ Public NotInheritable Class Connection
         Else
 
             ' Determine the key of the unenlisted connection we want to keep.
-            ' This is based on the connection state when the constructor
-            ' was called.
+            ' This is based on the connection string held in the current key,
+            ' after the transaction identifier and "~".
             Dim strUnenlistedKey As String = _
-                GetUnenlistedKey(m_objDbConnection.ConnectionString)
+                Me.Key.Substring(Me.Key.IndexOf("~"c) + 1)
 
             ' Make sure we are not unenlisting a connection that is already
             ' unenlisted and managed in the pool.
