@@ -290,9 +290,10 @@ Public NotInheritable Class TxScope
 
             Case TransactionScopeOption.Required ' Create/Use an outermost Tx scope
 
-                ' Required inside an existing TxScope is a child and shares that scope's
-                ' connection list.
-                If (objCurrentScope Is Nothing) Then m_blnIsRootScope = True
+                ' Required inside an existing non-suppressing TxScope is a child and shares that
+                ' scope's connection list; inside a Suppress scope it becomes a root.
+                If (objCurrentScope Is Nothing OrElse _
+                      objCurrentScope.ScopeOption = TransactionScopeOption.Suppress) Then m_blnIsRootScope = True
 
             Case TransactionScopeOption.RequiresNew ' Force create outermost Tx scope
 
