@@ -57,8 +57,8 @@ Public Class LRUCache
 
     Private Function GetKeyIndex(ByVal objKey As Object) As Integer
         For intKeyIndex As Integer = 0 To m_intKeyCount - 1
-            ' Keys are matched by hash code alone, and the first match in order wins.
-            If m_aryKeys(intKeyIndex).GetHashCode.Equals(objKey.GetHashCode) Then
+            ' Keys are matched by equality, and the first match in order wins.
+            If Object.Equals(m_aryKeys(intKeyIndex), objKey) Then
                 Return intKeyIndex
             End If
         Next
