@@ -23,18 +23,18 @@ Public Class ConsoleFormatter
             Dim strWord As String = arrMsg(intI)
             ' The delimiter length is counted even for the first piece of a line.
             If strAccum.Length + strWord.Length + Me.InStringDelimiter.Length > Me.Width Then
-               If strAccum = "" Then
-                  strAccum = uObj.Fit(strWord, Me.Width, 1, 1, " "c)
+               If strAccum = "" OrElse strAccum = strLeftIdent Then
+                  strAccum += uObj.Fit(strWord, Me.Width, 1, 1, " "c)
                   intI += 1
                Else
                   strRet += strAccum + Me.StringDelimiter
                   strAccum = strLeftIdent
                End If
             Else
-               If strAccum <> "" Then
+               If strAccum <> "" AndAlso strAccum <> strLeftIdent Then
                   strAccum += Me.InStringDelimiter + strWord
                Else
-                  strAccum = strWord
+                  strAccum += strWord
                End If
                intI += 1
             End If
