@@ -4,7 +4,6 @@ Public Class DateTimeHelper
         Dim iMonth As Integer = DateAndTime.DatePart(DateInterval.Month, DateAdd(DateInterval.Month, 1, dtDate), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Dim iYear As Integer = DateAndTime.DatePart(DateInterval.Year, DateAdd(DateInterval.Month, 1, dtDate), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
-        Dim strDate As String = iMonth.ToString & "/1/" & iYear.ToString
-        Return DateAdd(DateInterval.Day, -1, DateValue(strDate))
+        Return DateAdd(DateInterval.Day, -1, DateSerial(iYear, iMonth, 1))
     End Function
 End Class
