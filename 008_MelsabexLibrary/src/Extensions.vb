@@ -211,7 +211,7 @@ Public Module Extensions
     <Extension()> Public Function ToDateMinValue(ByVal objSource As String) As DateTime
 
         'react
-        If Not IsDate(objSource.ToString) Then
+        If Not IsDate(objSource) Then
             'return
             Return Nothing
         Else
@@ -272,7 +272,7 @@ Public Module Extensions
     <Obsolete("This method is under review. Do not use.")> Public Function DeNull(ByVal s As Object, ByVal objDefault As Type) As Object
 
         'declare
-        Dim objReplacement As Object
+        Dim objReplacement As Object = If(objDefault IsNot Nothing AndAlso objDefault.IsValueType, Activator.CreateInstance(objDefault), Nothing)
 
         'react
         If IsDBNull(s) OrElse IsNothing(s) Then
