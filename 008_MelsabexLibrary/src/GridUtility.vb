@@ -32,7 +32,7 @@ Public Class GridUtility
 
         Try
             '-- Display Header area
-            Using table As New Table()
+            Dim table As New Table()
 
                 If Not IsNothing(Title) Then
                     headerRow = New TableHeaderRow()
@@ -52,7 +52,7 @@ Public Class GridUtility
                 table.Rows.Add(spacerRow)
 
                 '-- Display grid area
-                Using containerTable As New Table()
+                Dim containerTable As New Table()
                     '-- Setup the Grid row
                     containerGridCell.Controls.Add(targetGrid)
                     containerGridRow.Cells.Add(containerGridCell)
@@ -66,9 +66,7 @@ Public Class GridUtility
                     table.Rows.Add(targetGridRow)
 
                     Return table
-                End Using
-            End Using
-        Finally
+        Catch
             If Not IsNothing(headerRow) Then headerRow.Dispose()
             If Not IsNothing(headerCell) Then headerCell.Dispose()
 
@@ -79,6 +77,7 @@ Public Class GridUtility
             targetGridCell.Dispose()
             containerGridRow.Dispose()
             containerGridCell.Dispose()
+            Throw
         End Try
     End Function
 End Class
