@@ -24,6 +24,7 @@ Public Class Impersonate
     Private LOGON32_PROVIDER_DEFAULT As Integer = 0
 
     Private ImpersonationContext As WindowsImpersonationContext
+    Private ImpersonationIdentity As WindowsIdentity
 
     'Call this function to close a token handle
     Public Declare Auto Function CloseHandle Lib "kernel32.dll" (ByVal handle As IntPtr) As Long
@@ -38,11 +39,13 @@ Public Class Impersonate
 
         ImpersonateValidUser = False
 
-        If RevertToSelf() Then
+        If (RevertToSelf() And &HFFFFFFFFL) <> 0 Then
             If LogonUserA(userName, domain, password, LOGON32_LOGON_INTERACTIVE, LOGON32_PROVIDER_DEFAULT, token) <> 0 Then
                 If DuplicateToken(token, 2, tokenDuplicate) <> 0 Then
                     tempWindowsIdentity = New WindowsIdentity(tokenDuplicate)
                     ImpersonationContext = tempWindowsIdentity.Impersonate()
+                    If Not ImpersonationIdentity Is Nothing Then ImpersonationIdentity.Dispose()
+                    ImpersonationIdentity = tempWindowsIdentity
                     If Not ImpersonationContext Is Nothing Then
                         ImpersonateValidUser = True
                     End If
@@ -60,6 +63,10 @@ Public Class Impersonate
     Public Sub UndoImpersonation()
         If Not ImpersonationContext Is Nothing Then
             ImpersonationContext.Undo()
+        End If
+        If Not ImpersonationIdentity Is Nothing Then
+            ImpersonationIdentity.Dispose()
+            ImpersonationIdentity = Nothing
         End If
     End Sub
 
