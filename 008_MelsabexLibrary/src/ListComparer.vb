@@ -29,8 +29,13 @@ Public Class ListComparer
 
         ' first pass, find if left has something different in right
         For i As Integer = 0 To left.Count - 1
-            If Not right.Contains(left(i)) Then
+            Dim inLeft As Integer = CountOf(left, left(i))
+            Dim inRight As Integer = CountOf(right, left(i))
+            If inRight < inLeft Then
                 Return -1
+            End If
+            If inRight > inLeft Then
+                Return 1
             End If
         Next
 
@@ -43,6 +48,14 @@ Public Class ListComparer
 
         ' if got to here, lists are same
         Return 0
+    End Function
+
+    Private Shared Function CountOf(ByVal list As IList, ByVal item As Object) As Integer
+        Dim n As Integer = 0
+        For Each o As Object In list
+            If Object.Equals(o, item) Then n += 1
+        Next
+        Return n
     End Function
 
 End Class
