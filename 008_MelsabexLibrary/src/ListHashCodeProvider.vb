@@ -16,7 +16,7 @@ Public Class ListHashCodeProvider
 
         Dim hash As Long = 0
         For i As Integer = 0 To list.Count - 1
-            hash += list(i).GetHashCode()
+            If list(i) IsNot Nothing Then hash += list(i).GetHashCode()
         Next
 
         ' convert to valid Integer32
