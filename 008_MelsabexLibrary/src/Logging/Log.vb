@@ -102,10 +102,14 @@ Public Class Log
                     m_objListener.WriteEntry(objLogEntry)
                 Catch ex As Exception
                     m_blnInvalidated = True  'This log listener is toast
-                    If Not System.Diagnostics.EventLog.SourceExists(WinEventLog_EventSource_Log) Then
-                        System.Diagnostics.EventLog.CreateEventSource(WinEventLog_EventSource_Log, "Application")
-                    End If
-                    System.Diagnostics.EventLog.WriteEntry(WinEventLog_EventSource_Log, "Method: WriteEntry()" & vbCrLf & "Error Message: " & ex.Message & vbCrLf & vbCrLf & ex.ToString(), System.Diagnostics.EventLogEntryType.Error)
+                    Try
+                        If Not System.Diagnostics.EventLog.SourceExists(WinEventLog_EventSource_Log) Then
+                            System.Diagnostics.EventLog.CreateEventSource(WinEventLog_EventSource_Log, "Application")
+                        End If
+                        System.Diagnostics.EventLog.WriteEntry(WinEventLog_EventSource_Log, "Method: WriteEntry()" & vbCrLf & "Error Message: " & ex.Message & vbCrLf & vbCrLf & ex.ToString(), System.Diagnostics.EventLogEntryType.Error)
+                    Catch exEventLog As Exception
+                        'The Windows event log is not available, so nothing more can be recorded
+                    End Try
                 End Try
             End With
         End Sub
