@@ -87,21 +87,21 @@ Public Class TextFileLogListener
 
     Public Sub WriteEntry(ByVal objLogEntry As LogEntry) Implements ILogListener.WriteEntry
         Dim dtmNow As Date = Date.Now, blnChanged As Boolean = False
-        Do While dtmNow >= m_dtmNextChange
-            m_dtmNextChange = m_dtmNextChange.Add(m_objInterval)
-            blnChanged = True
-        Loop
-
-        If blnChanged Then
-            Dim dtmLog As Date = m_dtmNextChange.Subtract(m_objInterval)
-            m_strCurrentLog = Path.Combine(m_objDirectory.FullName, m_strFilePrefix & dtmLog.ToString("yyyy-MM-dd-HH-mm-ss") & "." & m_strFileExtension)
-        End If
-
-        Dim strDirectory As String = Path.GetDirectoryName(m_strCurrentLog)
-
         Dim objStreamWriter As StreamWriter = Nothing
         Monitor.Enter(m_objLogFileLock)
         Try
+            Do While dtmNow >= m_dtmNextChange
+                m_dtmNextChange = m_dtmNextChange.Add(m_objInterval)
+                blnChanged = True
+            Loop
+
+            If blnChanged OrElse m_strCurrentLog Is Nothing Then
+                Dim dtmLog As Date = m_dtmNextChange.Subtract(m_objInterval)
+                m_strCurrentLog = Path.Combine(m_objDirectory.FullName, m_strFilePrefix & dtmLog.ToString("yyyy-MM-dd-HH-mm-ss") & "." & m_strFileExtension)
+            End If
+
+            Dim strDirectory As String = Path.GetDirectoryName(m_strCurrentLog)
+
             'Create the directory if it doesn't exist
             If Not (Directory.Exists(strDirectory)) Then
                 Directory.CreateDirectory(strDirectory)
