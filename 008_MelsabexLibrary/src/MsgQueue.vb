@@ -13,7 +13,7 @@ Public Class MsgQueue
             Dim strTemp() As String = strQueuePath.Split("\"c)
             For i As Integer = 0 To strTemp.Length - 1
                 If LCase(strTemp(i)) = "private$" Then
-                    strQueuePath = GetPrivatePath(strTemp(i + 1))
+                    If i = 0 OrElse strTemp(i - 1) = "." OrElse strTemp(i - 1) = "" OrElse LCase(strTemp(i - 1)) = "localhost" Then strQueuePath = GetPrivatePath(strTemp(i + 1))
                     Exit For
                 End If
             Next
