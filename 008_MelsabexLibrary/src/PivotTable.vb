@@ -95,7 +95,7 @@ Public Class PivotTable
             tblPivot.Columns.Add(rowSource.Item(0), tblSource.Columns(strColumnOfData).DataType)
         Next
         'If requested, insert a row total
-        tblPivot.Columns.Add("< Total >", GetType(Integer))
+        tblPivot.Columns.Add("< Total >", tblSource.Columns(strColumnOfData).DataType)
         'Add the total column to the table if requested
         If blnIncludeColumnTotal = True Then
             rowTotal = tblPivot.NewRow
@@ -114,14 +114,14 @@ Public Class PivotTable
         For Each rowSource In tblAnchorUnique.Rows
             'Create a New Data Row
             rowPivot = tblPivot.NewRow
-            ' Seeded with 0 so the += below has a number to add to in the Integer column.
+            ' Seeded with 0 so the += below has a number to add to in the total column.
             rowPivot.Item("< Total >") = 0
             'Modify Anchor Value
             rowPivot.Item(strColumnToBeAnchorRow) = rowSource.Item(0)
-            'Create the RowFilter, removing the quotes if the header type doesn't need them.
-            strFilter = strColumnToBeAnchorRow & "= '" & rowSource.Item(0) & "'"
-            If Not tblSource.Columns(strColumnToBeHeaderRow).DataType Is System.Type.GetType("System.String") AndAlso _
-                    Not tblSource.Columns(strColumnToBeHeaderRow).DataType Is System.Type.GetType("System.DateTime") Then
+            'Create the RowFilter, removing the quotes if the anchor type doesn't need them.
+            strFilter = strColumnToBeAnchorRow & "= '" & CStr(rowSource.Item(0)).Replace("'", "''") & "'"
+            If Not tblSource.Columns(strColumnToBeAnchorRow).DataType Is System.Type.GetType("System.String") AndAlso _
+                    Not tblSource.Columns(strColumnToBeAnchorRow).DataType Is System.Type.GetType("System.DateTime") Then
                 strFilter = strFilter.Replace("'", "")
             End If
             ' This is the source table's own default view, so the last anchor's filter stays on
@@ -132,13 +132,13 @@ Public Class PivotTable
                 ' is because DBNull cannot be added to. Later numeric values are summed, and later
                 ' string values overwrite, so the last matching row wins. For example, rows (A, x,
                 ' 3) and (A, x, 4) give cell x = 7.
-                If IsDBNull(rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow))) Then
-                    rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow)) = rowFilteredView.Item(strColumnOfData)
+                If IsDBNull(rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow)))) Then
+                    rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow))) = rowFilteredView.Item(strColumnOfData)
                 Else
                     If Not tblSource.Columns(strColumnOfData).DataType Is System.Type.GetType("System.String") Then
-                        rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow)) += rowFilteredView.Item(strColumnOfData)
+                        If Not IsDBNull(rowFilteredView.Item(strColumnOfData)) Then rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow))) += rowFilteredView.Item(strColumnOfData)
                     Else
-                        rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow)) = rowFilteredView.Item(strColumnOfData)
+                        rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow))) = rowFilteredView.Item(strColumnOfData)
                     End If
                 End If
 
@@ -199,6 +199,7 @@ Public Class PivotTable
         Dim rowFilteredView As DataRowView
 
         Dim strFilter As String
+        Dim strSecondaryFilter As String
         Dim intColumnNumber As Integer
         Dim intFirstDataColumn As Integer = 2
         Dim intLastDataColumn As Integer
@@ -213,6 +214,7 @@ Public Class PivotTable
         ' Nothing is treated as an empty name, which leaves the secondary anchor column out of the
         ' table.
         If IsNothing(strColumnSecondaryAnchor) Then strColumnSecondaryAnchor = ""
+        If strColumnSecondaryAnchor = "" Then intFirstDataColumn = 1
         'Fetch Unique Values of Columns to be Pivoted and Rows to be Pivoted and Secondary Row to be Pivoted.
         tblUniqueHeaders = SelectDistinct(tblSource, strColumnToBeHeaderRow, "")
         tblAnchorUnique = SelectDistinct(tblSource, strColumnToBeAnchorRow, "")
@@ -225,7 +227,7 @@ Public Class PivotTable
             tblPivot.Columns.Add(rowSource.Item(0), tblSource.Columns(strColumnOfData).DataType)
         Next
         'Add row total
-        tblPivot.Columns.Add("< Total >", GetType(Integer))
+        tblPivot.Columns.Add("< Total >", tblSource.Columns(strColumnOfData).DataType)
         'Added total colum totals if specified
         If blnIncludeColumnTotal Then
             rowTotal = tblPivot.NewRow
@@ -241,20 +243,25 @@ Public Class PivotTable
         'Loop through to filter and collate values for each row
         For Each rowSource In tblAnchorUnique.Rows
             'Modify the main anchor
-            strFilter = strColumnToBeAnchorRow & " = '" & rowSource.Item(0) & "'"
+            strFilter = strColumnToBeAnchorRow & " = '" & CStr(rowSource.Item(0)).Replace("'", "''") & "'"
             'Identify Secondary Anchor Values
-            tblSecondaryUnique = SelectDistinct(tblSource, strColumnSecondaryAnchor, strFilter)
+            If strColumnSecondaryAnchor <> "" Then
+                tblSecondaryUnique = SelectDistinct(tblSource, strColumnSecondaryAnchor, strFilter)
+            Else
+                tblSecondaryUnique = New DataTable
+                tblSecondaryUnique.Rows.Add(tblSecondaryUnique.NewRow)
+            End If
             'Add the Sub Total Column if Needed
             If blnIncludeSubTotal Then
-                ' A fresh sub-total row for each main anchor, zeroed from column 2 so its sums
-                ' start clean.
+                ' A fresh sub-total row for each main anchor, zeroed from the first data column so
+                ' its sums start clean.
                 rowSubTotal = tblPivot.NewRow
                 For intColumnNumber = intFirstDataColumn To rowSubTotal.Table.Columns.Count - 1
                     rowSubTotal.Item(intColumnNumber) = 0
                 Next
-                ' The label goes in column 1, the secondary anchor column, so that column must
-                ' hold a string. Column 0 stays DBNull.
-                rowSubTotal.Item(1) = m_strSubTotalHeader
+                ' The label goes in the last anchor column, so that column must hold a string.
+                ' With a secondary anchor, column 0 stays DBNull.
+                rowSubTotal.Item(intFirstDataColumn - 1) = m_strSubTotalHeader
             End If
             ' The distinct secondary values come only from rows of the current main anchor, so
             ' each main anchor gets rows for its own combinations only.
@@ -264,27 +271,35 @@ Public Class PivotTable
                 rowPivot.Item("< Total >") = 0
                 'Modify Anchor Value
                 rowPivot.Item(strColumnToBeAnchorRow) = rowSource.Item(0)
-                rowPivot.Item(strColumnSecondaryAnchor) = rowDataValue.Item(0)
-                'Create the RowFilter, removing the quotes if the header type doesn't need them.
-                strFilter = strColumnToBeAnchorRow & "= '" & rowSource.Item(0) & "' and " & strColumnSecondaryAnchor & "= '" & rowDataValue.Item(0) & "'"
-                If Not tblSource.Columns(strColumnToBeHeaderRow).DataType Is System.Type.GetType("System.String") AndAlso _
-                        Not tblSource.Columns(strColumnToBeHeaderRow).DataType Is System.Type.GetType("System.DateTime") Then
+                If strColumnSecondaryAnchor <> "" Then rowPivot.Item(strColumnSecondaryAnchor) = rowDataValue.Item(0)
+                'Create the RowFilter, removing the quotes where an anchor type doesn't need them.
+                strFilter = strColumnToBeAnchorRow & "= '" & CStr(rowSource.Item(0)).Replace("'", "''") & "'"
+                If Not tblSource.Columns(strColumnToBeAnchorRow).DataType Is System.Type.GetType("System.String") AndAlso _
+                        Not tblSource.Columns(strColumnToBeAnchorRow).DataType Is System.Type.GetType("System.DateTime") Then
                     strFilter = strFilter.Replace("'", "")
+                End If
+                If strColumnSecondaryAnchor <> "" Then
+                    strSecondaryFilter = " and " & strColumnSecondaryAnchor & "= '" & CStr(rowDataValue.Item(0)).Replace("'", "''") & "'"
+                    If Not tblSource.Columns(strColumnSecondaryAnchor).DataType Is System.Type.GetType("System.String") AndAlso _
+                            Not tblSource.Columns(strColumnSecondaryAnchor).DataType Is System.Type.GetType("System.DateTime") Then
+                        strSecondaryFilter = strSecondaryFilter.Replace("'", "")
+                    End If
+                    strFilter &= strSecondaryFilter
                 End If
                 dvwFilteredView.RowFilter = strFilter
                 For Each rowFilteredView In dvwFilteredView
-                    If IsDBNull(rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow))) Then
-                        rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow)) = rowFilteredView.Item(strColumnOfData)
+                    If IsDBNull(rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow)))) Then
+                        rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow))) = rowFilteredView.Item(strColumnOfData)
                     Else
                         If Not tblSource.Columns(strColumnOfData).DataType Is System.Type.GetType("System.String") Then
-                            rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow)) += rowFilteredView.Item(strColumnOfData)
+                            If Not IsDBNull(rowFilteredView.Item(strColumnOfData)) Then rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow))) += rowFilteredView.Item(strColumnOfData)
                         Else
-                            rowPivot.Item(rowFilteredView.Item(strColumnToBeHeaderRow)) = rowFilteredView.Item(strColumnOfData)
+                            rowPivot.Item(CStr(rowFilteredView.Item(strColumnToBeHeaderRow))) = rowFilteredView.Item(strColumnOfData)
                         End If
                     End If
                 Next
-                'Summarize this row if either a row or total is included
-                If blnIncludeColumnTotal = True Or blnIncludeRowTotal = True Then
+                'Summarize this row if a row, column or sub-total is included
+                If blnIncludeColumnTotal = True Or blnIncludeRowTotal = True Or blnIncludeSubTotal = True Then
                     intLastDataColumn = rowPivot.Table.Columns.Count - 1
                     For intColumnNumber = intFirstDataColumn To intLastDataColumn
                         If IsDBNull(rowPivot.Item(intColumnNumber)) Then rowPivot.Item(intColumnNumber) = 0
