@@ -78,10 +78,15 @@ Public Class Range
             Return -1 ' Obj < Lower bound
 
         ElseIf intCompareResultWithLowerBound = 0 Then
-            ' An inclusive lower bound equal to obj falls through to the function's default result
-            ' 0, meaning contained, without checking the upper bound.
+            ' An inclusive lower bound equal to obj is checked against the upper bound, then falls
+            ' through to the function's default result 0, meaning contained.
             If Not m_blnLowerBoundInclusive Then
                 Return -1 ' Obj = ExclusiveLowerBound
+            End If
+            Dim intCompareUpperAtLower As Integer = m_objUpperBound.CompareTo(obj)
+            If intCompareUpperAtLower < 0 OrElse _
+                (intCompareUpperAtLower = 0 AndAlso Not m_blnUpperBoundInclusive) Then
+                Return 1 ' Obj > Upper bound or Obj = ExclusiveUpperBound
             End If
 
         Else
