@@ -32,7 +32,7 @@ Public Structure RangeDictionaryItem
 #Region " Methods "
 
     Public Overrides Function ToString() As String
-        Return Range.ToString & "=" & Value.ToString
+        Return Range.ToString & "=" & System.Convert.ToString(Value)
     End Function
 
 #End Region
