@@ -36,6 +36,7 @@ Public Class MelsabexSoapException
     End Property
 
     Public Shared Function GetNodeText(ByVal objParent As XmlNode, ByVal strNodeName As String) As String
+        If IsNothing(objParent) Then Return String.Empty
         Dim objNode As XmlNode = objParent.SelectSingleNode(strNodeName)
         If Not IsNothing(objNode) Then
             Return objNode.InnerText
