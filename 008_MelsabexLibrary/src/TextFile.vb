@@ -326,12 +326,12 @@ Public Class TextFile
        Private Sub Write(ByRef strData As String, ByRef objFile As StreamWriter)
 
            'Take away the last column delimiter
-           strData = Mid(strData, 1, Len(strData) - 1)
+           strData = Mid(strData, 1, Len(strData) - Len(m_strColumnDelimiter))
 
            'Add the row delimiter
            strData = strData & m_strRowDelimeter
 
-           ' A record is the fields joined by the column delimiter with the last character
+           ' A record is the fields joined by the column delimiter with the trailing delimiter
            ' dropped, then the row delimiter, e.g. "a,b," becomes "a,b" plus vbNewLine.
            objFile.Write(strData)
 
