@@ -120,7 +120,9 @@ Public Class UrlUtility
 
                 ' Values are collected on every call, registered or not, because they form the
                 ' arguments of the returned link.
-                strQueryStringValues += ",'" & JScript.Escape(aryQueryStringValues(i)) & "'"
+                ' Each value is URL-encoded for the address, then its percent signs are encoded once
+                ' more, because the browser decodes a "javascript:" link before running it.
+                strQueryStringValues += ",'" & Uri.EscapeDataString(If(aryQueryStringValues(i), String.Empty)).Replace("'", "%27").Replace("%", "%25") & "'"
 
             Next
         End If
