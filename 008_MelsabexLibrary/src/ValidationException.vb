@@ -34,8 +34,8 @@ Public Class ValidationException
         m_dstDataSet = DataSet
     End Sub
 
-    Private Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
-        MyBase.New()
+    Protected Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
+        MyBase.New(info, context)
 
         ' Do whatever custom deserialization that is required 
         ' The deserialization constructor is only required if your 
@@ -52,9 +52,9 @@ Public Class ValidationException
         ' Do whatever custom serialization that is required 
         ' The GetObjectData overrides are only required if your 
         ' derived class has custom members
+        MyBase.GetObjectData(info, context)
 
-        ' Serialize the custom properties
-        info.AddValue("Message", m_strMessage, GetType(String))
+        ' The message is serialized by the base class under "Message"
 
         ' Serialize the custom object
         info.AddValue("DataSet", m_dstDataSet, GetType(DataSet))
@@ -85,6 +85,10 @@ Public Class ATDException
 
     Public Sub New(ByVal Message As String)
         MyBase.New(Message)
+    End Sub
+
+    Protected Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
+        MyBase.New(info, context)
     End Sub
 
 End Class
