@@ -369,7 +369,7 @@ Public Class EqCompCaseInsensitiveTrim : Implements IEqualityComparer
       Return uObj.Eq(uObj.ToStr(x), uObj.ToStr(y), "UT")
    End Function
    Public Overloads Function GetHashCode(ByVal obj As Object) As Integer Implements System.Collections.IEqualityComparer.GetHashCode
-      Return obj.GetHashCode()
+      Return uObj.Convert(uObj.ToStr(obj), "UT").GetHashCode()
    End Function
 End Class
 ''' <summary>
@@ -390,6 +390,14 @@ Public Class EqCompByNumberDateStringUT : Implements IEqualityComparer
       End Try
    End Function
    Public Overloads Function GetHashCode(ByVal obj As Object) As Integer Implements System.Collections.IEqualityComparer.GetHashCode
-      Return obj.GetHashCode()
+      Dim strVal As String = uObj.ToStr(obj).Trim()
+      Dim dblVal As Double
+      Dim dtmVal As Date
+      If Double.TryParse(strVal, dblVal) Then
+         Return dblVal.GetHashCode()
+      ElseIf Date.TryParse(strVal, dtmVal) Then
+         Return dtmVal.GetHashCode()
+      End If
+      Return uObj.Convert(strVal, "UT").GetHashCode()
    End Function
 End Class
