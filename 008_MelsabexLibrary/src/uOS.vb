@@ -110,17 +110,18 @@ Public Class uOS
     '' возвращаем массив ip адресов для host
     Public Shared Function GetHostIPs(ByVal host As String) As String()
         Dim retIPsAry() As String = New String() {}
-        ' Each GetHostEntry call is a separate lookup, and a failed lookup throws SocketException.
+        ' The host is looked up once, and a failed lookup throws SocketException.
         ' The list can include IPv6 addresses.
-        If System.Net.Dns.GetHostEntry(host) Is Nothing OrElse _
-            System.Net.Dns.GetHostEntry(host).AddressList Is Nothing Then
+        Dim objEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(host)
+        If objEntry Is Nothing OrElse _
+            objEntry.AddressList Is Nothing Then
             Return retIPsAry
         End If
 
-        ReDim retIPsAry(System.Net.Dns.GetHostEntry(host).AddressList.Length - 1)
+        ReDim retIPsAry(objEntry.AddressList.Length - 1)
 
         For i As Integer = 0 To retIPsAry.Length - 1
-            retIPsAry(i) = uObj.ToStr(System.Net.Dns.GetHostEntry(host).AddressList(i))
+            retIPsAry(i) = uObj.ToStr(objEntry.AddressList(i))
         Next
 
         Return retIPsAry
