@@ -250,9 +250,13 @@ Public Class uObj
         Dim strS As String
         strS = ""
         If Not objHash Is Nothing Then
+            Dim aryKeys(objHash.Count - 1) As Object
+            Dim aryVals(objHash.Count - 1) As Object
+            objHash.Keys.CopyTo(aryKeys, 0)
+            objHash.Values.CopyTo(aryVals, 0)
             For i As Integer = 0 To objHash.Count - 1
                 Dim strVal As String = ""
-                Dim objVal As Object = objHash.Values(i)
+                Dim objVal As Object = aryVals(i)
 
                 If TypeOf objVal Is Collections.Specialized.IOrderedDictionary Then
                     strVal = ToStr(CType(objVal, Collections.Specialized.IOrderedDictionary), strDelim)
@@ -262,7 +266,7 @@ Public Class uObj
                     strVal = uObj.ToStr(objVal)
                 End If
 
-                strS = strS & String.Format("{0}={1}{2}", objHash.Keys(i), strVal, strDelim)
+                strS = strS & String.Format("{0}={1}{2}", aryKeys(i), strVal, strDelim)
                 ' необходимо определить тип значения
                 ' 20050325
                 ' если это IOrderedDictionary - то используем ToStr(IOrderedDictionary)
@@ -301,7 +305,7 @@ Public Class uObj
             If Not ex.InnerException Is Nothing Then
                 strS = strS & strDelimiter & " Inner:" & ex.InnerException.Message
 
-                strSqlErrors = uDB.SqlErrorsToStr(ex, strDelimiter)
+                strSqlErrors = uDB.SqlErrorsToStr(ex.InnerException, strDelimiter)
                 If blnIncludeDetails And Not (strSqlErrors = "") Then
                     strS = strS & strDelimiter & String.Format("Inner Sql Details:<{0}>", strSqlErrors)
                 End If
