@@ -145,7 +145,7 @@ Public Class Accessorization
                                       CInt(IIf(IsDBNull(drwWorkOrderItems("fdActualWorkHours")), 0, drwWorkOrderItems("fdActualWorkHours"))), _
                                       CStr(drwWorkOrderItems("fdComments")), _
                                       blnIsCompleted, _
-                                      CDec(IIf(String.IsNullOrEmpty(CStr(drwWorkOrderItems("fdReading"))), 0, drwWorkOrderItems("fdReading"))))
+                                      CDec(IIf(String.IsNullOrEmpty(drwWorkOrderItems("fdReading").ToString), 0, drwWorkOrderItems("fdReading"))))
                         ' Writing the new ID back lets a later save of the same DataSet update the
                         ' row instead of inserting it again.
                         drwWorkOrderItems("fdVehicleWorkOrderItemID") = intVehicleWorkOrderItemID
@@ -166,7 +166,7 @@ Public Class Accessorization
                                     CInt(drwWorkOrderItems("fdLocationID")), _
                                     blnIsCompleted, _
                                     CStr(drwWorkOrderItems("fdWorkSite")), _
-                                    CDec(IIf(String.IsNullOrEmpty(CStr(drwWorkOrderItems("fdReading"))), 0, drwWorkOrderItems("fdReading"))))
+                                    CDec(IIf(String.IsNullOrEmpty(drwWorkOrderItems("fdReading").ToString), 0, drwWorkOrderItems("fdReading"))))
                     End If
                     'log vehicle completion events
                     If blnIsCompleted Then
@@ -462,7 +462,7 @@ Public Class Accessorization
 
             objScope.Complete()
         End Using
-        Return intNewWorkOrderItemID
+        Return intWorkOrderItemID
 
     End Function
 
@@ -473,7 +473,7 @@ Public Class Accessorization
                                  Optional ByVal ResultSetType As ResultSetType = ResultSetType.SINGLE_RESULT_SET) As Object
 
 
-        Return VehicleWorkOrderItem.PendingCreationSelectByLocationID(intLocationID, ResultSetType.SINGLE_RESULT_SET)
+        Return VehicleWorkOrderItem.PendingCreationSelectByLocationID(intLocationID, ResultSetType)
 
     End Function
 
