@@ -24,13 +24,14 @@ Public Class AccessorizationRateMaintenance
                 ' Rejects the row if another row with the same option and action covers this row's
                 ' begin date. Example: row 10 runs 1/1 to 6/30 and row 11 begins 3/1; 6/30 >= 3/1
                 ' and 1/1 <= 3/1, so row 11 is rejected. Only the begin date is tested.
-                If dstBillRates.Tables(0).Select _
+                Dim drwOverlaps() As DataRow = dstBillRates.Tables(0).Select _
                  ("fdCustomerOptionID = " & drwBillRates("fdCustomerOptionID") & _
                 " and fdCustomerOptionActionID = " & drwBillRates("fdCustomerOptionActionID") & _
-                " and fdCustomerOptionBillRateID <> " & drwBillRates("fdCustomerOptionBillRateID") & _
-                " and fdEndDate >= '" & CDate(drwBillRates("fdBeginDate")) & "'" & _
+                " and (fdCustomerOptionBillRateID <> " & drwBillRates("fdCustomerOptionBillRateID") & " or fdCustomerOptionBillRateID = 0)" & _
+                " and (fdEndDate >= '" & CDate(drwBillRates("fdBeginDate")) & "' or fdEndDate IS NULL)" & _
                 " and fdBeginDate <= '" & CDate(drwBillRates("fdBeginDate")) & "'" _
-                ).Length > 0 Then
+                )
+                If drwOverlaps.Length - CInt(IIf(Array.IndexOf(drwOverlaps, drwBillRates) >= 0, 1, 0)) > 0 Then
                     ' Throwing skips Complete, so the scope is left uncompleted for rows already
                     ' written.
                     Throw New Melsabex.Library.ValidationException(drwBillRates("fdDescription") & ": Begin & End Date must not overlap with an existing date range.")
