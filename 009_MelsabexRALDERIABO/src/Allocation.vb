@@ -406,6 +406,7 @@ Public Class Allocation
 
             'PUT VEHICLE IN PROCESS
             objVehicle.PutVehicleInProcess(intVehicleID, 0, 2, DateTime.Now.ToString)
+            Return True
         Finally
             ' drdCurrentLocation is Nothing if an earlier step threw before it was assigned.
             ' The empty Catch keeps that from replacing the original exception.
@@ -502,6 +503,7 @@ Public Class Allocation
                 'User individually deallocates, re-enters new group number in VehicleGroupNumber table.
                 Throw New Exception("Warning: New group number exceeds existing group number.  VehicleID: " & intVehicleID)
             End If
+            Return True
         Finally
             Try
                 ' Either reader may be Nothing if an earlier step threw. The empty Catch keeps
@@ -550,6 +552,7 @@ Public Class Allocation
             intVehicleID = CInt(drdVehicle.Item("fdVehicleID"))
             drdVehicle.Close()
         Else
+            drdVehicle.Close()
             Throw New Exception("Unable to find VehicleID:  " & strWholeVIN)
         End If
 
@@ -590,6 +593,7 @@ Public Class Allocation
             'PUT ON HOLD
             objVehicle.PutVehicleOnOneHold("EH", dteEventDate, Date.MaxValue, intCustomerRequestID, strWholeVIN, intUserID, intEventSourceID, intEDIImportHoldID)
         End If
+        Return True
 
     End Function
 
