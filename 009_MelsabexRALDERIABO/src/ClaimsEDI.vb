@@ -51,8 +51,8 @@ Public Class ClaimsEDI
 
             ' File amounts are in hundredths, so "12345" becomes 123.45. The exchange rate is
             ' scaled the same way.
-            sngClaimAmount = Me.PrepareSingle(drHeaderRow("fdClaimAmount")) / 100
-            sngExchangeRate = Me.PrepareSingle(drHeaderRow("fdExchangeRate")) / 100
+            sngClaimAmount = Me.PrepareSingle(IIf(IsDBNull(drHeaderRow("fdClaimAmount")), "", drHeaderRow("fdClaimAmount"))) / 100
+            sngExchangeRate = Me.PrepareSingle(IIf(IsDBNull(drHeaderRow("fdExchangeRate")), "", drHeaderRow("fdExchangeRate"))) / 100
             ' The vehicle lookup runs before the scope opens, so it is outside the header's
             ' transaction.
             intVehicleID = DA.Vehicle.VehicleIDSelectByWholeVIN(drHeaderRow("fdVIN"))
