@@ -44,7 +44,7 @@ Public Class CustomerRequest
 
                 row = ds.Tables("Release").NewRow
                 row("fdHoldCodeID") = intHoldCodeID
-                row("fdScheduledEndDate") = Format(Now, "MM/dd/yyyy hh:mm:ss")
+                row("fdScheduledEndDate") = Format(Now, "MM/dd/yyyy HH:mm:ss")
                 row("fdVehicleHoldCodeID") = CInt(entry.Key)
                 ds.Tables("Release").Rows.Add(row)
 
