@@ -23,11 +23,16 @@ Public Class DVOVehicleFilePath
             Dim strFolder As String = Path.GetDirectoryName(strFileName)
             If Not Directory.Exists(strFolder) Then Directory.CreateDirectory(strFolder)
 
-            ' The file write is not enlisted in the transaction, so a rollback leaves the saved
-            ' file on disk.
+            ' The file write is not enlisted in the transaction, so the saved file is deleted
+            ' here when the link insert fails.
             fupFileUpload.PostedFile.SaveAs(strFileName)
 
-            Melsabex.RALDERIA.DA.DVOVehicleFilePath.Insert(intVehicleID, intFilePathID, strDescription)
+            Try
+                Melsabex.RALDERIA.DA.DVOVehicleFilePath.Insert(intVehicleID, intFilePathID, strDescription)
+            Catch
+                File.Delete(strFileName)
+                Throw
+            End Try
 
             objTX.Complete()
 
