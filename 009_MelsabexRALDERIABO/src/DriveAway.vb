@@ -173,6 +173,7 @@ Public Class DriveAway
                                   ByVal intDestinationLocationID As Integer) As Integer
         Dim htb As New Hashtable
 
+        htb.Add("@DriveAwayID", intDriveAwayID)
         htb.Add("@VehicleID", intVehicleID)
         htb.Add("@VehicleEventID", intVehicleEventID)
         htb.Add("@EventID", intEventID)
