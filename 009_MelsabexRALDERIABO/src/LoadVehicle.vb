@@ -307,6 +307,7 @@ Public Class LoadVehicle
                 For Each drwList In dstVehicles.Tables("List").Rows
                     ' Check the VIN for a Current Location
                     strOperator = CStr(drwList("fdOperator"))
+                    strWorkDate = CStr(drwList("fdWorkDate"))
                     dstCurrentLocation = Melsabex.RALDERIA.DA.VehicleLocation.GetCurrentLocation(drwList("fdWholeVIN"))
 
                     ' Check for multiple locations
@@ -322,7 +323,8 @@ Public Class LoadVehicle
                         ' taken off its load rather than left on it to form a mixed load.
                         If dstCurrentLocation.Tables(0).Rows(0)("fdLocationTypeID") <> EnumLocationType.Yard Then ' Melsabex Yard
                             ' Save the comment - we will need to replace it when arriving the vehicle
-                            Dim strCurrentComment As String = dstVehicles.Tables(0).Rows(0)("fdComment")
+                            Dim strCurrentComment As String = drwList("fdComment")
+                            Dim objCurrentWorkDate As Object = drwList("fdWorkDate")
 
                             ' Calculate departure - it HAS to go -yes we want to *apportion the load, not just leave it on there and create a mixed load.
                             Dim dtmCalculateDate As Date = strArrivalDate
@@ -332,22 +334,27 @@ Public Class LoadVehicle
                             ' an arrival at 10:30 records the outgate at 10:29. The arrival
                             ' sequence check further down compares against that outgate.
                             dtmCalculateDate = dtmCalculateDate.AddMinutes(-1)
-                            dstVehicles.Tables(0).Rows(0)("fdEventDate") = dtmCalculateDate
-                            dstVehicles.Tables(0).Rows(0)("fdWorkDate") = dtmCalculateDate
-                            dstVehicles.Tables(0).Rows(0)("fdComment") = "Auto Outgate." ' need to set the comment for the outgate here.
+                            drwList("fdEventDate") = dtmCalculateDate
+                            drwList("fdWorkDate") = dtmCalculateDate
+                            drwList("fdComment") = "Auto Outgate." ' need to set the comment for the outgate here.
 
-                            ' DepartVehicles works on the same "List" table. When fdVehicleID is 0
-                            ' it inserts the vehicle and writes the new ID back into this row, so
-                            ' the vehicle ID read below is already set after an auto outgate.
-                            DepartVehicles(dstVehicles, intUserID, "AO", dtmCalculateDate.ToString, dstCurrentLocation.Tables(0).Rows(0)("fdLocationID"))
+                            ' DepartVehicles works on a "List" table holding a copy of this row only.
+                            ' When fdVehicleID is 0 it inserts the vehicle and writes the new ID back
+                            ' into that copy, which is copied to this row, so the vehicle ID read
+                            ' below is already set after an auto outgate.
+                            Using dstOutgate As DataSet = dstVehicles.Clone()
+                                dstOutgate.Tables("List").ImportRow(drwList)
+                                DepartVehicles(dstOutgate, intUserID, "AO", dtmCalculateDate.ToString, dstCurrentLocation.Tables(0).Rows(0)("fdLocationID"))
+                                drwList("fdVehicleID") = dstOutgate.Tables("List").Rows(0)("fdVehicleID")
+                            End Using
 
                             ' The event date, work date and comment are restored after the outgate
                             ' so the arrival is recorded with the caller's own values, not the
                             ' outgate ones.
-                            dstVehicles.Tables(0).Rows(0)("fdEventDate") = CDate(strArrivalDate)
-                            dstVehicles.Tables(0).Rows(0)("fdWorkDate") = CDate(strArrivalDate)
-                            dstVehicles.Tables(0).Rows(0)("fdComment") = strCurrentComment
-                            strWorkDate = dstVehicles.Tables(0).Rows(0)("fdWorkDate")
+                            drwList("fdEventDate") = CDate(strArrivalDate)
+                            drwList("fdWorkDate") = objCurrentWorkDate
+                            drwList("fdComment") = strCurrentComment
+                            strWorkDate = drwList("fdWorkDate")
                         Else
                             If dstCurrentLocation.Tables(0).Rows(0)("fdLocationID") = intLocationID Then
                                 Dim strMessage As String = drwList("fdWholeVIN") & " has already arrived at this location."
@@ -414,9 +421,9 @@ Public Class LoadVehicle
                                                    intLoadID, CInt(drwList("fdEventSourceID")), CInt(drwList("fdEventSourceRecordID")), CStr(IIf(IsDBNull(drwList("fdEntryDate")), drwList("fdEventDate"), drwList("fdEntryDate"))),
                                                    strOperator, "", "", CStr(IIf(IsDBNull(dstVehicles.Tables(0).Rows(0)("fdBayLocation")), "", dstVehicles.Tables(0).Rows(0)("fdBayLocation"))))
                             ' The vehicle is arrived before it is removed from the load, so the
-                            ' arrival still records against intLoadID. strWorkDate is still "" on
-                            ' the first row unless an auto outgate set it.
-                            objLoad.RemoveVehicleFromLoad(intVehicleID, intLoadID, intUserID, strWorkDate, strOperator, strNowDate)
+                            ' arrival still records against intLoadID. The current row's work date
+                            ' is used for the removal.
+                            objLoad.RemoveVehicleFromLoad(intVehicleID, intLoadID, intUserID, CStr(drwList("fdWorkDate")), strOperator, strNowDate)
 
                         Else
                             ' The old load is bound elsewhere, so the vehicle is unloaded from it
@@ -449,8 +456,6 @@ Public Class LoadVehicle
                         objLoad.RemoveVehicleFromLoad(intVehicleID, intLoadCreated, intUserID, strWorkDate, strOperator, strNowDate)
                     End If
                     intVehicleID = Nothing
-                    ' These carry the last row's work date and operator into the next row. The
-                    ' first row relies on the values set before the loop.
                     strWorkDate = drwList("fdWorkDate")
                     Dim intManufacturerID As Integer = drwList("fdManufacturerID")
                     strOperator = drwList("fdOperator")
@@ -763,6 +768,9 @@ Public Class LoadVehicle
                         dstVehicleDetail.Tables("tbVINDetail").Rows.Add(dtrNewRow)
 
                         longVehicleID = objVehicle.Insert(dstVehicleDetail, intUserID)
+                        If longVehicleID <= 0 Then
+                            Throw New Melsabex.Library.ValidationException(drwList("fdWholeVIN") & " is Invalid.")
+                        End If
 
                         drwList("fdVehicleID") = longVehicleID
                     End If
@@ -1072,7 +1080,7 @@ Public Class LoadVehicle
                     If dtCheckData.Rows.Count > 1 Then
                         For Each r As DataRow In dtCheckData.Rows
                             If r.ReplaceNull(Of DateTime)("fdActualDepartureDate") <> Nothing Then
-                                Dim dtrDestinationData As IDataReader = Location.Fetch(r.ReplaceNull(Of Int32)("fdDestinationID"))
+                                Using dtrDestinationData As IDataReader = Location.Fetch(r.ReplaceNull(Of Int32)("fdDestinationID"))
                                 While dtrDestinationData.Read()
                                     If dtrDestinationData.ReplaceNull(Of Int32)("fdLocationTypeID") = EnumLocationType.Yard Then
 
@@ -1082,6 +1090,7 @@ Public Class LoadVehicle
                                         mobjLoad.RemoveVehicleFromLoad(mintVehicleID, r.ReplaceNull(Of Int32)("fdLoadID"), intUserID, dtmWorkDate.ToString, strOperator, Date.Now.ToString)
                                     End If
                                 End While
+                                End Using
                             End If
                         Next
 
@@ -1120,6 +1129,10 @@ Public Class LoadVehicle
             Else
                 Throw New Melsabex.Library.ValidationException("Vehicle ID " & mintVehicleID & ", VIN: " & strVIN & " is not at a location and cannot be departed.")
             End If
+        End Using
+
+        Using dtrOriginData As SqlClient.SqlDataReader = Location.Fetch(mintOriginLocationID)
+            If dtrOriginData.Read() Then strLocationCode = dtrOriginData("fdMelsabexLocationCode")
         End Using
 
         ' The correct location has been found - depart the vehicle
