@@ -168,7 +168,7 @@ Partial Public Class ParkZoneRow
 			m_intOrder = Val(.Item("fdOrder").ToString)
 			' A null load becomes 0, the "no load" value that Delete checks.
 			m_intLoadID = IIf(IsDBNull(.Item("fdLoadID")), Nothing, .Item("fdLoadID"))
-			m_blnActive = CType(If(.Item("fdActive"), 0), Boolean)
+			m_blnActive = CType(IIf(IsDBNull(.Item("fdActive")), False, .Item("fdActive")), Boolean)
 			m_dtmCreateDate = CType(.Item("fdCreateDate").ToString, Date)
 			' A null modify date becomes the default Date value.
 			m_dtmModifyDate = IIf(IsDBNull(.Item("fdModifyDate")), Nothing, .Item("fdModifyDate"))
