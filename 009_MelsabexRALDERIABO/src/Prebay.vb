@@ -513,7 +513,10 @@ Public Class Prebay
     Public Sub CommitRowBayReservation()
         Try
             If IsNothing(m_objParkZoneRowBay) OrElse m_objParkZoneRowBay.ID = 0 Then
-                Throw New Exception(String.Format("Row-Bay ID {0} was not retrieved from the database.", m_objParkZoneRowBay.ID))
+                Dim exNoBay As New Exception(String.Format("Row-Bay ID {0} was not retrieved from the database.", If(IsNothing(m_objParkZoneRowBay), 0, m_objParkZoneRowBay.ID)))
+                ' Without a bay object the catch below has nothing to release.
+                If IsNothing(m_objParkZoneRowBay) Then exNoBay.Data("RollbackReservation") = False
+                Throw exNoBay
             End If
 
             ' This must run again on commit because the Arrival/Move decision, the current
@@ -639,7 +642,12 @@ Public Class Prebay
                 ' The alert is sent only after the transaction has completed, so no alert
                 ' reports work that was rolled back.
                 If m_blnIsInputOverride Then
-                    SendDataAuthorityFailureNotificationUpdate()
+                    ' A failed alert must not reach the outer catch, which would release a
+                    ' bay the vehicle now occupies.
+                    Try
+                        SendDataAuthorityFailureNotificationUpdate()
+                    Catch exNotification As Exception
+                    End Try
                 End If
 
 
@@ -702,8 +710,8 @@ Public Class Prebay
 
         Catch ex As Exception
             ' A missing flag counts as "roll back". So every failure except the occupied-bay
-            ' case releases the reservation in its own transaction before the error is
-            ' rethrown.
+            ' and no-bay cases releases the reservation in its own transaction before the
+            ' error is rethrown.
             If IsNothing(ex.Data("RollbackReservation")) OrElse ex.Data("RollbackReservation") <> False Then
                 Try
                     ' Any "LocationChangedEvent" text a callee attached to the exception is
@@ -821,9 +829,8 @@ Public Class Prebay
         Dim strRouteCode As String = If(blnUseInput, m_strRouteCodeInput, m_strRouteCode)
         Dim gdcValidationFailures As Dictionary(Of String, String)
 
-        gdcValidationFailures = New Dictionary(Of String, String)
-
         IsValidLocationAndVehicle(False, blnUseInput)
+        gdcValidationFailures = If(blnUseInput, m_gdcValidationFailuresInput, m_gdcValidationFailures)
 
         ' ** Production Status **
         If String.IsNullOrEmpty(strProductionStatus) Then
@@ -1095,7 +1102,9 @@ Public Class Prebay
         End If
         ' The dry-run Criteria table has no fdVehicleID column, unlike the one built by
         ' Prebay().
-        dstResults.Tables("ParkZoneRowBay").Columns.Add(New DataColumn("fdPrebayLogID", GetType(Integer)))
+        If dstResults.Tables.Count > 0 Then
+            dstResults.Tables("ParkZoneRowBay").Columns.Add(New DataColumn("fdPrebayLogID", GetType(Integer)))
+        End If
 
         dstResults.Tables.Add(New DataTable("Criteria"))
 
