@@ -43,7 +43,7 @@ Public Class PrebayLog
         Using dstPrebayLog As DataSet = PrebayLog.Fetch(intPrebaylogID)
             ' Only a result with exactly one table is read, and only its first row. No DataSet, or
             ' any other table count, gives 0.
-            If Not IsNothing(dstPrebayLog) AndAlso dstPrebayLog.Tables.Count = 1 Then
+            If Not IsNothing(dstPrebayLog) AndAlso dstPrebayLog.Tables.Count = 1 AndAlso dstPrebayLog.Tables(0).Rows.Count > 0 Then
                 Return Val(dstPrebayLog.Tables(0).Rows(0)("fdPlannedCarrierID"))
             Else
                 Return 0
