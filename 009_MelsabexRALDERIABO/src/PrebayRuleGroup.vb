@@ -213,7 +213,7 @@ Public Class PrebayRuleGroup
 	''' intValue as the ID. With the defaults, a blank item with value 0 goes to the top.
 	''' </summary>
 	Public Shared Function FetchAllForControl(Optional ByVal intLocationID As Integer = 0, Optional ByVal strFirstItemText As String = "", Optional ByVal intPositionIndex As Integer = 0, Optional ByVal intValue As Integer = 0) As DataTable
-		Using dtbPrebayRuleGroups = If(IsNothing(intLocationID), FetchAll(), CType(FetchByLocationID(intLocationID, ResultSetType.DataSet), DataSet).Tables(0))
+		Using dtbPrebayRuleGroups = If(intLocationID = 0, FetchAll(), CType(FetchByLocationID(intLocationID, ResultSetType.DataSet), DataSet).Tables(0))
 			Dim drwNewFirstItem As DataRow = dtbPrebayRuleGroups.NewRow
 			drwNewFirstItem.Item("fdPreBayRuleGroupID") = IIf(IsNothing(intValue), DBNull.Value, intValue)
 			drwNewFirstItem.Item("fdName") = strFirstItemText
