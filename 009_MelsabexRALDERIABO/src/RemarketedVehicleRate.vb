@@ -24,9 +24,11 @@ Public Class RemarketedVehicleRate
                 DA.RemarketedVehicleRate.Update(intLocationID, CStr(dteEndDate))
             End If
 
-            DA.RemarketedVehicleRate.Insert(intLocationID, decMetalRate, decPaintRate, decPartRate, dteStartDate, strEndDate)
+            Dim intNewID As Integer = DA.RemarketedVehicleRate.Insert(intLocationID, decMetalRate, decPaintRate, decPartRate, dteStartDate, strEndDate)
 
             objTransactionScope.Complete()
+
+            Return intNewID
 
         End Using
 
@@ -39,9 +41,11 @@ Public Class RemarketedVehicleRate
 
         Using objTransactionScope As New TxScope(TransactionScopeOption.Required)
 
-            DA.RemarketedVehicleRate.Update(intRemarketedVehicleRateID, decMetalRate, decPaintRate, decPartRate, dteStartDate, strEndDate)
+            Dim intRowsAffected As Integer = DA.RemarketedVehicleRate.Update(intRemarketedVehicleRateID, decMetalRate, decPaintRate, decPartRate, dteStartDate, strEndDate)
 
             objTransactionScope.Complete()
+
+            Return intRowsAffected
 
         End Using
 
