@@ -93,6 +93,8 @@ Public Class RepuveInventory
 
         End Using
 
+        Return True
+
     End Function
 
 End Class
