@@ -6,6 +6,7 @@ Public Class UserOption
     ''' </summary>
     Public Function Update(ByVal UserID As Integer, ByVal OptionID As Integer, ByVal OptionValue As String) As Boolean
         DA.UserOption.Update(UserID, OptionID, OptionValue)
+        Return True
     End Function
 
 End Class
