@@ -103,7 +103,7 @@ ThrowError:
 
                     Dim strError As String = "Failed after "
 
-                    ' The count comes from whatever definition the last check left behind, and is
+                    ' The count comes from the last definition that any check matched, and is
                     ' 0 when none matched, e.g. "Failed after 2 retry attempts. [Additional info:
                     ' x]".
                     If drwMatchingErrorDefinition Is Nothing Then
@@ -130,6 +130,8 @@ ThrowError:
 
     Private Function IsRetryable(ByVal objException As Exception, ByRef drwMatchingErrorDefinition As DataRow, ByRef objRetryableError As Object) As Boolean
 
+        Dim drwLastMatch As DataRow = Nothing
+
         drwMatchingErrorDefinition = Nothing
         objRetryableError = Nothing
 
@@ -145,6 +147,7 @@ ThrowError:
                         objRetryableError = objSqlError
                         Return True
                     End If
+                    If drwMatchingErrorDefinition IsNot Nothing Then drwLastMatch = drwMatchingErrorDefinition
                 Next objSqlError
 
             End If
@@ -155,8 +158,12 @@ ThrowError:
                 Return True
             End If
 
+            If drwMatchingErrorDefinition IsNot Nothing Then drwLastMatch = drwMatchingErrorDefinition
+
             objException = objException.InnerException ' Check if there's an inner exception
         Loop
+
+        drwMatchingErrorDefinition = drwLastMatch
 
     End Function
 
