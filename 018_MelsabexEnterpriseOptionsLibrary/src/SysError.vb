@@ -166,19 +166,25 @@ Public Class SysError
             sbRequestData.AppendLine(MelsabexLibrary.ReflectionUtility.GetAppDomainAssemblyInformation)
 
             ' Opened in append mode, which creates the file when it does not exist yet.
-            Dim sr As New StreamWriter(strLogPath, True)
-
             Try
+                Dim sr As New StreamWriter(strLogPath, True)
 
-                ' The timestamp header uses a 12-hour clock with AM/PM.
-                sr.WriteLine("********************************* " & Format(myDate, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
-                sr.WriteLine(sbRequestData.ToString)
+                Try
 
-                sr.Close()
+                    ' The timestamp header uses a 12-hour clock with AM/PM.
+                    sr.WriteLine("********************************* " & Format(myDate, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
+                    sr.WriteLine(sbRequestData.ToString)
 
-            Finally
-                If Not sr Is Nothing Then sr.Dispose()
+                    sr.Close()
 
+                Finally
+                    If Not sr Is Nothing Then sr.Dispose()
+
+                End Try
+            Catch exFile As IOException
+                sbRequestData.AppendLine("Log file not written: " & exFile.Message)
+            Catch exFile As UnauthorizedAccessException
+                sbRequestData.AppendLine("Log file not written: " & exFile.Message)
             End Try
 
             If blnSendMail Then
@@ -190,9 +196,13 @@ Public Class SysError
 
         Catch ex As Exception
 
-            If Not EventLog.SourceExists(Me.GetType.FullName) Then EventLog.CreateEventSource(Me.GetType.FullName, "Application")
+            Try
+                If Not EventLog.SourceExists(Me.GetType.FullName) Then EventLog.CreateEventSource(Me.GetType.FullName, "Application")
 
-            EventLog.WriteEntry(Me.GetType.FullName, "Method: Log()" & Environment.NewLine & "Error Message: " & ex.Message, EventLogEntryType.Error)
+                EventLog.WriteEntry(Me.GetType.FullName, "Method: Log()" & Environment.NewLine & "Error Message: " & ex.Message, EventLogEntryType.Error)
+            Catch exEventLog As Exception
+                ' The event log is not available to this process; the caller is not interrupted.
+            End Try
 
         End Try
 
@@ -289,19 +299,25 @@ Public Class SysError
             sbRequestData.AppendLine(sbException.ToString)
             sbRequestData.AppendLine(MelsabexLibrary.ReflectionUtility.GetAppDomainAssemblyInformation)
 
-            Dim sr As New StreamWriter(strLogPath, True)
-
             Try
+                Dim sr As New StreamWriter(strLogPath, True)
 
-                sr.WriteLine("********************************* " & Format(myDate, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
-                sr.WriteLine(sbRequestData.ToString & Environment.NewLine)
+                Try
 
-                sr.Close()
+                    sr.WriteLine("********************************* " & Format(myDate, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
+                    sr.WriteLine(sbRequestData.ToString & Environment.NewLine)
 
-            Finally
+                    sr.Close()
 
-                If Not sr Is Nothing Then sr.Dispose()
+                Finally
 
+                    If Not sr Is Nothing Then sr.Dispose()
+
+                End Try
+            Catch exFile As IOException
+                sbRequestData.AppendLine("Log file not written: " & exFile.Message)
+            Catch exFile As UnauthorizedAccessException
+                sbRequestData.AppendLine("Log file not written: " & exFile.Message)
             End Try
 
             If blnSendMail Then
@@ -312,9 +328,13 @@ Public Class SysError
 
         Catch ex As Exception
 
-            If Not EventLog.SourceExists(Me.GetType.FullName) Then EventLog.CreateEventSource(Me.GetType.FullName, "Application")
+            Try
+                If Not EventLog.SourceExists(Me.GetType.FullName) Then EventLog.CreateEventSource(Me.GetType.FullName, "Application")
 
-            EventLog.WriteEntry(Me.GetType.FullName, "Method: Log()" & Environment.NewLine & "Error Message: " & ex.Message, EventLogEntryType.Error)
+                EventLog.WriteEntry(Me.GetType.FullName, "Method: Log()" & Environment.NewLine & "Error Message: " & ex.Message, EventLogEntryType.Error)
+            Catch exEventLog As Exception
+                ' The event log is not available to this process; the caller is not interrupted.
+            End Try
 
         End Try
 
