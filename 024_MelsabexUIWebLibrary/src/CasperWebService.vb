@@ -110,6 +110,7 @@ Public Class CasperWebService : Inherits WebService
         Dim strFileWithOutExt As String
         Dim strFileExt As String
         Dim intDupCount As Integer
+        Dim lstWrittenFiles As New System.Collections.Generic.List(Of String)
 
         Try
             dfdDataFileDir = GetDataFileDirectory()
@@ -125,6 +126,7 @@ Public Class CasperWebService : Inherits WebService
                     strDataFileName = String.Format("{0}({1}){2}", strFileWithOutExt, intDupCount, strFileExt)
                     strDataFilePath = dfdDataFileDir & System.IO.Path.DirectorySeparatorChar & strDataFileName
                 End While
+                lstWrittenFiles.Add(strDataFilePath)
                 Using fr As TextWriter = File.CreateText(strDataFilePath)
                     fr.Write(dfrDataFileRow("fdContent"))
                     fr.Close()
@@ -135,9 +137,11 @@ Public Class CasperWebService : Inherits WebService
         Catch ex As System.Exception
             HandleException(ex, True, "")
             Try
-                If File.Exists(strDataFilePath) Then
-                    File.Delete(strDataFilePath)
-                End If
+                For Each strWrittenFile As String In lstWrittenFiles
+                    If File.Exists(strWrittenFile) Then
+                        File.Delete(strWrittenFile)
+                    End If
+                Next
             Catch ex1 As System.Exception
                 HandleException(ex1, True, "")
             Finally
