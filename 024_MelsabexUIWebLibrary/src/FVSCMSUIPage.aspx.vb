@@ -81,14 +81,12 @@ Public Class FVSCMSUIPage : Inherits SecurePage
     End Sub
 #End Region
     ''' <summary>
-    ''' Outside production, the first request appends the environment name to the title. The
+    ''' Outside production, every request appends the environment name to the title. The
     ''' Contains check stops it being added twice.
     ''' </summary>
     Private Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Init
-        If Not Me.Page.IsPostBack Then
-            If Not HostEnvironment.ToUpper = "PRODUCTION" Then
-                If Not Me.Page.Title.Contains(HostEnvironment) Then Me.Page.Title = Me.Page.Title & " - " & HostEnvironment
-            End If
+        If Not HostEnvironment.ToUpper = "PRODUCTION" Then
+            If Not Me.Page.Title.Contains(HostEnvironment) Then Me.Page.Title = Me.Page.Title & " - " & HostEnvironment
         End If
     End Sub
     Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -149,7 +147,7 @@ Public Class FVSCMSUIPage : Inherits SecurePage
     ''' <summary>
     ''' The MsgBox script finds these two fields by these exact IDs: one holds the dialog result,
     ''' the other the event name. A page without a server form gets neither field, and any failure
-    ''' here is swallowed.
+    ''' here is rethrown so it reaches OnError.
     ''' </summary>
     Protected Overrides Sub OnInit(ByVal e As EventArgs)
         Try
@@ -165,6 +163,7 @@ Public Class FVSCMSUIPage : Inherits SecurePage
             End If
         Catch exThread As Threading.ThreadAbortException
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -226,13 +225,17 @@ Public Class FVSCMSUIPage : Inherits SecurePage
     End Sub
 
     ''' <summary>
-    ''' Select Case matches whole values, so combined flags fall to alert. For example, YesNo Or
-    ''' Question is 4 + 32 = 36, which matches no case.
+    ''' Icon flags are ignored for the button choice. For example, YesNo Or Question is
+    ''' 4 + 32 = 36, which still maps to confirm.
     ''' </summary>
     Protected Function ConvertVBStyleToJS(ByVal Style As MsgBoxStyle) As String
         Select Case Style
             Case MsgBoxStyle.Question
                 Return "prompt"
+            Case MsgBoxStyle.OkCancel, MsgBoxStyle.YesNoCancel, MsgBoxStyle.YesNo
+                Return "confirm"
+        End Select
+        Select Case Style And CType(&HF, MsgBoxStyle)
             Case MsgBoxStyle.OkCancel, MsgBoxStyle.YesNoCancel, MsgBoxStyle.YesNo
                 Return "confirm"
             Case Else
@@ -249,10 +252,12 @@ Public Class FVSCMSUIPage : Inherits SecurePage
         strFormName = Me.Form.ClientID
         'Sanitize Dialog with a script tag, breaks the function, and ampersands will cause the querystring values to jump the track and wreck a postback
         Prompt = Prompt.Replace("&", "")
-        ' Quotes are escaped and CRLF becomes \n, so the prompt stays one single-quoted literal.
-        ' Ampersands are dropped outright.
+        ' Backslashes and quotes are escaped and CRLF or LF becomes \n, so the prompt stays one
+        ' single-quoted literal. Ampersands are dropped outright.
+        Prompt = Prompt.Replace("\", "\\")
         Prompt = Prompt.Replace("'", "\'")
         Prompt = Prompt.Replace(vbCrLf, "\n")
+        Prompt = Prompt.Replace(vbLf, "\n")
         strFunc = ConvertVBStyleToJS(Style)
 
         strScript = String.Format("document.getElementById('objHiddenResponse').value = " & strFunc & "('{0}');", Prompt)
