@@ -10,7 +10,7 @@ Public Class MelsabexPrincipal
     End Sub
 
     Public Overridable Function IsInRole(ByVal role As String) As Boolean Implements System.Security.Principal.IPrincipal.IsInRole
-        Return True
+        Return False
     End Function
 
     Public ReadOnly Property Identity() As System.Security.Principal.IIdentity Implements System.Security.Principal.IPrincipal.Identity
