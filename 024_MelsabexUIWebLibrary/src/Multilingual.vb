@@ -73,7 +73,7 @@ Public Class Multilingual
         Finally
             Try
                 If htbParameters IsNot Nothing Then htbParameters.Clear()
-                If ctlControl IsNot Nothing Then ctlControl.Dispose()
+                ctlControl = Nothing
                 If dstLanguages IsNot Nothing Then dstLanguages.Dispose()
             Catch
             End Try
