@@ -158,7 +158,7 @@ Partial Public Class POVUIPage
         Catch ex As ThreadAbortException
             'do nothing on purpose to prevent thread abort error
         Catch ex As System.Exception
-
+            Throw
         End Try
 
     End Sub
@@ -228,6 +228,10 @@ Partial Public Class POVUIPage
                 Return "confirm"
             Case MsgBoxStyle.YesNo
                 Return "confirm"
+        End Select
+        Select Case Style And CType(&HF, MsgBoxStyle)
+            Case MsgBoxStyle.OkCancel, MsgBoxStyle.YesNoCancel, MsgBoxStyle.YesNo
+                Return "confirm"
             Case Else
                 Return "alert"
         End Select
@@ -237,8 +241,9 @@ Partial Public Class POVUIPage
         Dim strFormName = Form.ClientID
 
         Prompt = Prompt.Replace("&", "")
+        Prompt = Prompt.Replace("\", "\\")
         Prompt = Prompt.Replace("'", "\'")
-        Prompt = Prompt.Replace("vbCrLf", "\n")
+        Prompt = Prompt.Replace("vbCrLf", "\n").Replace(vbCrLf, "\n").Replace(vbCr, "\n").Replace(vbLf, "\n")
         Dim JScriptFunction = ConvertVBStyleToJS(Style)
         Dim Script As String = String.Format("document.getElementById('objHiddenResponse').value = " & JScriptFunction & "('{0}');", Prompt)
         If DoPostBack = True Then
