@@ -186,12 +186,17 @@ Public Class PublicBasePage
 
     Protected Sub MsgBox(ByVal Prompt As String, ByVal Style As MsgBoxStyle, ByVal Title As String, ByVal DoPostBack As Boolean)
         Dim strForm As String = Form.ClientID
-        Dim Script As String = String.Format("{0}.objHiddenResponse.value = msgbox (""{1}"", {2},""{3}"")", strForm, Prompt, CInt(Style), Title)
+        Dim Script As String = String.Format("{0}.objHiddenResponse.value = msgbox (""{1}"", {2},""{3}"")", strForm, VbsLiteral(Prompt), CInt(Style), VbsLiteral(Title))
         If DoPostBack = True Then
             Script = Script & vbCrLf & strForm & ".objHiddenTarget.value=""Button1_Click""" & vbCrLf & strForm & ".submit()"
         End If
         RunVBScript(Script, Prompt)
     End Sub
+
+    Private Shared Function VbsLiteral(ByVal Value As String) As String
+        If Value Is Nothing Then Return ""
+        Return Value.Replace("""", """""").Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Replace(vbLf, """ & vbCrLf & """)
+    End Function
 
     Protected Sub RunVBScript(ByVal Script As String, ByVal Key As String)
         Dim strTagged As String = "<script type=""text/VBscript"">" & Script & "</script>"
