@@ -120,7 +120,7 @@ Public Class RALDERIAGrid : Inherits DataGrid
 					TypeOf cellCollection(intCurrentCellPosition).Controls(0) Is LinkButton Then
 					Dim lnkButton As LinkButton = CType(cellCollection(intCurrentCellPosition).Controls(0), LinkButton)
 
-					If (Not Me.Columns.Count = 0) Then
+					If (intCurrentCellPosition < Me.Columns.Count) Then
 
 						If (Me.Columns(intCurrentCellPosition).SortExpression = strSort) Then
 							Dim lblSortDirection As New Label()
