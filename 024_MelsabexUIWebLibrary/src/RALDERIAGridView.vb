@@ -160,6 +160,9 @@ Public Class RALDERIAGridView : Inherits GridView
 				' LinkButton argument is one of the listed fields gets an arrow, so a multi-field
 				' sort marks several columns.
 				Dim strSortFieldList() As String = SortExpression.ToUpper.Split(",")
+				For intTrim As Integer = 0 To strSortFieldList.Length - 1
+					strSortFieldList(intTrim) = strSortFieldList(intTrim).Trim()
+				Next
 				Dim strDirection As String = CStr(IIf(IsSortedAscending, " 5", " 6"))
 				Dim cellCollection As TableCellCollection = e.Row.Cells
 
@@ -230,6 +233,17 @@ Public Class RALDERIAGridView : Inherits GridView
 				.Attributes("onclick") = Page.ClientScript.GetPostBackClientHyperlink(Me, String.Format("{0}$", RowOnClickCommandName) & .RowIndex)
 			End With
 		End If
+	End Sub
+
+	Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
+		If AutoGenerateRowOnClick Then
+			For Each row As GridViewRow In Rows
+				If row.RowType = DataControlRowType.DataRow AndAlso Me.EditIndex <> row.RowIndex Then
+					Page.ClientScript.RegisterForEventValidation(UniqueID, String.Format("{0}$", RowOnClickCommandName) & row.RowIndex)
+				End If
+			Next
+		End If
+		MyBase.Render(writer)
 	End Sub
 	''' <summary>
 	''' Filters out denial of selection if row has already been selected and RowOnClickCommandName values if set to 'Select'.
