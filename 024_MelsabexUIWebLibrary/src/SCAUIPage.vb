@@ -187,7 +187,7 @@ Public Class SCAUIPage
 
     ''' <summary>
     ''' MyBase.OnInit raises Init, so Page_Init runs before the hidden fields are added.
-    ''' Exceptions here, including one from the base call, are discarded and never reach
+    ''' Exceptions here, including one from the base call, are rethrown so they reach
     ''' OnError.
     ''' </summary>
     Protected Overrides Sub OnInit(ByVal e As System.EventArgs)
@@ -212,6 +212,7 @@ Public Class SCAUIPage
         Catch ex As Threading.ThreadAbortException
 
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
@@ -300,8 +301,8 @@ Public Class SCAUIPage
         MsgBox(Prompt, Style, Title, DoPostBack, "Button1_Click")
     End Sub
     ''' <summary>
-    ''' MsgBoxStyle is a flag set, and only exact values match. Example: OkCancel Or Exclamation
-    ''' is 1 + 48 = 49, which falls through to "alert".
+    ''' MsgBoxStyle is a flag set, and icon flags are ignored for the button choice. Example:
+    ''' OkCancel Or Exclamation is 1 + 48 = 49, which still maps to "confirm".
     ''' </summary>
     Protected Function ConvertVBStyleToJS(ByVal Style As MsgBoxStyle) As String
         Select Case Style
@@ -313,6 +314,10 @@ Public Class SCAUIPage
             ' Only Question on its own (32) maps to prompt, which asks for text.
             Case MsgBoxStyle.Question
                 Return "prompt"
+        End Select
+        Select Case Style And CType(&HF, MsgBoxStyle)
+            Case MsgBoxStyle.OkCancel, MsgBoxStyle.YesNo, MsgBoxStyle.YesNoCancel
+                Return "confirm"
         End Select
         Return "alert"
     End Function
@@ -330,8 +335,10 @@ Public Class SCAUIPage
         ' Example: "Close the order's file?vbCrLfContinue" becomes "Close the order\'s
         ' file?\nContinue".
         Prompt = Prompt.Replace("&", "")
+        Prompt = Prompt.Replace("\", "\\")
         Prompt = Prompt.Replace("'", "\'")
         Prompt = Prompt.Replace("vbCrLf", "\n")
+        Prompt = Prompt.Replace(vbCrLf, "\n").Replace(vbCr, "\n").Replace(vbLf, "\n")
 
         Dim strFunc As String = ConvertVBStyleToJS(Style)
 
