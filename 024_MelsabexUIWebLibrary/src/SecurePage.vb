@@ -115,7 +115,7 @@ Public Class SecurePage : Inherits ViewStatePage
                 tvwNavBar.AddNode("bmroot", "root", False, "bookmark.gif", "Bookmarks", 300, "", "", "")
                 For i = 0 To dsMenu.Tables(2).Rows.Count - 1
                     dsRow = dsMenu.Tables(2).Rows(i)
-                    tvwNavBar.AddNode("bm" & dsRow("bookmarkid").ToString, "bmroot", False, "bookmark.gif", "<a  Name=""" & dsRow("Description").ToString & """ class=""ob_a"" " & onclick & " href=""" & dsRow("URL").ToString & """ target=""ContentArea"">&nbsp;" & dsRow("Description").ToString & "</a>", i, "", "", "")
+                    tvwNavBar.AddNode("bm" & dsRow("bookmarkid").ToString, "bmroot", False, "bookmark.gif", "<a  Name=""" & Server.HtmlEncode(dsRow("Description").ToString) & """ class=""ob_a"" " & onclick & " href=""" & Server.HtmlEncode(dsRow("URL").ToString) & """ target=""ContentArea"">&nbsp;" & Server.HtmlEncode(dsRow("Description").ToString) & "</a>", i, "", "", "")
                 Next
             End If
 
@@ -158,6 +158,7 @@ Public Class SecurePage : Inherits ViewStatePage
             ' Do nothing.
         Catch ex As Exception
             HandleException(ex, True)
+            VisitorRequiresAuthentication()
 
         End Try
     End Sub
@@ -239,7 +240,9 @@ Public Class SecurePage : Inherits ViewStatePage
         Try
             Dim strSessionID As String = Request.Cookies("MelsabexLogonSession").Value
             Dim userSessionId As New Guid(strSessionID)
-            Context.User = New MelsabexPrincipal(MelsabexIdentity.FromSession(userSessionId, "Login", Me.Server.MachineName))
+            Dim identity As MelsabexIdentity = MelsabexIdentity.FromSession(userSessionId, "Login", Me.Server.MachineName)
+            If identity Is Nothing Then Return (False)
+            Context.User = New MelsabexPrincipal(identity)
             If Not IsNothing(Context.User) And TypeOf Context.User Is MelsabexPrincipal Then
                 muserAccount = CType(CType(Context.User, MelsabexPrincipal).Identity, MelsabexIdentity)
                 Return (True)
@@ -299,12 +302,14 @@ Public Class SecurePage : Inherits ViewStatePage
                 Dim e As New Email
                 e.Send(Config.GetConfig("MELSABEX/Melsabex.Security", "RestrictedAccessNotificationList", False), "sentinel@company.example", "Unauthorized Access Attempt Notification", UserAccount.FullName & " has tried to access " & privilegeName & " from " & Request.ServerVariables("SERVER_NAME") & vbCrLf & vbCrLf & _
             "Referer: " & Request.ServerVariables("HTTP_REFERER") & vbCrLf & vbCrLf & "Posted to: " & Request.ServerVariables("URL") & IIf(Request.ServerVariables("QUERY_STRING") = "", "", "?" & Request.ServerVariables("QUERY_STRING")) & " to which they do not have permission.  They have been redirected to the error page.", "", MailFormat.Text, "", "", MailPriority.High)
-                Response.Redirect(GetSecurityErrorUrl, False)
+                Response.Redirect(GetSecurityErrorUrl, True)
 
             End If
+        Catch thread As Threading.ThreadAbortException
+            ' Do nothing.
         Catch ex As Exception
             HandleException(ex, True)
-            Response.Redirect(GetSecurityUrl, False)
+            Response.Redirect(GetSecurityUrl, True)
         End Try
     End Sub
 
@@ -327,6 +332,7 @@ Public Class SecurePage : Inherits ViewStatePage
             Return Request.Cookies("MelsabexScreenResolution").Value
         End Get
         Set(ByVal Value As String)
+            Response.Cookies("MelsabexScreenResolution").Value = Value
             Request.Cookies("MelsabexScreenResolution").Value = Value
         End Set
     End Property
@@ -402,7 +408,7 @@ Public Class SecurePage : Inherits ViewStatePage
         End If
 
         'Log the error.
-        error1.Log(ApplicationCode, strEmployeeName, Me, LogPath, ErrorNotificationList, SendMail, strLogonSession)
+        error1.Log(ApplicationCode, strEmployeeName, Me, LogPath, IIf(String.IsNullOrEmpty(strErrorNotificationList), ErrorNotificationList, strErrorNotificationList), SendMail, strLogonSession)
         MsgBox(ex.Message() & "vbCrLf vbCrLf vbCrLfIf you need help, please contact our Help Desk at 555-555-0100 ext. 100", vbCritical, ApplicationCode)
         If Not IsNothing(ex.InnerException) Then HandleException(ex.InnerException, SendMail, strErrorNotificationList)
     End Sub
@@ -464,10 +470,14 @@ Public Class SecurePage : Inherits ViewStatePage
         Try
             Dim file As System.IO.FileInfo, dir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(strFilePath)
             For Each file In dir.GetFiles
-                If file.CreationTime < Date.Now.AddDays(-14) Then file.Delete() 'delete files older than 14 days
+                Try
+                    If file.CreationTime < Date.Now.AddDays(-14) Then file.Delete() 'delete files older than 14 days
+                Catch exFile As System.IO.IOException 'a locked file must not stop the others
+                End Try
             Next
         Catch ex As System.IO.IOException 'shouldnt be a problem, but just in case
         End Try
+        Return True
     End Function
 
     Public Function FetchPersistedDataSet(ByVal strKey As String) As DataSet
@@ -504,9 +514,7 @@ Public Class SecurePage : Inherits ViewStatePage
     End Sub
 
     Private Sub Page_Init(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Init
-        If Page.IsPostBack Then
-            'skip
-        ElseIf Me.HostEnvironment.ToUpper <> "PRODUCTION" Then
+        If Me.HostEnvironment.ToUpper <> "PRODUCTION" Then
             If Not Page.Title.Contains(Me.HostEnvironment) Then
                 Page.Title = Page.Title & " - " & Me.HostEnvironment
             End If
@@ -545,7 +553,7 @@ Public Class SecurePage : Inherits ViewStatePage
         Dim error_user As String = ""
         If Not IsNothing(UserAccount) AndAlso Not IsNothing(UserAccount.Username) Then error_user = UserAccount.Username
         Dim out As String = "/SECURITY/PUBLIC/"
-        Dim error_url As String = "ErrorPage.aspx?UserAccount= " & error_user & " & URL = " & Request.Url.ToString
+        Dim error_url As String = "ErrorPage.aspx?UserAccount=" & Server.UrlEncode(error_user) & "&URL=" & Server.UrlEncode(Request.Url.ToString)
         Dim path As String = IIf(String.IsNullOrEmpty(SecurityPath), "", SecurityPath.Trim)
 
         If path.ToUpper.Contains("LOGON") Then
