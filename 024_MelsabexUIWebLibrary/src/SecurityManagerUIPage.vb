@@ -186,8 +186,8 @@ Public Class SecurityManagerUIPage
 
     ''' <summary>
     ''' MyBase.OnInit raises Init, so Page_Init runs before the hidden fields are added. Any
-    ''' exception here, including one from the base call, is discarded and never reaches
-    ''' OnError.
+    ''' exception here, including one from the base call, is passed to HandleException and
+    ''' never reaches OnError.
     ''' </summary>
     Protected Overrides Sub OnInit(ByVal e As System.EventArgs)
         Try
@@ -211,7 +211,7 @@ Public Class SecurityManagerUIPage
         Catch ex As ThreadAbortException
 
         Catch ex As Exception
-
+            HandleException(ex, True, "")
         End Try
     End Sub
 
@@ -297,8 +297,8 @@ Public Class SecurityManagerUIPage
         MsgBox(Prompt, Style, Title, DoPostBack, "Button1_Click")
     End Sub
     ''' <summary>
-    ''' MsgBoxStyle is a flag set, and only exact values match here. Example: YesNo Or Critical
-    ''' is 4 + 16 = 20, which falls through to "alert".
+    ''' MsgBoxStyle is a flag set, and icon flags are ignored for the button choice. Example:
+    ''' YesNo Or Critical is 4 + 16 = 20, which still maps to "confirm".
     ''' </summary>
     Protected Function ConvertVBStyleToJS(ByVal Style As MsgBoxStyle) As String
         Select Case Style
@@ -310,6 +310,10 @@ Public Class SecurityManagerUIPage
             ' Only Question on its own (32) maps to prompt, which asks the user for text.
             Case MsgBoxStyle.Question
                 Return "prompt"
+        End Select
+        Select Case Style And CType(&HF, MsgBoxStyle)
+            Case MsgBoxStyle.OkCancel, MsgBoxStyle.YesNo, MsgBoxStyle.YesNoCancel
+                Return "confirm"
         End Select
         Return "alert"
     End Function
@@ -327,8 +331,10 @@ Public Class SecurityManagerUIPage
         ' dropped. Example: "Delete the user's row?vbCrLfContinue" becomes "Delete the user\'s
         ' row?\nContinue".
         Prompt = Prompt.Replace("&", "")
+        Prompt = Prompt.Replace("\", "\\")
         Prompt = Prompt.Replace("'", "\'")
         Prompt = Prompt.Replace("vbCrLf", "\n")
+        Prompt = Prompt.Replace(vbCrLf, "\n").Replace(vbCr, "\n").Replace(vbLf, "\n")
 
 
         Dim strFunc As String = ConvertVBStyleToJS(Style)
