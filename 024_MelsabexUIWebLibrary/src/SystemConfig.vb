@@ -17,13 +17,15 @@ Public Class SystemConfig
         Dim ht As New Hashtable, d As New Data.SqlData
         Try
             If ApplicationSettings.Count = 0 Then
+                Dim sdr As System.Data.SqlClient.SqlDataReader = Nothing
                 Try
                     ht.Add("@applicationID", ApplicationID)
-                    Dim sdr As System.Data.SqlClient.SqlDataReader = d.GetDataReader("SecurityBase", "GetApplicationSettings", ht, CommandType.StoredProcedure)
+                    sdr = d.GetDataReader("SecurityBase", "GetApplicationSettings", ht, CommandType.StoredProcedure)
                     While sdr.Read
                         ApplicationSettings.Add(sdr("name").ToString, sdr("value").ToString)
                     End While
                 Finally
+                    If sdr IsNot Nothing Then sdr.Close()
                     ht.Clear()
                 End Try
             End If
