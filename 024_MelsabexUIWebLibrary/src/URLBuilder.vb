@@ -4,7 +4,7 @@ Imports Melsabex.EnterpriseOptions.UI.Web.Library
 Public Class URLBuilder
 
     Public Shared Function VINDetailGetURL(ByVal VIN As String, ByVal Mode As PageMode, ByVal PageURL As String) As String
-        Return (Config.GetConfig("MELSABEX/Melsabex.RALDERIA", "HTTPServer", False) & "/VINDetail/VINDetail.aspx?VIN=" & VIN & "&Mode=" & Mode & "&PageURL=" & PageURL)
+        Return (Config.GetConfig("MELSABEX/Melsabex.RALDERIA", "HTTPServer", False) & "/VINDetail/VINDetail.aspx?VIN=" & Uri.EscapeDataString(VIN & "") & "&Mode=" & Mode & "&PageURL=" & Uri.EscapeDataString(PageURL & "").Replace("%2F", "/"))
     End Function
 
     Public Shared Function LoadMaintenanceGetURL(ByVal LoadID As Long) As String
