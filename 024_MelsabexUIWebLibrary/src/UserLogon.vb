@@ -69,6 +69,7 @@ Public Class UserLogon
                 lvar_userExpires = False
             Else
                 lvar_userExpires = True
+                lvar_userExpiresOn = dr("UserExpires")
             End If
             lvar_userEnabled = Not CBool(dr("UserDisabled"))
             If IsDBNull(dr("PasswordExpires")) Then
@@ -101,6 +102,8 @@ Public Class UserLogon
             musername = username
             muserId = lvar_userId
             muserCreatedOn = lvar_userCreatedOn
+            muserExpires = lvar_userExpires
+            muserExpiresOn = lvar_userExpiresOn
             mpasswordHash = lvar_passwordHash
             muserEnabled = lvar_userEnabled
             mpasswordExpires = lvar_passwordExpires
@@ -185,10 +188,10 @@ Public Class UserLogon
                     End If
                 End If
             End If
-            Dim udata As New User
-            'DataAccess and DataTransfer layers are encapsulated in this method
-            User.RegisterBadLogonAttempt(UserID, currentTime, lconfig.BadLogonAttemptsAllowed, resetBadLogon)
         End If
+        Dim udata As New User
+        'DataAccess and DataTransfer layers are encapsulated in this method
+        User.RegisterBadLogonAttempt(UserID, currentTime, lconfig.BadLogonAttemptsAllowed, resetBadLogon)
     End Sub
 
     Public Function CreateSession(ByVal sessionStart As DateTime, ByVal Browser As String, ByVal IP As String, ByVal ScreenResolution As String, ByVal MachineName As String) As Guid
@@ -251,7 +254,8 @@ Public Class UserLogon
             Throw New System.InvalidOperationException("The IsAccountActive operation cannot be called for an invalid user.")
 
         If muserCreatedOn > DateTime.Now _
-            Or muserStartsOn > DateTime.Now Then
+            Or muserStartsOn > DateTime.Now _
+            Or (muserExpires And muserExpiresOn < DateTime.Now) Then
             DateResult = -1
         End If
 
