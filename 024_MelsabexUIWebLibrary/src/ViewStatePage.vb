@@ -146,6 +146,7 @@ Public Class ViewStatePage
     Public Shared Sub DeleteViewStateFilesOlderThanNDays(ByVal Days As Integer)
         Dim viewStateFilePath As String = Config.AppSettingsEx("ViewStateFilePath", False)
         Dim dirInfo As DirectoryInfo = New DirectoryInfo(viewStateFilePath)
+        Dim strMsg As String = vbNullString
 
         Try
             Dim fileInfo As FileInfo
@@ -153,11 +154,17 @@ Public Class ViewStatePage
             For Each fileInfo In dirInfo.GetFiles
                 'If ViewState is at least the given number of days old kill it...
                 If fileInfo.CreationTime < DateTime.Now.AddDays(-Days) Then
-                    fileInfo.Delete()
+                    Try
+                        fileInfo.Delete()
+                    Catch ex As Exception
+                        strMsg &= ex.Message & vbCrLf & vbCrLf
+                    End Try
                 End If
             Next
         Catch ex As Exception
         End Try
+
+        If strMsg <> "" Then Throw New Exception(strMsg)
     End Sub
 
     Public Shared Sub DeleteViewStateFilesBySession(ByVal objSession As System.Web.SessionState.HttpSessionState)
