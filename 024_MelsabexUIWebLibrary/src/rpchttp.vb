@@ -278,7 +278,7 @@ Public Class RpcHttp
         m_objResponse.Clear()
         m_objResponse.Expires = -60 * 24 * 365 * 3
         m_objResponse.CacheControl = "private"
-        m_objResponse.Write("<html><head>" & vbCrLf & strPreInlineScript & vbCrLf & "</head><body onload=""RpcHttpLoaded('" & m_objRequest("C") & "');"">RpcHttpPayload:<br><form name=""RpcHttp_Form""><textarea name=""RpcHttp_Payload"">" & strData.ToString & "</textarea><textarea name=""RpcHttp_Fields"">" & strFields.ToString & "</textarea></form></body></html>")
+        m_objResponse.Write("<html><head>" & vbCrLf & strPreInlineScript & vbCrLf & "</head><body onload=""RpcHttpLoaded('" & System.Web.HttpUtility.HtmlAttributeEncode(System.Web.HttpUtility.JavaScriptStringEncode(m_objRequest("C"))) & "');"">RpcHttpPayload:<br><form name=""RpcHttp_Form""><textarea name=""RpcHttp_Payload"">" & strData.ToString & "</textarea><textarea name=""RpcHttp_Fields"">" & strFields.ToString & "</textarea></form></body></html>")
         m_objResponse.Flush()
         m_objResponse.Close()
         m_objResponse.End()
@@ -302,7 +302,7 @@ Public Class RpcHttp
         m_objResponse.Clear()
         m_objResponse.Expires = -60 * 24 * 365 * 3
         m_objResponse.CacheControl = "private"
-        m_objResponse.Write("<html><head>" & vbCrLf & strPreInlineScript & vbCrLf & "</head><body onload=""RpcHttpError('" & m_objRequest("C") & "','" & strErrorMessage & "');"">" & strErrorMessage & "</body></html>")
+        m_objResponse.Write("<html><head>" & vbCrLf & strPreInlineScript & vbCrLf & "</head><body onload=""RpcHttpError('" & System.Web.HttpUtility.HtmlAttributeEncode(System.Web.HttpUtility.JavaScriptStringEncode(m_objRequest("C"))) & "','" & strErrorMessage & "');"">" & strErrorMessage & "</body></html>")
         m_objResponse.Flush()
         m_objResponse.Close()
         m_objResponse.End()
@@ -352,7 +352,7 @@ Public Class RpcHttp
                     If TypeOf objControl Is System.Web.UI.WebControls.ListControl Then
                         RetainViewState(CType(objControl, System.Web.UI.WebControls.ListControl), strViewStateData)
                     ElseIf TypeOf objControl Is System.Web.UI.WebControls.TextBox Then
-                        RetainViewState(CType(objControl, System.Web.UI.WebControls.TextBox), strViewStateData)
+                        RetainViewState(CType(objControl, System.Web.UI.WebControls.TextBox), Mid(strViewState, 8))
                     ElseIf TypeOf objControl Is System.Web.UI.WebControls.CheckBox Then
                         RetainViewState(CType(objControl, System.Web.UI.WebControls.CheckBox), strViewStateData)
                     ElseIf TypeOf objControl Is System.Web.UI.WebControls.RadioButton Then
@@ -377,7 +377,7 @@ Public Class RpcHttp
                 objXmlReader.DtdProcessing = System.Xml.DtdProcessing.Prohibit
                 objXmlReader.XmlResolver = Nothing
                 objDataSet = New System.Data.DataSet
-                objDataSet.ReadXml(objXmlReader)
+                objDataSet.ReadXml(objXmlReader, System.Data.XmlReadMode.InferSchema)
                 objListControl.DataSource = objDataSet
                 objListControl.DataBind()
                 Dim strSelectedValues As String
