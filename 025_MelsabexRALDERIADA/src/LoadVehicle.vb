@@ -166,7 +166,7 @@ Public Class LoadVehicle
             ' carrier into DBNull.
             .Add("@CarrierID", CarrierID)
         End With
-        Return SqlData.GetDataSet(APP_RALDERIA, "spLoadDetailsSelectByLoadID", hshParmList, CommandType.StoredProcedure)
+        Return SqlData.GetDataSet(APP_RALDERIA, "spLoadVehicleSelectVehicleNotYetArrivedByLocationByLoadID", hshParmList, CommandType.StoredProcedure)
     End Function
     Public Shared Function FetchVehicleNotYetArrived(intCustomerID As Integer, intDestinationID As Integer, Optional intCarrierID As Integer = 0, Optional intTransportationModeID As Integer = 0) As DataSet
         Dim hshParmList As New Hashtable
