@@ -56,7 +56,8 @@ Public Class ManufacturerRoute
             .Add("@OldDivertedIntermediateLocationID", intOldDivertedIntermediateLocationID)
         End With
 
-        RunSQL(APP_RALDERIA, "spManufacturerRouteInsertUpdate", ht, CommandType.StoredProcedure)
+        ht = RunSQL(APP_RALDERIA, "spManufacturerRouteInsertUpdate", ht, CommandType.StoredProcedure)
+        strError = Convert.ToString(ht.Item("@ErrorMsg"))
 
         Return strError
     End Function
