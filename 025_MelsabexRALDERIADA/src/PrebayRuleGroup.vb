@@ -57,7 +57,7 @@ Public Class PrebayRuleGroup
          .Add("@CarrierID", intCarrierID)
       End With
 
-      intReturnValue = CInt(SqlData.RunSql(APP_RALDERIA, "spPrebayRuleGroupUpdate", htArguments, CommandType.StoredProcedure)(""))
+      intReturnValue = CInt(SqlData.RunSql(APP_RALDERIA, "spPrebayRuleGroupUpdate", htArguments, CommandType.StoredProcedure)("@RETURN_VALUE"))
 
       Return intReturnValue
 
