@@ -401,7 +401,7 @@ Public Class RemarketedVehicle
         Dim ht As New Hashtable
         With ht
             .Add("@LocationID", IIf(IsNothing(intLocationID), 0, intLocationID))
-            .Add("@LookupDate", dteLookupDate.ToString)
+            .Add("@LookupDate", dteLookupDate)
         End With
 
         Return SqlData.GetData(APP_RALDERIA, "spRemarketedVehicleRateFetchByLocationAndDate", ht, ResultSetType, CommandType.StoredProcedure)
