@@ -24,6 +24,7 @@ Public Class UserOption
         ht.Add("@OptionID", OptionID)
         ht.Add("@OptionValue", OptionValue)
         SqlData.RunSql("RALDERIA", "spUserOptionUpdate", ht, CommandType.StoredProcedure)
+        Return True
 
     End Function 'Update
 
