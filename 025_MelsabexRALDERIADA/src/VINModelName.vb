@@ -59,7 +59,8 @@ Public Class VINModelName
         Dim hshParam As New Hashtable
 
         If VINModelName.Length > 0 Then
-            hshParam.Add("@Name", VINModelName)
+            hshParam.Add("@VINModelName", VINModelName)
+            hshParam.Add("@ManufacturerID", ManufacturerID)
             hshParam.Add("@RowCount", 26)
             hshParam.Add("@ShowInactive", ShowInactive)
         Else
