@@ -320,6 +320,7 @@ Public Class Vehicle
             .Add("@VINNumber", strVinNumber)
             .Add("@Sold", bolSold)
             .Add("@Active", bolActive)
+            .Add("@DealerID", IIf(intDealerID = 0, DBNull.Value, intDealerID))
             ' The comment is passed as given. An empty string is not turned into DBNull here as it
             ' is in Insert and UpdateComment.
             .Add("@Comment", strComment)
@@ -882,6 +883,7 @@ Public Class Vehicle
 
         Parms.Add("@VehicleID", intVehicleID)
         Parms.Add("@EVentDate", dtEventDate)
+        Parms.Add("@ErrorMsg", "")
         Parms = SqlData.RunSql(APP_RALDERIA, "spVehicleActionValidateArrivalInSequence", Parms, CommandType.StoredProcedure)
         intRetVal = CInt(Parms("@RETURN_VALUE"))
         Select Case intRetVal
@@ -905,6 +907,7 @@ Public Class Vehicle
 
         Parms.Add("@VehicleID", intVehicleID)
         Parms.Add("@EVentDate", dtEventDate)
+        Parms.Add("@ErrorMsg", "")
         Parms = SqlData.RunSql(APP_RALDERIA, "spVehicleActionValidateOutgateInSequence", Parms, CommandType.StoredProcedure)
         intRetVal = CInt(Parms("@RETURN_VALUE"))
         Select Case intRetVal
