@@ -17,6 +17,7 @@ Public Class VehicleInventory
 
         Dim htbParams As New Hashtable
         htbParams.Add("@LocationID", intLocationID)
+        htbParams.Add("@IsActive", intIsActive)
         FetchByLocationID = SqlData.GetData(APP_RALDERIA, "spVehicleInventorySelectByLocationID", htbParams, ResultSetType, CommandType.StoredProcedure)
 
     End Function
