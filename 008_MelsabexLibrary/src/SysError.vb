@@ -41,8 +41,8 @@ Public Class SysError
         Dim objExtendedInfo As New System.Text.StringBuilder("")
         Dim objErrorInfo As New System.Text.StringBuilder("")
 
-        ' Any failure while resolving the path, building the text or writing the file goes to
-        ' the Application event log instead, and then no e-mail is sent.
+        ' Any failure while resolving the path or building the text goes to the Application
+        ' event log instead, and then no e-mail is sent.
         Try
 
             'Get the log path from the config file
@@ -127,18 +127,24 @@ Public Class SysError
             objExtendedInfo.AppendLine(ReflectionUtility.GetAppDomainAssemblyInformation)
 
             'Create a new stream, assume we'll open something if it exists 
-            Using sw As StreamWriter = New StreamWriter(strLogPath, True)
-                ' Each entry is appended to the day's file behind a timestamped banner. The
-                ' yyyyMMdd file name starts a new file each calendar day.
-                sw.WriteLine("********************************* " & Format(dtmError, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
-                sw.WriteLine(objExtendedInfo.ToString)
-                sw.Close()
-            End Using
+            Try
+                Using sw As StreamWriter = New StreamWriter(strLogPath, True)
+                    ' Each entry is appended to the day's file behind a timestamped banner. The
+                    ' yyyyMMdd file name starts a new file each calendar day.
+                    sw.WriteLine("********************************* " & Format(dtmError, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
+                    sw.WriteLine(objExtendedInfo.ToString)
+                    sw.Close()
+                End Using
+            Catch exFile As IOException
+                objExtendedInfo.AppendLine("Log file not written: " & exFile.Message)
+            Catch exFile As UnauthorizedAccessException
+                objExtendedInfo.AppendLine("Log file not written: " & exFile.Message)
+            End Try
 
             'Send Email Notification
             If blnSendMail Then
-                ' This is reached only after the file write succeeds, and the e-mail carries
-                ' the same text as the log entry.
+                ' The e-mail carries the same text as the log entry, and is sent also when the
+                ' file could not be written.
                 Email(strNotificationList, objExtendedInfo.ToString)
             End If
 
@@ -146,15 +152,18 @@ Public Class SysError
 
             'Most likely a security violation, write to the Event Log instead
 
-            'Make sure we have the App's event source 
-            If Not EventLog.SourceExists(Me.GetType.FullName) Then
-                ' Creating an event source needs administrative rights, and an exception here
-                ' or in WriteEntry leaves Log uncaught.
-                EventLog.CreateEventSource(Me.GetType.FullName, "Application")
-            End If
+            Try
+                'Make sure we have the App's event source 
+                If Not EventLog.SourceExists(Me.GetType.FullName) Then
+                    ' Creating an event source needs administrative rights.
+                    EventLog.CreateEventSource(Me.GetType.FullName, "Application")
+                End If
 
-            'Write the error message
-            EventLog.WriteEntry(Me.GetType.FullName, "Method: Log()" & vbCrLf & "Error Message: " & ex.Message, EventLogEntryType.Error)
+                'Write the error message
+                EventLog.WriteEntry(Me.GetType.FullName, "Method: Log()" & vbCrLf & "Error Message: " & ex.Message, EventLogEntryType.Error)
+            Catch exEventLog As Exception
+                'The Windows event log is not available, so nothing more can be recorded
+            End Try
 
         End Try
 
@@ -194,15 +203,19 @@ Public Class SysError
 
             'Most likely a security violation, write to the Event Log instead
 
-            'Make sure we have the App's event source 
-            If Not EventLog.SourceExists("Melsabex.Library.SysError") Then
-                ' The source name is fixed here, whereas Log uses the runtime type name, so a
-                ' subclass records Log failures under its own source.
-                EventLog.CreateEventSource("Melsabex.Library.SysError", "Application")
-            End If
+            Try
+                'Make sure we have the App's event source 
+                If Not EventLog.SourceExists("Melsabex.Library.SysError") Then
+                    ' The source name is fixed here, whereas Log uses the runtime type name, so a
+                    ' subclass records Log failures under its own source.
+                    EventLog.CreateEventSource("Melsabex.Library.SysError", "Application")
+                End If
 
-            'Write the error message
-            EventLog.WriteEntry("Melsabex.Library.SysError", "Method: Email()" & vbCrLf & "Error Message: " & ex.Message, EventLogEntryType.Error)
+                'Write the error message
+                EventLog.WriteEntry("Melsabex.Library.SysError", "Method: Email()" & vbCrLf & "Error Message: " & ex.Message, EventLogEntryType.Error)
+            Catch exEventLog As Exception
+                'The Windows event log is not available, so nothing more can be recorded
+            End Try
 
         End Try
 
