@@ -197,8 +197,8 @@ Partial Public Class ParkZoneRowBay
 			m_intVehicleLocationID = If(IsDBNull(.Item("fdVehicleLocationID")), Nothing, .Item("fdVehicleLocationID"))
 			' Val on the text gives 0 for a null or blank order instead of throwing.
 			m_intOrder = Val(.Item("fdOrder").ToString())
-			m_blnActive = If(.Item("fdActive"), 0)
-			m_blnBlocked = If(.Item("fdBlocked"), 0)
+			m_blnActive = If(IsDBNull(.Item("fdActive")), False, .Item("fdActive"))
+			m_blnBlocked = If(IsDBNull(.Item("fdBlocked")), False, .Item("fdBlocked"))
 			m_strLotGroupName = .Item("fdLotGroupName").ToString()
 			m_dtmCreateDate = .Item("fdCreateDate").ToString()
 			m_intParkZoneRowBayStatusID = .Item("fdParkZoneRowBayStatusID")
