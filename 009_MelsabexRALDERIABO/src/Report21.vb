@@ -171,8 +171,8 @@ Public Class Report21
 
     ''' <summary>
     ''' Returns an anchor whose link text is the VIN and whose target is built by
-    ''' URLBuilder.VINDetailGetURL around the report page path. For example, inspection 42 and
-    ''' vehicle 7 give a path ending in "InspectionID=42&amp;VehicleID=7".
+    ''' URLBuilder.VINDetailGetURL around the report page path, which it carries URL-encoded. For
+    ''' example, inspection 42 and vehicle 7 give a path ending in "InspectionID=42&amp;VehicleID=7".
     ''' </summary>
     Private Shared Function Get21URL(ByVal strVIN As String, ByVal intVehicleID As Integer, ByVal intInspectionID As Integer) As String
         Dim strURL As String
