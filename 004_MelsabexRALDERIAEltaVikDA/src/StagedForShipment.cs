@@ -16,9 +16,8 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             Hashtable htbParams = new Hashtable();
             htbParams.Add("@CasperSourceID", 0);
             htbParams.Add("@LocationID", locationID);
-            // The work date is the server's local time formatted with the current culture, not a
-            // value the caller supplies.
-            htbParams.Add("@WorkDate", DateTime.Now.ToString());
+            // The work date is the server's local time, not a value the caller supplies.
+            htbParams.Add("@WorkDate", DateTime.Now);
             // The staged record gets the shift supplied by the caller.
             htbParams.Add("@Shift", shift);
             htbParams.Add("@Operator", operatorID);

@@ -310,10 +310,8 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@VinHeaderID", intVinHeaderID);
             arrParams.Add("@CarrierID", intCarrierID);
             arrParams.Add("@LocationID", intLocationID);
-            // The work date is sent as a string from DateTime.ToString(), so its format follows
-            // the current culture. It must match the form used by the InsertStageInspection
-            // methods.
-            arrParams.Add("@WorkDate", dtWorkDate.ToString());
+            // The work date must be sent as the InsertStageInspection methods send it.
+            arrParams.Add("@WorkDate", dtWorkDate);
             arrParams.Add("@Area", strArea);
             arrParams.Add("@Type", strType);
             arrParams.Add("@Severity", strSeverity);
@@ -339,7 +337,7 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@CompanyID", intCompanyID);
             arrParams.Add("@LocationID", intLocationID);
             arrParams.Add("@CarrierID", intCarrierID);
-            arrParams.Add("@WorkDate", dtWorkDate.ToString());
+            arrParams.Add("@WorkDate", dtWorkDate);
             arrParams.Add("@Area",strArea );
             arrParams.Add("@Type",strType );
             arrParams.Add("@Severity",strSeverity );
@@ -364,7 +362,7 @@ namespace Melsabex.IDM.DA
             arrParams.Add("@CompanyID", intCompanyID);
             arrParams.Add("@LocationID", intLocationID);
             arrParams.Add("@CarrierID", intCarrierID);
-            arrParams.Add("@WorkDate", dtWorkDate.ToString());
+            arrParams.Add("@WorkDate", dtWorkDate);
             arrParams.Add("@Area", strArea);
             arrParams.Add("@Type", strType);
             arrParams.Add("@Severity", strSeverity);

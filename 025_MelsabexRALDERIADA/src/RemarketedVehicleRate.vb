@@ -47,8 +47,7 @@ Public Class RemarketedVehicleRate
         ParameterList.Add("@MetalRate", decMetalRate)
         ParameterList.Add("@PaintRate", decPaintRate)
         ParameterList.Add("@PartRate", decPartRate)
-        ' The start date is sent as text in the current culture's format, not as a Date value.
-        ParameterList.Add("@StartDate", dteStartDate.ToString)
+        ParameterList.Add("@StartDate", dteStartDate)
         ' A Nothing string also equals "" in Visual Basic, so both send NULL. IIf evaluates both
         ' branches, which is harmless here.
         ParameterList.Add("@Enddate", IIf(strEndDate = "", DBNull.Value, strEndDate))
@@ -111,8 +110,7 @@ Public Class RemarketedVehicleRate
         ParameterList.Add("@MetalRate", decMetalRate)
         ParameterList.Add("@PaintRate", decPaintRate)
         ParameterList.Add("@PartRate", decPartRate)
-        ' The start date is sent as culture-formatted text, as in Insert.
-        ParameterList.Add("@StartDate", dteStartDate.ToString)
+        ParameterList.Add("@StartDate", dteStartDate)
         ParameterList.Add("@Enddate", IIf(strEndDate = "", DBNull.Value, strEndDate))
 
         'Run SQL

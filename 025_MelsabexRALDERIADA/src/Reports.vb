@@ -1381,18 +1381,14 @@ Public Class Reports
 
     End Function
 
-    ''' <summary>
-    ''' The dates are converted to text before they are added.
-    ''' </summary>
     Public Shared Function RemarketedVehicleByScanDate(ByVal intLocationID As Integer, ByVal dteStartDate As Date, ByVal dteEndDate As Date) As DataSet
 
         Dim objHash As New Hashtable
 
         objHash.Add("@LocationID", intLocationID)
-        ' ToShortDateString drops the time of day and formats by the current thread culture, so
-        ' the procedure receives culture-dependent text, not a Date.
-        objHash.Add("@StartDate", dteStartDate.ToShortDateString)
-        objHash.Add("@EndDate", dteEndDate.ToShortDateString)
+        ' Only the date part is sent; the time of day is dropped.
+        objHash.Add("@StartDate", dteStartDate.Date)
+        objHash.Add("@EndDate", dteEndDate.Date)
 
         Return GetDataSet("RALDERIA", "spRPTRemarketedVehicleByScanDate", objHash)
 
@@ -1519,29 +1515,28 @@ Public Class Reports
     End Function
 
     ''' <summary>
-    ''' strStartDate and strEndDate are Date values. ToString formats them by the current culture
-    ''' and includes the time of day, so the procedure receives text.
+    ''' strStartDate and strEndDate are Date values, sent with the time of day.
     ''' </summary>
     Public Shared Function LocationVolumeReport(ByVal intLocationID As Integer, ByVal strStartDate As Date, ByVal strEndDate As Date) As DataSet
 
         Dim objHash As New Hashtable
         objHash.Add("@LocationID", intLocationID)
-        objHash.Add("@StartDate", strStartDate.ToString)
-        objHash.Add("@EndDate", strEndDate.ToString)
+        objHash.Add("@StartDate", strStartDate)
+        objHash.Add("@EndDate", strEndDate)
 
         Return GetDataSet("RALDERIA", "spRPTLocationVolumeByDay", objHash)
     End Function
 
     ''' <summary>
-    ''' The dates are sent as culture-formatted text with time. A 0 carrier, origin or destination
+    ''' The dates are sent with the time of day. A 0 carrier, origin or destination
     ''' becomes DBNull.Value, while user and event are sent as given.
     ''' </summary>
     Public Shared Function DriveawayByDateRange(ByVal dteBeginDate As Date, ByVal dteEndDate As Date, ByVal intUserID As Integer, ByVal intCarrierID As Integer, ByVal intOriginLocationID As Integer, ByVal intDestinationLocationID As Integer, ByVal intEventID As Integer) As DataSet
 
         Dim objHash As New Hashtable
 
-        objHash.Add("@BeginDate", dteBeginDate.ToString)
-        objHash.Add("@EndDate", dteEndDate.ToString)
+        objHash.Add("@BeginDate", dteBeginDate)
+        objHash.Add("@EndDate", dteEndDate)
         objHash.Add("@UserID", intUserID)
         objHash.Add("@CarrierID", IIf(intCarrierID = 0, DBNull.Value, intCarrierID))
         objHash.Add("@OriginLocationID", IIf(intOriginLocationID = 0, DBNull.Value, intOriginLocationID))
@@ -1565,14 +1560,14 @@ Public Class Reports
     End Function
 
     ''' <summary>
-    ''' The dates are sent as culture-formatted text, and this method uses the "EDIFVSCMS2005" key.
+    ''' This method uses the "EDIFVSCMS2005" key.
     ''' </summary>
     Public Shared Function PartNumberUsage(ByVal dteStartDate As Date, ByVal dteEndDate As Date, ByVal intLocationID As Integer) As DataSet
 
         Dim objHash As New Hashtable
 
-        objHash.Add("@StartDate", dteStartDate.ToString)
-        objHash.Add("@EndDate", dteEndDate.ToString)
+        objHash.Add("@StartDate", dteStartDate)
+        objHash.Add("@EndDate", dteEndDate)
         objHash.Add("@LocationID", intLocationID)
 
         Return GetDataSet("EDIFVSCMS2005", "spRPTPartNumberUsage", objHash)
