@@ -229,7 +229,7 @@ namespace ICMSInterfaceLib
             {
                 int filePathID = 0;
                 // The file is written to disk inside the transaction, but a rollback does not
-                // remove the file from disk.
+                // remove the file from disk, so it is deleted here when the link insert fails.
                 using (Melsabex.Transactions.TxScope Tx = new Melsabex.Transactions.TxScope(TransactionScopeOption.Required))
                 {
                     //Select new filePathID
@@ -244,7 +244,15 @@ namespace ICMSInterfaceLib
                     }
 
                     System.IO.File.WriteAllBytes(path, data);
-                    int Ret = Melsabex.RALDERIA.DA.DVOVehicleFilePath.Insert(vehicle.DVOVehicleID, filePathID, description);
+                    try
+                    {
+                        int Ret = Melsabex.RALDERIA.DA.DVOVehicleFilePath.Insert(vehicle.DVOVehicleID, filePathID, description);
+                    }
+                    catch
+                    {
+                        System.IO.File.Delete(path);
+                        throw;
+                    }
                     Tx.Complete();
                 }
                 return new GenericPayload<int> { Status = ReturnCode.OK, Value = filePathID };
