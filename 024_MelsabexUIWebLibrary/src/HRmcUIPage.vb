@@ -353,6 +353,7 @@ Protected Overrides Sub OnInit(ByVal e As System.EventArgs)
         objException.AddInfo("Cookies", Request.Cookies)
         objException.AddInfo("Session", Session)
         objException.AddInfo("Application", Application)
+        Throw
 
     End Try
 End Sub
@@ -421,6 +422,9 @@ Protected Function ConvertVBStyleToJS(ByVal Style As MsgBoxStyle) As String
         Case MsgBoxStyle.YesNoCancel : Return "confirm"
         Case MsgBoxStyle.YesNo : Return "confirm"
     End Select
+    Select Case Style And CType(&HF, MsgBoxStyle)
+        Case MsgBoxStyle.OkCancel, MsgBoxStyle.YesNoCancel, MsgBoxStyle.YesNo : Return "confirm"
+    End Select
     Return "alert"
 End Function
 Protected Sub MsgBox(ByVal Prompt As String, ByVal Style As MsgBoxStyle, ByVal Title As String, ByVal DoPostBack As Boolean, ByVal EventName As String)
@@ -428,8 +432,10 @@ Protected Sub MsgBox(ByVal Prompt As String, ByVal Style As MsgBoxStyle, ByVal T
     strFormId = Me.Form.ClientID
     Dim strScript As String
     Prompt = Prompt.Replace("&", "")
+    Prompt = Prompt.Replace("\", "\\")
     Prompt = Prompt.Replace("'", "\'")
     Prompt = Prompt.Replace("vbCrLf", "\n")
+    Prompt = Prompt.Replace(vbCrLf, "\n").Replace(vbCr, "\n").Replace(vbLf, "\n")
     Dim strCommand As String = ConvertVBStyleToJS(Style)
     strScript = String.Format("document.getElementById('objHiddenResponse').value = " & strCommand & "('{0}');", Prompt)
     If DoPostBack Then

@@ -47,7 +47,7 @@ Partial Public Class LIMSUIPublicPage
         Dim strDescription As String = ""
         Dim strActionCode As String = ""
 
-        er.Log(ApplicationCode, strDescription, Me, ErrorLogPath, Me.ErrorNotificationList, SendMail, strActionCode)
+        er.Log(ApplicationCode, strDescription, Me, ErrorLogPath, IIf(String.IsNullOrEmpty(ErrorNotificationList), Me.ErrorNotificationList, ErrorNotificationList), SendMail, strActionCode)
         MsgBox(ex.Message & "vbCrLf vbCrLf If you need help, please contact our Help Desk at 555-555-0100 ext. 100", MsgBoxStyle.Critical, ApplicationCode, False)
     End Sub
 

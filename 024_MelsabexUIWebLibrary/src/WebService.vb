@@ -56,7 +56,7 @@ Public Class WebService
 
     Public Sub HandleException(ByRef ex As Exception, ByVal SendMail As Boolean, Optional ByVal strErrorNotificationList As String = "")
         Dim lvar_error As New Melsabex.EnterpriseOptions.Library.SysError(ex)
-        lvar_error.Log(ApplicationCode, Context.Request, LogPath, ErrorNotificationList, SendMail, "")
+        lvar_error.Log(ApplicationCode, Context.Request, LogPath, IIf(String.IsNullOrEmpty(strErrorNotificationList), ErrorNotificationList, strErrorNotificationList), SendMail, "")
     End Sub
 
     Public Property InitializerAssemblyType() As Type
