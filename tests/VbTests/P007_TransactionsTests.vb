@@ -38,4 +38,17 @@ Public Class P007_TransactionsTests
         Assert.Null(TxScope.Current)
     End Sub
 
+    <Fact>
+    Public Sub RequiredInsideSuppressRunsInATransaction()
+        Using objSuppress As New TxScope(System.Transactions.TransactionScopeOption.Suppress)
+            Assert.Null(System.Transactions.Transaction.Current)
+            Using objRequired As New TxScope(System.Transactions.TransactionScopeOption.Required)
+                Assert.NotNull(System.Transactions.Transaction.Current)
+                objRequired.Complete()
+            End Using
+            Assert.Same(objSuppress, TxScope.Current)
+        End Using
+        Assert.Null(TxScope.Current)
+    End Sub
+
 End Class
