@@ -68,6 +68,14 @@ Public Class P008_LibraryTests
     End Sub
 
     <Fact>
+    Public Sub TextListenerWithAFutureStartWritesToTheIntervalBeforeIt()
+        Dim strDir As String = NewTempDir()
+        Dim objListener As New Logging.TextFileLogListener(strDir, TimeSpan.FromDays(1), "app-", "txt", Date.Today.AddDays(1))
+        objListener.WriteEntry(New Logging.LogEntry(Logging.LogEntryType.ERROR, "kept", "P008"))
+        Assert.Contains("kept", File.ReadAllText(Path.Combine(strDir, "app-" & Date.Today.ToString("yyyy-MM-dd-HH-mm-ss") & ".txt")))
+    End Sub
+
+    <Fact>
     Public Sub SysErrorListenerLogsTheExceptionChain()
         Dim strDir As String = NewTempDir()
         Dim objListener As New Logging.SysErrorLogListener(strDir, "", False)
@@ -98,6 +106,20 @@ Public Class P008_LibraryTests
     End Sub
 
     <Fact>
+    Public Sub LRUCacheTellsApartKeysWithTheSameHashCode()
+        ' 0 and &H100000001 have the same Long hash code.
+        Dim lstReads As New List(Of Object)
+        Dim objCache As New LRUCache(2, Function(objKey As Object)
+                                            lstReads.Add(objKey)
+                                            Return objKey
+                                        End Function)
+        For Each lngKey As Long In {0L, &H100000001L, &H100000001L, 2L, &H100000001L}
+            Assert.Equal(lngKey, objCache(lngKey))
+        Next
+        Assert.Equal(New Object() {0L, &H100000001L, 2L}, lstReads.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub PivotTableSumsCellsWithRowAndColumnTotals()
         Dim dtb As New DataTable
         dtb.Columns.Add("Region") : dtb.Columns.Add("Month") : dtb.Columns.Add("Amount", GetType(Integer))
@@ -108,6 +130,23 @@ Public Class P008_LibraryTests
         Assert.Equal("Region,Feb,Jan,< Total >", String.Join(",", DataUtility.GetColumnNames(dtbPivot)))
         Assert.Equal("N,1,7,8| S,0,2,2|  < TOTAL > ,1,9,10",
                      String.Join("| ", dtbPivot.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
+    End Sub
+
+    <Fact>
+    Public Sub PivotTableNamesNumericHeadersAndSumsDecimalsInBothLayouts()
+        Dim dtb As New DataTable
+        dtb.Columns.Add("Dealer") : dtb.Columns.Add("Year", GetType(Integer)) : dtb.Columns.Add("Amount", GetType(Decimal))
+        dtb.Rows.Add("O'Neil", 2019, 1.5D) : dtb.Rows.Add("O'Neil", 2020, 2.25D) : dtb.Rows.Add("Smith", 2019, 3.5D) : dtb.Rows.Add("Smith", 2019, DBNull.Value)
+        Dim objPivot As New PivotTable
+        objPivot.CreatePivotTable(dtb, "Year", "Dealer", "Amount", True, True)
+        Assert.Equal("Dealer,2019,2020,< Total >| O'Neil,1.5,2.25,3.75| Smith,3.5,0,3.5|  < TOTAL > ,5.0,2.25,7.25",
+                     String.Join(",", DataUtility.GetColumnNames(objPivot.PivotTableResults)) & "| " &
+                     String.Join("| ", objPivot.PivotTableResults.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
+        ' Sub-totals alone, without a secondary anchor.
+        objPivot.CreatePivotTable(dtb, "Year", "Dealer", "Amount", "", True, False, False)
+        Assert.Equal("Dealer,2019,2020| O'Neil,1.5,2.25|  < SUB-TOTAL > ,1.5,2.25| Smith,3.5,0|  < SUB-TOTAL > ,3.5,0",
+                     String.Join(",", DataUtility.GetColumnNames(objPivot.PivotTableResults)) & "| " &
+                     String.Join("| ", objPivot.PivotTableResults.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
     End Sub
 
     <Fact>
@@ -171,6 +210,21 @@ Public Class P008_LibraryTests
         Assert.Equal("bad arg", objEx.Message)
         Assert.Equal("System.ArgumentException", objEx.Type)
         Assert.IsType(Of ArgumentException)(objEx.InnerException)
+    End Sub
+
+    <Fact>
+    Public Sub SoapFaultCarriesAValidationExceptionBackAndAFaultWithoutDetailWraps()
+        Dim objDoc As New Xml.XmlDocument
+        objDoc.LoadXml("<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body><soap:Fault>" &
+                       "<faultcode>soap:Server</faultcode><faultstring>x</faultstring><detail /></soap:Fault></soap:Body></soap:Envelope>")
+        Dim objValidation As New ATDException("VIN is invalid")
+        objValidation.Source = "P008"
+        SerializedExceptionExtension.AddDetail(objDoc, New SoapException("wrapped", SoapException.ServerFaultCode, "", objValidation))
+        Dim objEx As New MelsabexSoapException(New SoapException("x", SoapException.ServerFaultCode, "", objDoc.SelectSingleNode("//detail")))
+        Dim objInner As ATDException = Assert.IsType(Of ATDException)(objEx.InnerException)
+        Assert.Equal("VIN is invalid", objInner.Message)
+        Assert.Equal("P008", objInner.Source)
+        Assert.Null(New MelsabexSoapException(New SoapException("x", SoapException.ClientFaultCode)).InnerException)
     End Sub
 
 End Class
