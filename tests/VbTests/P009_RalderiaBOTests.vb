@@ -87,6 +87,17 @@ Public Class P009_RalderiaBOTests
     End Sub
 
     <Fact>
+    Public Sub NullActiveAndBlockedFlagsReadAsFalse()
+        Dim dst As DataSet = RowWithBays()
+        dst.Tables("ParkZoneRow").Rows(0)("fdActive") = DBNull.Value
+        dst.Tables("ParkZoneRowBay").Rows(0)("fdActive") = DBNull.Value
+        dst.Tables("ParkZoneRowBay").Rows(0)("fdBlocked") = DBNull.Value
+        Dim objRow As New ParkZoneRow(dst)
+        Assert.False(objRow.Active)
+        Assert.False(objRow.Bays(0).Active OrElse objRow.Bays(0).Blocked)
+    End Sub
+
+    <Fact>
     Public Sub BayIsValidMinimumNeedsLocationAndZone()
         Assert.True(New ParkZoneRowBay(3, "A 02").IsValidMinimum())
         Assert.False(New ParkZoneRowBay(0, "A 02").IsValidMinimum())
@@ -108,6 +119,24 @@ Public Class P009_RalderiaBOTests
                              New Object() {10, 1, 2, #1/1/2020#, #6/30/2020#, "Mats"}))
         Dim ex = Assert.Throws(Of ValidationException)(Function() New AccessorizationRateMaintenance().AccessorizationRateMaintenanceSave(dst))
         Assert.StartsWith("Mats: Begin & End Date must not overlap", ex.Message)
+    End Sub
+
+    <Fact>
+    Public Sub NewAndOpenEndedBillRatesAreCheckedForOverlap()
+        Dim strColumns As String = "fdCustomerOptionBillRateID:System.Int32,fdCustomerOptionID:System.Int32,fdCustomerOptionActionID:System.Int32,fdBeginDate:System.DateTime,fdEndDate:System.DateTime,fdDescription"
+        Dim dstNew As New DataSet
+        dstNew.Tables.Add(Table("Rates", strColumns, New Object() {0, 1, 2, #3/1/2020#, #12/31/2020#, "Mats"}, New Object() {0, 1, 2, #1/1/2020#, #6/30/2020#, "Mats"}))
+        Assert.Throws(Of ValidationException)(Function() New AccessorizationRateMaintenance().AccessorizationRateMaintenanceSave(dstNew))
+        Dim dstOpenEnded As New DataSet
+        dstOpenEnded.Tables.Add(Table("Rates", strColumns, New Object() {11, 1, 2, #3/1/2020#, #12/31/2020#, "Mats"}, New Object() {10, 1, 2, #1/1/2020#, DBNull.Value, "Mats"}))
+        Assert.Throws(Of ValidationException)(Function() New AccessorizationRateMaintenance().AccessorizationRateMaintenanceSave(dstOpenEnded))
+    End Sub
+
+    <Fact>
+    Public Sub PrebayWithoutLocationCarrierOrEventSourceIsNotValid()
+        Dim objPrebay As New Prebay("", "T1", "KZ", "D1", "R1", Date.Today, 0, "", "", "", Date.Today, 0, 0, 1)
+        Dim ex = Assert.Throws(Of ValidationException)(Function() objPrebay.IsValid())
+        Assert.Contains("LocationID must be provided", ex.Message)
     End Sub
 
     <Fact>
