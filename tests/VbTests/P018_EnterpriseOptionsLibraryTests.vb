@@ -37,4 +37,26 @@ Public Class P018_EnterpriseOptionsLibraryTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LogGoesOnWhenTheDailyFileOrTheEventLogCannotBeWritten()
+        Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "P018_" & Guid.NewGuid.ToString("N"))
+        Dim strDailyFile As String = IO.Path.Combine(strDir, Format(Now, "yyyyMMdd") & ".log")
+        IO.Directory.CreateDirectory(strDir)
+        Try
+            ' Another request holds the day's file: the error still reaches the database.
+            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & strDir)
+            Using objHeld As New IO.FileStream(strDailyFile, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
+                Call New SysError(New Exception("session ended")).Log("P018", "", Nothing, strDir)
+            End Using
+            Dim objEntry As EventLogEntry = New EventLog("Application").Entries.Cast(Of EventLogEntry) _
+                .Single(Function(objLogged) objLogged.Source = GetType(SysError).FullName)
+            Assert.Contains("(provider: ", objEntry.Message)
+            ' Nor can the event log be written: Log still returns to its caller.
+            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & IO.Path.Combine(strDailyFile, "EventLog"))
+            Call New SysError(New Exception("session ended")).Log("P018", CType(Nothing, Web.HttpRequest), strDir)
+        Finally
+            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", Nothing)
+        End Try
+    End Sub
+
 End Class
