@@ -11,6 +11,7 @@ Public Class P024_WebLibraryTests
     <Fact>
     Public Sub URLBuilderBuildsTheVINDetailAndLoadLinks()
         Assert.Equal("http://fvs.test/VINDetail/VINDetail.aspx?VIN=V1&Mode=0&PageURL=/back.aspx", URLBuilder.VINDetailGetURL("V1", PageMode.View, "/back.aspx"))
+        Assert.Equal("http://fvs.test/VINDetail/VINDetail.aspx?VIN=V1&Mode=0&PageURL=/report.aspx%3FInspectionID%3D42%26VehicleID%3D7", URLBuilder.VINDetailGetURL("V1", PageMode.View, "/report.aspx?InspectionID=42&VehicleID=7"))
         Assert.Equal("/RALDERIA/LoadArriveDepart.aspx?LoadID=12&PageMode=2", URLBuilder.LoadMaintenanceGetLoadArriveDepartURL(12, 2))
     End Sub
 
@@ -30,6 +31,27 @@ Public Class P024_WebLibraryTests
         Assert.Equal("old", File.ReadAllText(Path.Combine(strDir, "scan.txt")))
         Assert.Equal("one", File.ReadAllText(Path.Combine(strDir, "scan(1).txt")))
         Assert.Equal("two", File.ReadAllText(Path.Combine(strDir, "scan(2).txt")))
+    End Sub
+
+    <Fact>
+    Public Sub PrincipalGrantsNoRole()
+        Assert.False(New MelsabexPrincipal(New MelsabexIdentity).IsInRole("Administrators"))
+    End Sub
+
+    <Fact>
+    Public Sub GridWithDeclaredAndGeneratedColumnsBindsItsHeader()
+        Dim grd As New RALDERIAGrid
+        Dim colDeclared As New System.Web.UI.WebControls.BoundColumn
+        colDeclared.DataField = "VIN"
+        colDeclared.SortExpression = "VIN"
+        grd.Columns.Add(colDeclared)
+        Dim dtb As New DataTable
+        dtb.Columns.Add("VIN")
+        dtb.Columns.Add("Model")
+        dtb.Rows.Add("V1", "M1")
+        grd.DataSource = dtb
+        grd.DataBind()
+        Assert.Equal(3, grd.Items(0).Cells.Count)
     End Sub
 
     <Fact>
