@@ -83,7 +83,7 @@ Public Class ParkZoneRowBay
         End With
 
         Dim htReturn As Hashtable = SqlData.RunSql(APP_RALDERIA, "spParkZoneRowBayUpdate", ht, CommandType.StoredProcedure)
-        Return htReturn("")
+        Return htReturn("@RETURN_VALUE")
 
     End Function
     ''' <summary>
@@ -108,7 +108,7 @@ Public Class ParkZoneRowBay
                                            "spParkZoneRowBayUpdateStatusAndVehicleLocationID", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return htReturn("")
+        Return htReturn("@RETURN_VALUE")
 
     End Function
 
@@ -127,7 +127,7 @@ Public Class ParkZoneRowBay
                                            "spParkZoneRowBayUpdateStatusAndVehicleLocationIDToEmptyByVehicleLocationID", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return htReturn("")
+        Return htReturn("@RETURN_VALUE")
 
     End Function
 
@@ -145,7 +145,7 @@ Public Class ParkZoneRowBay
                                            "spParkZoneRowBayUpdateStatusAndVehicleLocationIDToEmpty", _
                                            ht, _
                                            CommandType.StoredProcedure)
-        Return htReturn("")
+        Return htReturn("@RETURN_VALUE")
 
     End Function
 
