@@ -97,12 +97,12 @@ Public Class ParamCache
     Public Shared Function GetSpParametersInCache(ByVal ApplicationName As String, ByVal StoredProcedure As String) As String(,)
 
         Dim cc As New ConfigCache
-        Dim ConStr As String = ConfigCache.GetConStr(ApplicationName) & "|" & StoredProcedure
+        Dim HashKey As String = ConfigCache.GetConStr(ApplicationName) & "|" & StoredProcedure
         Dim aryRet(,) As String
         Dim i As Integer
         ' The procedure must already be cached, for example by a prior GetSpParameters or Refresh
         ' call.
-        Dim aryParams() As SqlParameter = GetCachedParams(ConStr)
+        Dim aryParams() As SqlParameter = GetCachedParams(HashKey)
 
         ' For a procedure with no parameters the loop never runs, and Nothing is returned.
         For i = 0 To aryParams.GetUpperBound(0)

@@ -181,22 +181,22 @@ As DataSet
     Optional ByVal SqlType As CommandType = CommandType.StoredProcedure) _
 As SqlDataReader
 
-        Dim SqlConnection As Connection
+        Dim ManagedConnection As Connection
         Dim SqlCommand As SqlCommand
 
         Try
 
-            SqlConnection = GetManagedConnection(App)
-            SqlConnection.RemoveFromPool()
+            ManagedConnection = GetManagedConnection(App)
+            ManagedConnection.RemoveFromPool()
 
-            SqlCommand = New SqlCommand(Sql, CType(SqlConnection.DbConnection, System.Data.SqlClient.SqlConnection))
+            SqlCommand = New SqlCommand(Sql, CType(ManagedConnection.DbConnection, System.Data.SqlClient.SqlConnection))
             SqlCommand.CommandType = SqlType
 
             SqlCommand.CommandTimeout = CInt(ConfigCache.GetTimeout)
 
             'If the query is stored procedure based then attach parameters to SqlCommand
             If SqlCommand.CommandType = CommandType.StoredProcedure Then
-                Dim cmdParameters As SqlParameter() = ParamCache.GetSpParameters(Sql, CType(SqlConnection.DbConnection, System.Data.SqlClient.SqlConnection))
+                Dim cmdParameters As SqlParameter() = ParamCache.GetSpParameters(Sql, CType(ManagedConnection.DbConnection, System.Data.SqlClient.SqlConnection))
                 AttachParameters(SqlCommand, cmdParameters, SqlParameters)      '*** Will include any output or input/output parameters
             ElseIf SqlCommand.CommandType = CommandType.Text And Not (SqlParameters Is Nothing) Then
             End If
@@ -209,7 +209,7 @@ As SqlDataReader
         Catch
 
             ' The reader never came into being, so nothing else would close this connection.
-            If Not SqlConnection Is Nothing Then SqlConnection.Close()
+            If Not ManagedConnection Is Nothing Then ManagedConnection.Close()
             Throw
 
         Finally
