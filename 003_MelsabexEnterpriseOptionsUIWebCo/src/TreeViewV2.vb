@@ -442,13 +442,13 @@ Public Class TreeViewV2
         End Property
 
         Private Function NodeAttributes() As String
-            Dim s As String = ""
-            If Not String.IsNullOrEmpty(mbackgroundColor) Then s &= "background-color:" & mbackgroundColor & ";"
-            If Not String.IsNullOrEmpty(mForeColor) Then s &= "color:" & mForeColor & ";"
-            Dim a As String = ""
-            If s <> "" Then a &= " style=""" & WebUtility.HtmlEncode(s) & """"
-            If Not String.IsNullOrEmpty(mtoolTip) Then a &= " title=""" & WebUtility.HtmlEncode(mtoolTip) & """"
-            Return a
+            Dim styleValue As String = ""
+            If Not String.IsNullOrEmpty(mbackgroundColor) Then styleValue &= "background-color:" & mbackgroundColor & ";"
+            If Not String.IsNullOrEmpty(mForeColor) Then styleValue &= "color:" & mForeColor & ";"
+            Dim attributes As String = ""
+            If styleValue <> "" Then attributes &= " style=""" & WebUtility.HtmlEncode(styleValue) & """"
+            If Not String.IsNullOrEmpty(mtoolTip) Then attributes &= " title=""" & WebUtility.HtmlEncode(mtoolTip) & """"
+            Return attributes
         End Function
 
         Private Function IconHTML() As String
