@@ -15,18 +15,15 @@ Public Class Casper
                             ByVal intUsageID As Integer) As SqlDataReader
 
         Dim hst As New Hashtable
-        Dim rdr As SqlDataReader
 
         hst.Add("@ApplicationCode", strApplicationCode)
         hst.Add("@UsageID", intUsageID)
 
         ' Goes through SQL_APP_CASPER, the only shown call that does.
-        rdr = SqlData.GetDataReader(Constants.SQL_APP_CASPER, _
+        Return SqlData.GetDataReader(Constants.SQL_APP_CASPER, _
                                         "spScannerProfileSurveyTypeEventControlSelect", _
                                         hst, _
                                         CommandType.StoredProcedure)
-
-        Return rdr
     End Function
 
 #End Region

@@ -16,18 +16,15 @@ Public Class Language
     Public Shared Function Fetch(ByVal strAppID As String) As DataSet
 
         Dim hst As New Hashtable
-        Dim ds As DataSet
 
         'Set the parameter values.
         hst.Add("@ApplicationID", strAppID)
 
-        ds = SqlData.GetDataSet(Constants.SQL_APP_EO, _
+        Return SqlData.GetDataSet(Constants.SQL_APP_EO, _
                                         "spApplicationLanguagesSelect", _
                                          hst, _
                                          CommandType.StoredProcedure, _
                                          "")
-
-        Return ds
 
     End Function
 #End Region
