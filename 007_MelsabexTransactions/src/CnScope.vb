@@ -287,10 +287,10 @@ Public NotInheritable Class CnScope
             Get
 
                 ' Try to get a reference to the current HttpContext
-                Dim objHeepContext As System.Web.HttpContext = _
+                Dim objHttpContext As System.Web.HttpContext = _
                   System.Web.HttpContext.Current
 
-                If (objHeepContext Is Nothing) Then
+                If (objHttpContext Is Nothing) Then
 
                     ' We are _not_ in an HTTP request. Store the 
                     ' Context in thread-local storage.
@@ -306,7 +306,7 @@ Public NotInheritable Class CnScope
 
                     ' Try to get the Context from the HttpContext
                     Dim objCurrentContext As Context = _
-                      DirectCast(objHeepContext.Items(CONTEXT_KEY), Context)
+                      DirectCast(objHttpContext.Items(CONTEXT_KEY), Context)
 
                     If (objCurrentContext Is Nothing) Then
 
@@ -317,13 +317,13 @@ Public NotInheritable Class CnScope
 
                     ' The item is written back on every read, so the same Context stays under the
                     ' key for the rest of the request.
-                    If objHeepContext.Items.Contains(CONTEXT_KEY) Then
+                    If objHttpContext.Items.Contains(CONTEXT_KEY) Then
 
-                        objHeepContext.Items(CONTEXT_KEY) = objCurrentContext
+                        objHttpContext.Items(CONTEXT_KEY) = objCurrentContext
 
                     Else
 
-                        objHeepContext.Items.Add(CONTEXT_KEY, objCurrentContext)
+                        objHttpContext.Items.Add(CONTEXT_KEY, objCurrentContext)
 
                     End If
 

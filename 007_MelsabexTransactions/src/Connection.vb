@@ -91,10 +91,10 @@ Public NotInheritable Class Connection
         End If
 
         Dim objConnection As Connection
-        Dim objThreadConnPool As ConnectionPool
+        Dim objCurrentPool As ConnectionPool
 
         ' Get a reference to this thread's connection pool
-        objThreadConnPool = Melsabex.Transactions.ConnectionPool.Current
+        objCurrentPool = Melsabex.Transactions.ConnectionPool.Current
 
         If System.Transactions.Transaction.Current Is Nothing Then
 
@@ -103,7 +103,7 @@ Public NotInheritable Class Connection
             ' Generate an unenlisted connection key and check the pool
             Dim strUnenlistedKey As String = _
                 GetUnenlistedKey(strConnectionString)
-            If Not objThreadConnPool.TryGetConnection(strUnenlistedKey, objConnection) Then
+            If Not objCurrentPool.TryGetConnection(strUnenlistedKey, objConnection) Then
 
                 ' Did not find an unenlisted connection in the pool,
                 ' so open a new connection and pool it. This method
@@ -118,7 +118,7 @@ Public NotInheritable Class Connection
 
             ' Generate an enlisted connection key and check the pool
             Dim strEnlistedKey As String = GetEnlistedKey(strConnectionString)
-            If Not objThreadConnPool.TryGetConnection(strEnlistedKey, objConnection) Then
+            If Not objCurrentPool.TryGetConnection(strEnlistedKey, objConnection) Then
 
                 ' Did not find an enlisted connection in the pool,
                 ' so check for an unenlisted connection in the pool. 
@@ -130,7 +130,7 @@ Public NotInheritable Class Connection
                     GetUnenlistedKey(strConnectionString)
                 ' An unenlisted connection with the same string is moved into the transaction
                 ' instead of opening a second connection.
-                If objThreadConnPool.TryGetConnection(strUnenlistedKey, objConnection) Then
+                If objCurrentPool.TryGetConnection(strUnenlistedKey, objConnection) Then
 
                     ' This unenlisted connection is part of the current 
                     ' distributed transaction; update the key and enlist in the current

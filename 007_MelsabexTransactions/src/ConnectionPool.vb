@@ -157,9 +157,9 @@ Public NotInheritable Class ConnectionPool
         Get
 
             ' Try to get a reference to the current HttpContext
-            Dim objHeepContext As HttpContext = HttpContext.Current
+            Dim objHttpContext As HttpContext = HttpContext.Current
 
-            If (objHeepContext Is Nothing) Then
+            If (objHttpContext Is Nothing) Then
 
                 ' We are _not_ in an HTTP request. Store the 
                 ' ThreadSpecificPool in thread-local storage.
@@ -175,35 +175,35 @@ Public NotInheritable Class ConnectionPool
             Else
 
                 ' We are in the context of an HTTP request; store
-                ' the ThreadSpecificPool in the HttpContext object.
+                ' the pool in the HttpContext object.
 
-                ' Try to get the ThreadSpecificPool from the HttpContext
-                Dim objThreadSpecificPool As ConnectionPool = _
-                        DirectCast(objHeepContext.Items(CONTEXT_KEY), ConnectionPool)
+                ' Try to get the pool from the HttpContext
+                Dim objCurrentPool As ConnectionPool = _
+                        DirectCast(objHttpContext.Items(CONTEXT_KEY), ConnectionPool)
 
-                If (objThreadSpecificPool Is Nothing) Then
+                If (objCurrentPool Is Nothing) Then
 
-                    ' No ThreadSpecificPool currently exists in the HttpContext. 
+                    ' No pool currently exists in the HttpContext. 
                     ' Create a new one.
-                    objThreadSpecificPool = New ConnectionPool()
+                    objCurrentPool = New ConnectionPool()
 
                 End If
 
                 ' The item is written back on every read, so the same pool stays in place for the
                 ' rest of the request.
-                If objHeepContext.Items.Contains(CONTEXT_KEY) Then
+                If objHttpContext.Items.Contains(CONTEXT_KEY) Then
 
-                    objHeepContext.Items(CONTEXT_KEY) = objThreadSpecificPool
+                    objHttpContext.Items(CONTEXT_KEY) = objCurrentPool
 
                 Else
 
-                    objHeepContext.Items.Add(CONTEXT_KEY, objThreadSpecificPool)
+                    objHttpContext.Items.Add(CONTEXT_KEY, objCurrentPool)
 
                 End If
 
 
-                ' Return the ThreadSpecificPool from the HttpContext
-                Return objThreadSpecificPool
+                ' Return the pool from the HttpContext
+                Return objCurrentPool
 
             End If
 
