@@ -416,11 +416,7 @@ Public NotInheritable Class Connection
 
         ' Close this database connection
 
-        ' Get the connection string
-        Dim strConnectionString As String
         With Me.m_objDbConnection
-
-            strConnectionString = .ConnectionString
 
             ' Close the database connection
             .Close()
