@@ -32,7 +32,7 @@ Public Class Email
                       Optional ByVal Bcc As String = "", _
                       Optional ByVal Priority As System.Web.Mail.MailPriority = Web.Mail.MailPriority.Normal)
         Dim strAttachments() As String
-        Dim SS As Integer
+        Dim intAttachment As Integer
         Dim SMTPServer As String
         Dim HostEnvironment As String
 
@@ -66,8 +66,8 @@ Public Class Email
 
             If Attachments <> "" Then
                 strAttachments = Attachments.Split(";"c)
-                For SS = 0 To UBound(strAttachments)
-                    .Attachments.Add(New System.Web.Mail.MailAttachment(Trim(strAttachments(SS))))
+                For intAttachment = 0 To UBound(strAttachments)
+                    .Attachments.Add(New System.Web.Mail.MailAttachment(Trim(strAttachments(intAttachment))))
                 Next
             End If
 

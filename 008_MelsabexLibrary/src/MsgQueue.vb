@@ -10,10 +10,10 @@ Public Class MsgQueue
 
         Try
             '1 - Determine if (strQueuePath) is PUBLIC or PRIVATE...
-            Dim strTemp() As String = strQueuePath.Split("\"c)
-            For i As Integer = 0 To strTemp.Length - 1
-                If LCase(strTemp(i)) = "private$" Then
-                    If i = 0 OrElse strTemp(i - 1) = "." OrElse strTemp(i - 1) = "" OrElse LCase(strTemp(i - 1)) = "localhost" Then strQueuePath = GetPrivatePath(strTemp(i + 1))
+            Dim aryQueuePathParts() As String = strQueuePath.Split("\"c)
+            For i As Integer = 0 To aryQueuePathParts.Length - 1
+                If LCase(aryQueuePathParts(i)) = "private$" Then
+                    If i = 0 OrElse aryQueuePathParts(i - 1) = "." OrElse aryQueuePathParts(i - 1) = "" OrElse LCase(aryQueuePathParts(i - 1)) = "localhost" Then strQueuePath = GetPrivatePath(aryQueuePathParts(i + 1))
                     Exit For
                 End If
             Next

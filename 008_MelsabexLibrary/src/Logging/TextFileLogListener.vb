@@ -53,12 +53,12 @@ Public Class TextFileLogListener
                 '                             or: 2009-05-11-18-02-52
                 '                                 19 characters
                 If strFile.Length = "2009-05-11-18-02-52".Length Then
-                    Dim astr() As String = strFile.Split("-"c)
-                    If astr.Length = 6 Then
-                        Dim aint(5) As Integer, i As Integer, blnSuccess As Boolean = True
+                    Dim aryDateParts() As String = strFile.Split("-"c)
+                    If aryDateParts.Length = 6 Then
+                        Dim aryDateValues(5) As Integer, i As Integer, blnSuccess As Boolean = True
                         For i = 0 To 5
-                            aint(i) = Utility.SafeParseInteger(astr(i), -1)
-                            If aint(i) < 0 Then
+                            aryDateValues(i) = Utility.SafeParseInteger(aryDateParts(i), -1)
+                            If aryDateValues(i) < 0 Then
                                 blnSuccess = False
                                 Exit For
                             End If
@@ -67,7 +67,7 @@ Public Class TextFileLogListener
                         If blnSuccess Then
                             'We have something we can try to date parse!
                             Try
-                                Dim dtmNewChange As New Date(aint(0), aint(1), aint(2), aint(3), aint(4), aint(5))
+                                Dim dtmNewChange As New Date(aryDateValues(0), aryDateValues(1), aryDateValues(2), aryDateValues(3), aryDateValues(4), aryDateValues(5))
                                 If dtmNewChange > m_dtmNextChange Then
                                     m_dtmNextChange = dtmNewChange
                                 End If
