@@ -208,14 +208,14 @@ Public Module Extensions
     ''' Text that IsDate rejects yields Nothing, which for DateTime is DateTime.MinValue. IsDate and
     ''' CDate both read the current culture's date formats.
     ''' </summary>
-    <Extension()> Public Function ToDateMinValue(ByVal objSource As String) As DateTime
+    <Extension()> Public Function ToDateMinValue(ByVal strSource As String) As DateTime
 
         'react
-        If Not IsDate(objSource) Then
+        If Not IsDate(strSource) Then
             'return
             Return Nothing
         Else
-            Return CDate(objSource)
+            Return CDate(strSource)
         End If
 
     End Function

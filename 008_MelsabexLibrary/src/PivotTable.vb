@@ -188,7 +188,7 @@ Public Class PivotTable
         Dim tblPivot As DataTable
         Dim rowPivot As DataRow
         Dim rowSource As DataRow
-        Dim rowDataValue As DataRow
+        Dim rowSecondaryValue As DataRow
         Dim rowTotal As DataRow
         Dim rowSubTotal As DataRow
 
@@ -265,13 +265,13 @@ Public Class PivotTable
             End If
             ' The distinct secondary values come only from rows of the current main anchor, so
             ' each main anchor gets rows for its own combinations only.
-            For Each rowDataValue In tblSecondaryUnique.Rows
+            For Each rowSecondaryValue In tblSecondaryUnique.Rows
                 'Create a New Data Row
                 rowPivot = tblPivot.NewRow
                 rowPivot.Item("< Total >") = 0
                 'Modify Anchor Value
                 rowPivot.Item(strColumnToBeAnchorRow) = rowSource.Item(0)
-                If strColumnSecondaryAnchor <> "" Then rowPivot.Item(strColumnSecondaryAnchor) = rowDataValue.Item(0)
+                If strColumnSecondaryAnchor <> "" Then rowPivot.Item(strColumnSecondaryAnchor) = rowSecondaryValue.Item(0)
                 'Create the RowFilter, removing the quotes where an anchor type doesn't need them.
                 strFilter = strColumnToBeAnchorRow & "= '" & CStr(rowSource.Item(0)).Replace("'", "''") & "'"
                 If Not tblSource.Columns(strColumnToBeAnchorRow).DataType Is System.Type.GetType("System.String") AndAlso _
@@ -279,7 +279,7 @@ Public Class PivotTable
                     strFilter = strFilter.Replace("'", "")
                 End If
                 If strColumnSecondaryAnchor <> "" Then
-                    strSecondaryFilter = " and " & strColumnSecondaryAnchor & "= '" & CStr(rowDataValue.Item(0)).Replace("'", "''") & "'"
+                    strSecondaryFilter = " and " & strColumnSecondaryAnchor & "= '" & CStr(rowSecondaryValue.Item(0)).Replace("'", "''") & "'"
                     If Not tblSource.Columns(strColumnSecondaryAnchor).DataType Is System.Type.GetType("System.String") AndAlso _
                             Not tblSource.Columns(strColumnSecondaryAnchor).DataType Is System.Type.GetType("System.DateTime") Then
                         strSecondaryFilter = strSecondaryFilter.Replace("'", "")
@@ -358,7 +358,7 @@ Public Class PivotTable
         Dim tblData As DataTable = New DataTable
         Dim objLastValue As Object
         Dim objNewRow(0) As Object
-        Dim rowNew As DataRow
+        Dim rowSource As DataRow
 
         ' Column to return
         tblData.Columns.Add(strField, tblSourceTable.Columns(strField).DataType)
@@ -366,9 +366,9 @@ Public Class PivotTable
         ' Loop through each row in sort order.
         ' compare to last value, output row if different
         objLastValue = DBNull.Value
-        For Each rowNew In tblSourceTable.Select(strFilterString, strField)
-            If objLastValue Is Nothing Or Not (ColumnsEqual(objLastValue, rowNew(strField))) Then
-                objLastValue = rowNew(strField)
+        For Each rowSource In tblSourceTable.Select(strFilterString, strField)
+            If objLastValue Is Nothing Or Not (ColumnsEqual(objLastValue, rowSource(strField))) Then
+                objLastValue = rowSource(strField)
                 objNewRow(0) = objLastValue
                 tblData.Rows.Add(objNewRow)
             End If
@@ -385,7 +385,7 @@ Public Class PivotTable
         Dim objLastValue As Object
         Dim objLastValue2 As Object
         Dim objNewRow(1) As Object
-        Dim rowNew As DataRow
+        Dim rowSource As DataRow
 
         ' Columns to return
         tblData.Columns.Add(strField, tblSourceTable.Columns(strField).DataType)
@@ -395,10 +395,10 @@ Public Class PivotTable
         ' compare to last value, output row if different
         objLastValue = DBNull.Value
         objLastValue2 = DBNull.Value
-        For Each rowNew In tblSourceTable.Select(strFilterString, strField & "," & strField2)
-            If objLastValue Is Nothing Or Not (ColumnsEqual(objLastValue, rowNew(strField))) Or objLastValue2 Is Nothing Or Not (ColumnsEqual(objLastValue2, rowNew(strField2))) Then
-                objLastValue = rowNew(strField)
-                objLastValue2 = rowNew(strField2)
+        For Each rowSource In tblSourceTable.Select(strFilterString, strField & "," & strField2)
+            If objLastValue Is Nothing Or Not (ColumnsEqual(objLastValue, rowSource(strField))) Or objLastValue2 Is Nothing Or Not (ColumnsEqual(objLastValue2, rowSource(strField2))) Then
+                objLastValue = rowSource(strField)
+                objLastValue2 = rowSource(strField2)
                 objNewRow(0) = objLastValue
                 objNewRow(1) = objLastValue2
                 tblData.Rows.Add(objNewRow)

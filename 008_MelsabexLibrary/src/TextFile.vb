@@ -355,23 +355,23 @@ Public Class TextFile
        Public Sub Write(ByRef drdDataSource As SqlDataReader)
            Dim objFile As StreamWriter
            Try
-               Dim strData As New StringBuilder()
+               Dim sbData As New StringBuilder()
                objFile = Open()
-               Dim lngIndex As Integer
-               Dim lngTotalColumn As Integer = drdDataSource.FieldCount - 1
+               Dim intColumn As Integer
+               Dim intLastColumn As Integer = drdDataSource.FieldCount - 1
                With drdDataSource
                    'Loop through each row
                    While .Read
                        'Loop through each column
-                       For lngIndex = 0 To lngTotalColumn
+                       For intColumn = 0 To intLastColumn
                            ' The delimiter goes only between columns, so three columns give
                            ' "a,b,c" with no trailing delimiter.
-                           strData.Append(drdDataSource.Item(lngIndex) & IIf(lngIndex < lngTotalColumn, m_strColumnDelimiter, ""))
+                           sbData.Append(drdDataSource.Item(intColumn) & IIf(intColumn < intLastColumn, m_strColumnDelimiter, ""))
                        Next
-                       strData.Append(m_strRowDelimeter)
+                       sbData.Append(m_strRowDelimeter)
                    End While
                End With
-               objFile.Write(strData.ToString)
+               objFile.Write(sbData.ToString)
 
            Finally
                Try

@@ -206,18 +206,18 @@ Public Class UrlUtility
     Public Shared Sub RestoreScripts(ByRef objPage As Page)
         'Restore the registered scripts during post backs otherwise they are lost.
         'Call the method in the page load method of your web page.
-        Dim aryScripts() As String, strScriptClassNames As String
+        Dim aryScriptKeys() As String, strScriptKeys As String
 
-        strScriptClassNames = objPage.Request.Form(UTIL_CTL_ID)
+        strScriptKeys = objPage.Request.Form(UTIL_CTL_ID)
         ' In Visual Basic, Nothing compares equal to String.Empty, so a missing field is skipped
         ' as well.
-        If strScriptClassNames <> String.Empty Then
-            aryScripts = Mid(strScriptClassNames, 2).Split("|"c)
-            For i As Integer = 0 To aryScripts.Length - 1
-                Dim strScript As String = UnprotectScript(aryScripts(i), objPage.Request.Form(aryScripts(i)))
+        If strScriptKeys <> String.Empty Then
+            aryScriptKeys = Mid(strScriptKeys, 2).Split("|"c)
+            For i As Integer = 0 To aryScriptKeys.Length - 1
+                Dim strScript As String = UnprotectScript(aryScriptKeys(i), objPage.Request.Form(aryScriptKeys(i)))
                 ' Values that are missing, altered or malformed are skipped without error.
                 If strScript IsNot Nothing Then
-                    RegisterScript(objPage, aryScripts(i), strScript)
+                    RegisterScript(objPage, aryScriptKeys(i), strScript)
                 End If
             Next
         End If

@@ -192,11 +192,11 @@ Public Class uDB
       dtbRes.Clear()
       ' The query is lazy, so Count and CopyToDataTable each run it again. DataRowComparer.Default
       ' compares all columns of the projected rows by value.
-      Dim distinctTable = (From row In dtb.Select() Select mObj.PlugValues(dtbRes.NewRow(), aryFields, GetRowVals(row, aryFields))).Distinct(DataRowComparer.Default)
-      If distinctTable IsNot Nothing AndAlso distinctTable.Count > 0 Then
+      Dim distinctRows = (From row In dtb.Select() Select mObj.PlugValues(dtbRes.NewRow(), aryFields, GetRowVals(row, aryFields))).Distinct(DataRowComparer.Default)
+      If distinctRows IsNot Nothing AndAlso distinctRows.Count > 0 Then
          ' CopyToDataTable throws on an empty sequence, hence the Count guard. With no rows, the
          ' empty clone keeps dtb's schema.
-         dtbRes = distinctTable.CopyToDataTable()
+         dtbRes = distinctRows.CopyToDataTable()
       End If
       Return dtbRes
    End Function

@@ -98,10 +98,10 @@ Public Class uOS
     Public Shared Function GetApplVersion(ByVal assemblyLocation As String) As String
         Dim objFV As FileVersionInfo = FileVersionInfo.GetVersionInfo(assemblyLocation)
         Dim strAppl As String
-        Dim objTime As Date = System.IO.File.GetLastWriteTime(assemblyLocation)
+        Dim dtmLastWrite As Date = System.IO.File.GetLastWriteTime(assemblyLocation)
         strAppl = String.Format("{0}.{1}.v{2}|Created:{3}|Updated : {4}", _
             objFV.CompanyName.ToString, objFV.ProductName.ToString, _
-            objFV.ProductVersion.ToString, objFV.LegalCopyright.ToString, objTime.ToString)
+            objFV.ProductVersion.ToString, objFV.LegalCopyright.ToString, dtmLastWrite.ToString)
 
         Return strAppl
 

@@ -19,9 +19,9 @@ Public Class SysErrorLogListener
             If .Exception IsNot Nothing Then
                 Dim objException As Exception = .Exception
                 Dim objSysError As SysError = New SysError(objException)
-                Dim strReport As String = ""
+                Dim strLoginName As String = ""
                 Dim objRequest As System.Web.HttpRequest = Nothing
-                objSysError.Log(strReport, objRequest, m_strLogPath, m_blnSendMail, m_strNotificationList)
+                objSysError.Log(strLoginName, objRequest, m_strLogPath, m_blnSendMail, m_strNotificationList)
             End If
         End With
     End Sub
