@@ -69,7 +69,7 @@ Public Class ReflectionUtility
 
             strAppDomainHeader = String.Format("{0} ver. {1} - ", objAssemblyName.Name, objAssemblyName.Version)
         Else
-            strAppDomainHeader = String.Format("{0} - ", System.AppDomain.CurrentDomain.FriendlyName.ToString)
+            strAppDomainHeader = String.Format("{0} - ", System.AppDomain.CurrentDomain.FriendlyName)
         End If
 
         builder.AppendFormat("{0}Assemblies in the executing AppDomain: ", strAppDomainHeader)

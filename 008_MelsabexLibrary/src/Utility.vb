@@ -939,8 +939,8 @@ Public Class Utility
 
             'Load spreadsheet values into a datarow
 
-            iRowCount = CInt(dstDataset.Tables(0).Rows.Count.ToString)
-            iColumnCount = CInt(dstDataset.Tables(0).Columns.Count.ToString)
+            iRowCount = dstDataset.Tables(0).Rows.Count
+            iColumnCount = dstDataset.Tables(0).Columns.Count
 
             'Only insert if there is a row to insert
 

@@ -68,7 +68,7 @@ Public Class uXML
          For i As Integer = 0 To objElements.Count - 1
             Dim objPair As PairSO = objElements(i)
             If objPair.Name IsNot Nothing Then
-               Dim arrElemNames As String() = objPair.Name.ToString().Split(New Char() {XPathSeparator})
+               Dim arrElemNames As String() = objPair.Name.Split(New Char() {XPathSeparator})
                Dim objCurNode As XmlNode = objNode
                For j As Integer = 0 To arrElemNames.Length - 1
                   Dim strName As String = arrElemNames(j)
