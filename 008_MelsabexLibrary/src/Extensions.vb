@@ -252,11 +252,6 @@ Public Module Extensions
     ''' </summary>
     <Extension()> Public Function FromStringToType(Of T)(ByVal strSource As String, ByVal tReplacementValue As T, ByVal objComparisonValue As Object) As T
 
-        'Declare
-        Dim tType As Type
-
-        tType = GetType(T)
-
         'react
         If String.IsNullOrEmpty(strSource) Then
             'assign replacement value

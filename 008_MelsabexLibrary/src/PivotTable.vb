@@ -239,7 +239,6 @@ Public Class PivotTable
 
         'Create DataView for searching each column
         dvwFilteredView = tblSource.DefaultView
-        Dim dbnValue As DBNull = DBNull.Value
         'Loop through to filter and collate values for each row
         For Each rowSource In tblAnchorUnique.Rows
             'Modify the main anchor

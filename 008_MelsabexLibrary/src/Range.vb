@@ -35,17 +35,12 @@ Public Class Range
 #Region "ToString"
 
     Public Overrides Function ToString() As String
-        Dim objLowerBound, objUpperBound As Object
-
-        objLowerBound = m_objLowerBound
-        objUpperBound = m_objUpperBound
-
         ' Exclusive bounds add "<" or ">" inside the parentheses. For example, lower 5 inclusive
         ' and upper 10 exclusive give "(5-10>)". Equal bounds print one value, as in "(5)".
         Dim strFriendly As String = _
-            IIf(m_blnLowerBoundInclusive, "(", "(<") & objLowerBound.ToString
-        If m_objLowerBound.CompareTo(objUpperBound) <> 0 Then
-            strFriendly = strFriendly & "-" & objUpperBound.ToString
+            IIf(m_blnLowerBoundInclusive, "(", "(<") & m_objLowerBound.ToString
+        If m_objLowerBound.CompareTo(m_objUpperBound) <> 0 Then
+            strFriendly = strFriendly & "-" & m_objUpperBound.ToString
         End If
 
         Return strFriendly & _

@@ -759,7 +759,6 @@ Public Class Utility
         ' The notice is sent only after the entry has been written, since a lock timeout
         ' throws before this point.
         If strNotificationList <> String.Empty Then
-            Dim objEmail As New Email
             Email.Send(strNotificationList, _
                                     "notifier@company.example", _
                                     enmLogEntryType.ToString & " from " & UCase(Environment.MachineName), _

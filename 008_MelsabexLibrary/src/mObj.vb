@@ -214,7 +214,6 @@ Public Module mObj
         Dim aryValues() As Object
         ' A Nothing hash table gives an empty array, never Nothing.
         aryValues = New Object() {}
-        Dim obj As Object
 
         'react
         If htb IsNot Nothing Then
@@ -225,8 +224,7 @@ Public Module mObj
             'loop
             For i As Integer = 0 To aryValues.Length - 1
 
-                obj = htb.Keys(i)
-                aryValues(i) = htb(obj)
+                aryValues(i) = htb(htb.Keys(i))
 
             Next
 

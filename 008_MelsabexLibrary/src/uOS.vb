@@ -97,13 +97,10 @@ Public Class uOS
     ' возвращает - компания, продукт, версия, copyright, дата обновления файла
     Public Shared Function GetApplVersion(ByVal assemblyLocation As String) As String
         Dim objFV As FileVersionInfo = FileVersionInfo.GetVersionInfo(assemblyLocation)
-        Dim strAppl As String
         Dim dtmLastWrite As Date = System.IO.File.GetLastWriteTime(assemblyLocation)
-        strAppl = String.Format("{0}.{1}.v{2}|Created:{3}|Updated : {4}", _
+        Return String.Format("{0}.{1}.v{2}|Created:{3}|Updated : {4}", _
             objFV.CompanyName.ToString, objFV.ProductName.ToString, _
             objFV.ProductVersion.ToString, objFV.LegalCopyright.ToString, dtmLastWrite.ToString)
-
-        Return strAppl
 
     End Function
 
