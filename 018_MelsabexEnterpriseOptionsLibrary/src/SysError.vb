@@ -42,7 +42,7 @@ Public Class SysError
         ''' <param name="strSessionID">ID of the user's session.</param>        
         ''' <remarks></remarks>
 
-        Dim myDate As Date = Now()
+        Dim dtmError As Date = Now()
         Dim sbException As StringBuilder = New StringBuilder("")
         Dim sbRequestData As StringBuilder = New StringBuilder("")
         Dim strScreenWidth As String = ""
@@ -64,7 +64,7 @@ Public Class SysError
 
             ' One file per day, named as eight digits of year, month and day. Every error that day
             ' is appended to it.
-            strLogPath += "\" & Format(myDate, "yyyyMMdd") & ".log"
+            strLogPath += "\" & Format(dtmError, "yyyyMMdd") & ".log"
 
             ' For each level of the chain this writes the message, every Data entry and the stack
             ' trace, outermost exception first.
@@ -167,18 +167,18 @@ Public Class SysError
 
             ' Opened in append mode, which creates the file when it does not exist yet.
             Try
-                Dim sr As New StreamWriter(strLogPath, True)
+                Dim sw As New StreamWriter(strLogPath, True)
 
                 Try
 
                     ' The timestamp header uses a 12-hour clock with AM/PM.
-                    sr.WriteLine("********************************* " & Format(myDate, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
-                    sr.WriteLine(sbRequestData.ToString)
+                    sw.WriteLine("********************************* " & Format(dtmError, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
+                    sw.WriteLine(sbRequestData.ToString)
 
-                    sr.Close()
+                    sw.Close()
 
                 Finally
-                    If Not sr Is Nothing Then sr.Dispose()
+                    If Not sw Is Nothing Then sw.Dispose()
 
                 End Try
             Catch exFile As IOException
@@ -224,7 +224,7 @@ Public Class SysError
         ''' <param name="blnSendMail">True to e-mail the error to the notification list.</param>
         ''' <param name="strSessionID">ID of the user's session.</param>
         ''' <remarks></remarks>
-        Dim myDate As Date = Now()
+        Dim dtmError As Date = Now()
         Dim sbException As StringBuilder = New StringBuilder("")
         Dim sbRequestData As StringBuilder = New StringBuilder("")
         Dim strIP As String
@@ -241,7 +241,7 @@ Public Class SysError
             If Not Directory.Exists(strLogPath) Then Directory.CreateDirectory(strLogPath)
 
             ' Same daily file name as the other overload, built with a format string.
-            strLogPath = String.Format("{0}\{1:yyyyMMdd}.log", strLogPath, myDate)
+            strLogPath = String.Format("{0}\{1:yyyyMMdd}.log", strLogPath, dtmError)
 
             While Not IsNothing(m_objException)
 
@@ -300,18 +300,18 @@ Public Class SysError
             sbRequestData.AppendLine(MelsabexLibrary.ReflectionUtility.GetAppDomainAssemblyInformation)
 
             Try
-                Dim sr As New StreamWriter(strLogPath, True)
+                Dim sw As New StreamWriter(strLogPath, True)
 
                 Try
 
-                    sr.WriteLine("********************************* " & Format(myDate, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
-                    sr.WriteLine(sbRequestData.ToString & Environment.NewLine)
+                    sw.WriteLine("********************************* " & Format(dtmError, "MM/dd/yyyy hh:mm:ss tt") & " *********************************************************")
+                    sw.WriteLine(sbRequestData.ToString & Environment.NewLine)
 
-                    sr.Close()
+                    sw.Close()
 
                 Finally
 
-                    If Not sr Is Nothing Then sr.Dispose()
+                    If Not sw Is Nothing Then sw.Dispose()
 
                 End Try
             Catch exFile As IOException
