@@ -32,7 +32,6 @@ Public Class Utility
         ) As Object
 
         Try
-            Dim cmp As DA.Component = New DA.Component
             Dim dst As DataSet = CType(DA.Component.GetByApplicationCustomerEtc(strApplicationCode, intUsageID, intCustomerID, blnTransactional, strToken, ResultSetType.Component), DataSet)
 
             Return LoadObject(dst, aryArgs, objExpectedType)
@@ -60,7 +59,6 @@ Public Class Utility
         ) As Object
 
         Try
-            Dim cmp As DA.Component = New DA.Component
             Dim dst As DataSet = CType(DA.Component.GetByApplicationCustomerEtc(intApplicationID, intUsageID, intCustomerID, blnTransactional, strToken, ResultSetType.Component), DataSet)
 
             Return LoadObject(dst, aryArgs, objExpectedType)
@@ -79,7 +77,6 @@ Public Class Utility
         ) As Object
 
         Try
-            Dim cmp As DA.Component = New DA.Component
             Dim dst As DataSet = CType(DA.Component.Fetch(intComponentID, ResultSetType.Component), DataSet)
 
             Return LoadObject(dst, aryArgs, objExpectedType)
