@@ -23,12 +23,12 @@ Public Class Allocation
     ''' </summary>
     Public Overridable Function GetNewAllocationsDataSet(Optional ByVal blnEnablePK As Boolean = False) As DataSet
 
-        Dim dstSelectCriteria As New DataSet("NewOrdersDataSet")
+        Dim dstAllocations As New DataSet("NewOrdersDataSet")
 
-        dstSelectCriteria.Tables.Add("tbAllocations")
+        dstAllocations.Tables.Add("tbAllocations")
         Dim dttSchema As DataTable
 
-        With dstSelectCriteria.Tables("tbAllocations").Columns
+        With dstAllocations.Tables("tbAllocations").Columns
             .Add("fdVehicleID", GetType(Integer))
             .Add("fdWholeVIN", GetType(String))
             .Add("fdCarrierID", GetType(Integer))
@@ -42,13 +42,13 @@ Public Class Allocation
                 .Add("fdRowID", GetType(Integer))
                 .Item("fdRowID").AutoIncrement = True
                 .Item("fdRowID").AutoIncrementSeed = 1
-                dstSelectCriteria.Tables("tbAllocations").PrimaryKey = _
+                dstAllocations.Tables("tbAllocations").PrimaryKey = _
                     New DataColumn() {.Item("fdRowID")}
             End If
         End With
 
         'Set the default values
-        For Each dttSchema In dstSelectCriteria.Tables
+        For Each dttSchema In dstAllocations.Tables
             ' Integer columns get no default, so a new row left unset holds DBNull there, and
             ' the casts in Save throw on it.
             For Each col As DataColumn In dttSchema.Columns
@@ -64,7 +64,7 @@ Public Class Allocation
             Next
         Next
 
-        Return dstSelectCriteria
+        Return dstAllocations
 
     End Function
     ''' <summary>

@@ -338,7 +338,7 @@ Public Class DVOVehicle
 
                         ' The old label comes from the fetched row's "Category" column, while the
                         ' new label comes from the DVOCategory description.
-                        Dim kvpOldCatgoryValue As New KeyValuePair(Of Integer, String)(intOldCategoryID, objRow.ReplaceNull(Of String)("Category"))
+                        Dim kvpOldCategoryValue As New KeyValuePair(Of Integer, String)(intOldCategoryID, objRow.ReplaceNull(Of String)("Category"))
                         Dim kvpNewCategoryValue As KeyValuePair(Of Integer, String)
 
                         '   Get the new CategoryID description value.
@@ -352,7 +352,7 @@ Public Class DVOVehicle
 
                         kvpNewCategoryValue = New KeyValuePair(Of Integer, String)(intCategoryID, strDescription)
                         Dim intCategoryVehicleEventID As Integer = CInt(LogEvent(EnumEvent.DVOCategoryChanged, intVehicleID, intUserID, 1, CStr(DateTime.Now), "", "", _
-                                                                              If(Utility.GetKeyValueChangingString(Of Integer, String)("ITR Category", kvpOldCatgoryValue, kvpNewCategoryValue), ""), _
+                                                                              If(Utility.GetKeyValueChangingString(Of Integer, String)("ITR Category", kvpOldCategoryValue, kvpNewCategoryValue), ""), _
                                                                               intRampLocationID, intEventSourceID, intDVOVehicleID, CStr(dtmStartSave)))
 
                         SendCategoryChangeNotification(intVehicleID, _
@@ -361,7 +361,7 @@ Public Class DVOVehicle
                                                         intCustomerID, _
                                                         intRampLocationID, _
                                                         strDVOLocationName, _
-                                                        kvpOldCatgoryValue, _
+                                                        kvpOldCategoryValue, _
                                                         kvpNewCategoryValue, _
                                                         intUserID, _
                                                         intEventSourceID)

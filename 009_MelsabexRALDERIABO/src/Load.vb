@@ -722,11 +722,11 @@ Public Class Load
         Dim dtrLoadInfo As SqlClient.SqlDataReader
         Dim strLoadName As String
         Dim objLoad As BO.Load
-        Dim dtmSchArrivalDate As String
+        Dim strNowDate As String
 
         ' The current time, converted to a string, is used as the end date when each vehicle is
         ' taken off the load.
-        dtmSchArrivalDate = Now()
+        strNowDate = Now()
 
         Try
 
@@ -791,7 +791,7 @@ Public Class Load
                         ' dropped together.
                         Using txscope As New Transactions.TxScope(TransactionScopeOption.Required)
                             'Remove Load
-                            objLoad.RemoveVehicleFromLoad(dtrLoadInfo("fdVehicleID"), lngLoadID, lngUserID, strWorkDate, strOperator, dtmSchArrivalDate)
+                            objLoad.RemoveVehicleFromLoad(dtrLoadInfo("fdVehicleID"), lngLoadID, lngUserID, strWorkDate, strOperator, strNowDate)
 
                             'Arrive Vehicle
                             DA.VehicleLocation.ArriveVehicle(dtrLoadInfo("fdVehicleID"), lngLocationID, strWorkDate, intParkZoneID, strBayLocation, "", "", lngLoadID, intEventSourceRecordID, intEventSourceID, strEventDate, "", dtrLoadInfo("fdManufacturerID"), lngUserID, blnApplyHolds, strOperator, strDriver)
@@ -833,11 +833,11 @@ Public Class Load
         Dim strLoadName As String
         Dim objVehicle As BO.Vehicle
         Dim objLoad As BO.Load
-        Dim dtmEventDate As String
+        Dim strNowDate As String
 
         ' The current time, as a string, is used as the end date when dummy-load vehicles are
         ' taken off the load.
-        dtmEventDate = Now()
+        strNowDate = Now()
 
         Try
 
@@ -905,7 +905,7 @@ Public Class Load
                         ' Only dummy loads take each vehicle off the load before departing it. On
                         ' other loads the vehicle keeps its load link after departure. The current
                         ' time, held as a string, is used as the end date.
-                        objLoad.RemoveVehicleFromLoad(drwVehicleInLoad("fdVehicleID"), lngLoadID, lngUserID, strWorkDate, strOperator, CStr(dtmEventDate))
+                        objLoad.RemoveVehicleFromLoad(drwVehicleInLoad("fdVehicleID"), lngLoadID, lngUserID, strWorkDate, strOperator, CStr(strNowDate))
                     End If
 
                     'Depart Vehicle

@@ -164,12 +164,12 @@ Partial Public Class Location
                 Next
 
                 'apply holds individual vehicles
-                Dim dtvVehicles As DataTable = CType(DA.VehicleLocation.CurrentInventoryByLocationCustomerAndManufacturer _
+                Dim dtbVehicles As DataTable = CType(DA.VehicleLocation.CurrentInventoryByLocationCustomerAndManufacturer _
                         (locationID, customerID, manufacturerID, ResultSetType.DataSet), DataSet).Tables(0)
                 ' Every vehicle in current inventory gets one event and then one hold row per
                 ' code. For example, 3 vehicles and 2 codes give 3 vehicle events and 6 inserts.
-                For index As Integer = 0 To dtvVehicles.Rows.Count - 1
-                    Dim vehicleID As Integer = dtvVehicles.Rows(index).Item("fdVehicleID")
+                For index As Integer = 0 To dtbVehicles.Rows.Count - 1
+                    Dim vehicleID As Integer = dtbVehicles.Rows(index).Item("fdVehicleID")
                     'log individual vehicle holdCode add event
                     Dim vehicleEventID As Integer = Vehicle.LogEvent(EnumEvent.Vehicle_HoldCode_Added, vehicleID, userID)
                     'apply hold to vehicle
@@ -249,10 +249,10 @@ Partial Public Class Location
     ''' a created location stays even if the dealer link fails.
     ''' </summary>
     Public Function NewCustomerLocationWithExistenceCheck(ByVal strLocationName As String, ByVal strAddress As String, ByVal strCity As String, ByVal strState As String, ByVal strZipCode As String, ByVal strCountry As String, Optional ByVal intManufacturerID As Integer = 0, Optional ByVal strDealerCode As String = Nothing) As Long
-        Dim lngLocationID As Integer = DA.Location.LocationIDFetchByName(strLocationName)
+        Dim intLocationID As Integer = DA.Location.LocationIDFetchByName(strLocationName)
 
-        If lngLocationID = 0 Then
-            lngLocationID = NewLocation(strLocationName, "", 0, "", "", "", "", "", _
+        If intLocationID = 0 Then
+            intLocationID = NewLocation(strLocationName, "", 0, "", "", "", "", "", _
                         IIf(strAddress Is Nothing, "", strAddress), _
                         IIf(strCity Is Nothing, "", strCity), _
                         IIf(strState Is Nothing, "", strState), _
@@ -264,10 +264,10 @@ Partial Public Class Location
         ' This needs both a positive manufacturer and a dealer code that is not Nothing, and an
         ' empty string still counts as a code.
         If intManufacturerID > 0 And strDealerCode IsNot Nothing Then
-            InsertUpdateDealerManufacturer(lngLocationID, intManufacturerID, strDealerCode)
+            InsertUpdateDealerManufacturer(intLocationID, intManufacturerID, strDealerCode)
         End If
 
-        Return lngLocationID
+        Return intLocationID
     End Function
 
     ''' <summary>

@@ -188,8 +188,8 @@ Partial Public Class ParkZoneRowBay
 		' Throws before reading when the ParkZoneRowBay table is absent. intRowIndex must be a
 		' valid row of that table.
 		If dstSource.Tables.Contains("ParkZoneRowBay") = False Then Throw New InvalidOperationException("Incorrect Table configuration.")
-		Dim objRowParent As DataRow = dstSource.Tables("ParkZoneRowBay").Rows(intRowIndex)
-		With objRowParent
+		Dim drwRowBay As DataRow = dstSource.Tables("ParkZoneRowBay").Rows(intRowIndex)
+		With drwRowBay
 			m_intParkZoneRowBayID = If(.Item("fdParkZoneRowBayID"), Nothing)
 			m_strBay = .Item("fdBay").ToString()
 			' A null vehicle location becomes 0, which IsEmpty and IsAbleToAcceptVehicle read
@@ -209,13 +209,13 @@ Partial Public Class ParkZoneRowBay
 			If IsNothing(objParkZoneRow) Then
 				m_objParkZoneRow = New ParkZoneRow
 				With m_objParkZoneRow
-					.ID = objRowParent.Item("fdParkZoneRowID")
-					.Name = objRowParent.Item("fdRow").ToString
+					.ID = drwRowBay.Item("fdParkZoneRowID")
+					.Name = drwRowBay.Item("fdRow").ToString
 					.ParkZone = New ParkZone
-					.ParkZone.ID = objRowParent.Item("fdParkZoneID")
-					.TypeID = objRowParent.Item("fdParkZoneRowTypeID")
-					.Type = objRowParent.Item("fdParkZoneRowTypeDescription")
-					.LoadID = Val(objRowParent.Item("fdLoadID").ToString())
+					.ParkZone.ID = drwRowBay.Item("fdParkZoneID")
+					.TypeID = drwRowBay.Item("fdParkZoneRowTypeID")
+					.Type = drwRowBay.Item("fdParkZoneRowTypeDescription")
+					.LoadID = Val(drwRowBay.Item("fdLoadID").ToString())
 				End With
 			Else
 				m_objParkZoneRow = objParkZoneRow

@@ -46,7 +46,6 @@ Public Class RemarketedVehicle
             Dim intRemarketedVehicleDetailID As Integer
             Dim intAgencyID As Integer = 0
             Dim decMetalRate As Decimal
-            Dim intResult As Integer
             Dim intRemarketedVehicleRateID As Integer
             Dim DR As DataRow
             Dim dtrVehicleID As SqlClient.SqlDataReader
@@ -121,7 +120,7 @@ Public Class RemarketedVehicle
             ' ambient transaction from the caller is joined.
             Using objTransactionScope As New TxScope(TransactionScopeOption.Required)
                 'Update Vehicle Detail
-                intResult = DA.RemarketedVehicle.InsertRemarketedVehicleDetail(intVehicleID, intLocationID, strInspector, dteArrivalDate, strBodyStyle, strExteriorColor, strInteriorColor, intAgencyID, strLicenseNumber, intOdometer, blnOdometerKilometers, blnOdometerDigital, blnOdometerManual, blnOdometerInoperable, blnOdometerRepaired, blnOdometerReplaced, strOdometerNotes, blnInteriorLeather, blnInteriorCloth, blnInteriorVinyl, blnKeysRemote, blnKeysTrunk, blnKeysIgnition, _
+                intRemarketedVehicleDetailID = DA.RemarketedVehicle.InsertRemarketedVehicleDetail(intVehicleID, intLocationID, strInspector, dteArrivalDate, strBodyStyle, strExteriorColor, strInteriorColor, intAgencyID, strLicenseNumber, intOdometer, blnOdometerKilometers, blnOdometerDigital, blnOdometerManual, blnOdometerInoperable, blnOdometerRepaired, blnOdometerReplaced, strOdometerNotes, blnInteriorLeather, blnInteriorCloth, blnInteriorVinyl, blnKeysRemote, blnKeysTrunk, blnKeysIgnition, _
                                 strEngineCylinders, strEngineSize, blnEngineFuelGas, blnEngineFuelDiesel, blnEngineFuelFlex, blnEngineFuelNaturalGas, blnEngineFuelElectric, blnEngineFuelTurbo, _
                                 blnSmog49, blnSmog50, blnSmogCA, blnTransmissionAuto, _
                                 blnTransmission3Speed, blnTransmission4Speed, blnTransmission5Speed, blnTransmission6Speed, blnTransmissionAWD, blnTransmission4WD, _
@@ -160,7 +159,7 @@ Public Class RemarketedVehicle
                         ' fdRemarketedVehicleComponentID, so the two expect differently shaped
                         ' data sets. The rate ID comes from each row, not from the rate looked up
                         ' before the scope.
-                        DA.RemarketedVehicle.InsertRemarketedVehicleComponentDetail(intResult, _
+                        DA.RemarketedVehicle.InsertRemarketedVehicleComponentDetail(intRemarketedVehicleDetailID, _
                                                                 DR("fdComponentID"), _
                                                                 DR("fdDamage"), _
                                                                 DR("fdOperation"), _
@@ -183,7 +182,7 @@ Public Class RemarketedVehicle
 
             End Using
 
-            Return intResult
+            Return intRemarketedVehicleDetailID
 
         End Function
 
@@ -221,7 +220,7 @@ Public Class RemarketedVehicle
 
             ' Detail update, component saves and history entry must all succeed before Complete is
             ' reached.
-            Using TxScope As New TxScope(TransactionScopeOption.Required)
+            Using objTransactionScope As New TxScope(TransactionScopeOption.Required)
 
 
                 'Update Vehicle Detail
@@ -282,7 +281,7 @@ Public Class RemarketedVehicle
 
                 ' An exception in the detail update, the component saves or the history insert
                 ' skips this call.
-                TxScope.Complete()
+                objTransactionScope.Complete()
 
             End Using
 
@@ -321,12 +320,12 @@ Public Class RemarketedVehicle
                 ByVal blnOtherDefoggerRear As Boolean, ByVal blnOtherAirbagFront As Boolean, _
                 ByVal blnOtherAirbagSide As Boolean, ByVal blnOtherSpareTire As Boolean, ByVal blnOtherABS As Boolean, ByVal blnOtherTowPackage As Boolean, ByVal intRemarketedVehicleStatusID As Integer, ByVal intYear As Integer, ByVal dstComponents As DataSet, intUserID As Integer, intOldStatusID As Integer) As Integer
 
-            Dim Result As Integer
+            Dim intRemarketedVehicleDetailID As Integer
 
-            Using TxScope As New TxScope(TransactionScopeOption.Required)
+            Using objTransactionScope As New TxScope(TransactionScopeOption.Required)
 
                 'Update Vehicle Detail
-                Result = DA.RemarketedVehicle.InsertRemarketedVehicleDetail(intVehicleID,
+                intRemarketedVehicleDetailID = DA.RemarketedVehicle.InsertRemarketedVehicleDetail(intVehicleID,
                                                          intLocationID,
                                                          strInspector,
                                                          dteArrivalDate, strBodyStyle,
@@ -373,7 +372,7 @@ Public Class RemarketedVehicle
 
 
                 'update components (existing components are updates like in Vehiclemake/model/year
-                SaveComponents(dstComponents, Result)
+                SaveComponents(dstComponents, intRemarketedVehicleDetailID)
 
                 ' This compares against the old status passed by the caller. A caller that passes
                 ' the same value as the new status records no history for the new detail.
@@ -381,11 +380,11 @@ Public Class RemarketedVehicle
                     DA.RemarketedVehicleStatus.HistoryInsert(intVehicleID, intRemarketedVehicleStatusID, intUserID)
                 End If
 
-                TxScope.Complete()
+                objTransactionScope.Complete()
 
             End Using
 
-            Return Result
+            Return intRemarketedVehicleDetailID
 
         End Function
 

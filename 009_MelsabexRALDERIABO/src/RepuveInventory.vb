@@ -37,13 +37,13 @@ Public Class RepuveInventory
 
         Dim intWebSource As Integer = EventSource.FetchID("WebSite")
         Dim intTagInventoryID As Integer
-        Dim intStatucID As Integer
+        Dim intStatusID As Integer
 
         Using scope As New TxScope(TransactionScopeOption.Required)
             For i As Integer = 0 To lstRepuveInventory.Count - 1
                 intTagInventoryID = lstRepuveInventory(i).TagInventoryID
-                intStatucID = lstRepuveInventory(i).StatusID
-                RFIDVehicle.LogTagStatus(intTagInventoryID, intStatucID, 0, "", "", intWebSource, 0, 0, intUserID)
+                intStatusID = lstRepuveInventory(i).StatusID
+                RFIDVehicle.LogTagStatus(intTagInventoryID, intStatusID, 0, "", "", intWebSource, 0, 0, intUserID)
             Next
             scope.Complete()
         End Using

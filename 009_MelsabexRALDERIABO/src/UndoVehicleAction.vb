@@ -96,8 +96,8 @@ Public Class UndoVehicleAction
     ''' </summary>
     Public Function IsValidated(ByRef dstVehicleEvents As DataSet, ByVal intAction As EnumUndoType) As Boolean
 
-        Dim intActionModified As Integer = 0
-        Dim blnSucceedInvoiced As Boolean = False
+        Dim intRowsChecked As Integer = 0
+        Dim blnIsValidated As Boolean = False
         ' Runs before the action match, so an invoiced event is always reported, even for an
         ' undo type that would also fail matching.
         Using sdrOutstandingInvoice As SqlClient.SqlDataReader = AccountingTransaction.FetchByVehicleEventID(CInt(dstVehicleEvents.Tables(0).Rows(0).Item("fdVehicleEventID")), ResultSetType.DataReader)
@@ -111,7 +111,7 @@ Public Class UndoVehicleAction
 
             Dim intEventType As Integer = CInt(dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID"))
 
-            blnSucceedInvoiced = intEventType = EnumVehicleEventType.Title_Checked_Out OrElse _
+            blnIsValidated = intEventType = EnumVehicleEventType.Title_Checked_Out OrElse _
                                  intEventType = EnumVehicleEventType.TitleApplicationPrepared
 
         ElseIf intAction = EnumUndoType.UndoPrepared Or intAction = EnumUndoType.UndoPreparedReverted Then
@@ -121,16 +121,16 @@ Public Class UndoVehicleAction
             For Each dtRow As DataRow In dstVehicleEvents.Tables(0).Rows
                 If intAction = EnumUndoType.UndoPrepared Then
                     If dtRow.Item("fdEventID") = EnumVehicleEventType.Title_Prepared_for_Clerk Then
-                        blnSucceedInvoiced = True
+                        blnIsValidated = True
                         Exit For
                     End If
                 ElseIf intAction = EnumUndoType.UndoPreparedReverted AndAlso dtRow.Item("fdEventID") = EnumVehicleEventType.TitleApplicationPrepared_Reverted Then
-                    blnSucceedInvoiced = True
+                    blnIsValidated = True
                     Exit For
                 End If
 
-                intActionModified += 1
-                If intActionModified = 2 Then
+                intRowsChecked += 1
+                If intRowsChecked = 2 Then
                     Exit For
                 End If
             Next
@@ -138,54 +138,54 @@ Public Class UndoVehicleAction
         ElseIf intAction = EnumUndoType.UndoReturnTitle Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.Titled Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
 
         ElseIf intAction = EnumUndoType.UndoTitlePrep Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.Title_Sign_off_by_LC Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
 
         ElseIf intAction = EnumUndoType.UndoSendTitle Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.DF_NT_Identified Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
 
         ElseIf intAction = EnumUndoType.UndoRevokedTake Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.DF_NT_Destroyed Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
         ElseIf intAction = EnumUndoType.UndoDeclineTitle Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.Returned_from_State Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
 
         ElseIf intAction = EnumUndoType.UndoPickupTitle Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.Title_Sent_to_State Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
         ElseIf intAction = EnumUndoType.UndoReturnFromStateTitle Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.Title_Picked_up Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
         ElseIf intAction = EnumUndoType.UndoTitlePrepRevert Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.DFNT_RecordedToMoveToDestroy Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
         ElseIf intAction = EnumUndoType.UndoTitleDestruction Then
 
             If dstVehicleEvents.Tables(0).Rows(0).Item("fdEventID") = EnumVehicleEventType.DFNT_Destroyed Then
-                blnSucceedInvoiced = True
+                blnIsValidated = True
             End If
         End If
-        Return blnSucceedInvoiced
+        Return blnIsValidated
     End Function
 
 End Class

@@ -641,21 +641,21 @@ Public Class Vehicle
 
         'Add the vehicle detail to the VIN master table  
         'Get intVehicleID       
-        Dim lngVehicleID As Integer
+        Dim intVehicleID As Integer
 
         Using scope As New TxScope(TransactionScopeOption.Required)
 
-            lngVehicleID = RALDERIA.DA.Vehicle.Update(strVIN, blnSold, blnActive, _
+            intVehicleID = RALDERIA.DA.Vehicle.Update(strVIN, blnSold, blnActive, _
                          strComment, strHologramNumber, "", "", "", strManufacturerRouteCode, intDealerID, _
                          strManufacturerRouteCode2, strOrderNumber, strSequenceNumber, dtmPlannedProduction, intMarketID, intFleetID, dealerNotes)
 
             'Add the ID into event table
-            out_intVehicleEventID = LogEvent(EnumEvent.VOpSt, lngVehicleID, intUserID)
+            out_intVehicleEventID = LogEvent(EnumEvent.VOpSt, intVehicleID, intUserID)
             scope.Complete()
 
         End Using
 
-        Return lngVehicleID
+        Return intVehicleID
 
     End Function
     ''' <summary>
@@ -1842,7 +1842,7 @@ Public Class Vehicle
 
             intDealerID = objLocation.TranslateDealerCode(intManufacturerID, strDealerCode)
 
-            Dim enLtype As EnumLocationType
+            Dim enmLocationType As EnumLocationType
             Dim intShipToLocationID As Integer = 0
 
             ' strUseAlternateDeliveryAddress must not be Nothing. Or evaluates both sides, so Trim
@@ -1851,7 +1851,7 @@ Public Class Vehicle
                 intShipToLocationID = intDealerID
             Else
 
-                enLtype = EnumLocationType.DESTINATION 'CA_ALT LOCATION TYPE
+                enmLocationType = EnumLocationType.DESTINATION 'CA_ALT LOCATION TYPE
 
                 If strLocationName Is Nothing OrElse strLocationName.Length = 0 Then
                     Return AllocateResult.BAD_LOCATION_NAME
@@ -1861,9 +1861,9 @@ Public Class Vehicle
                 If strUseAlternateDeliveryAddress = "Y" Or strUseAlternateDeliveryAddress = "B" Then
                     Select Case strUseAlternateDeliveryAddress
                         Case "B"
-                            enLtype = EnumLocationType.CUSTOM_TRAIL_DELIVERY_ADDRESS 'CA_ALT LOCATION TYPE
+                            enmLocationType = EnumLocationType.CUSTOM_TRAIL_DELIVERY_ADDRESS 'CA_ALT LOCATION TYPE
                         Case "Y"
-                            enLtype = EnumLocationType.DESTINATION
+                            enmLocationType = EnumLocationType.DESTINATION
                     End Select
                     If strAlternateDealerCode Is Nothing OrElse strAlternateDealerCode.Length = 0 Then
                         Return AllocateResult.BAD_DEALER_CODE
@@ -1885,7 +1885,7 @@ Public Class Vehicle
                     If intShipToLocationID = 0 Then
                         ' The new location takes strLocationName, while the lookup above searched
                         ' by ShipToName and address.
-                        intShipToLocationID = objLocation.NewLocation(strLocationName, String.Empty, Nothing, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, strAddress, strCity, strState, strZipCode, String.Empty, enLtype, True, False, False, PhoneNumber, String.Empty, ContactName, False, False, 0, 0, "", 0, True, 0, 0)
+                        intShipToLocationID = objLocation.NewLocation(strLocationName, String.Empty, Nothing, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, strAddress, strCity, strState, strZipCode, String.Empty, enmLocationType, True, False, False, PhoneNumber, String.Empty, ContactName, False, False, 0, 0, "", 0, True, 0, 0)
                     Else
                         'added 2/28/2010 when using alternate location to updated the address
                         If strUseAlternateDeliveryAddress = "Y" Then
@@ -2310,18 +2310,18 @@ Public Class Vehicle
     ''' This is the string form. VB string comparison treats Nothing as equal to "", so both print
     ''' as "&lt;null&gt;".
     ''' </summary>
-    Private Function GetIntValueChangedString(ByVal strName As String, ByVal strOldValue As String, ByVal strNewValue As String, Optional ByVal intNullValue As String = "") As String
+    Private Function GetIntValueChangedString(ByVal strName As String, ByVal strOldValue As String, ByVal strNewValue As String, Optional ByVal strNullValue As String = "") As String
 
         If strOldValue = strNewValue Then Return ""
 
         Dim strReturn As String = strName & " changed from "
-        If strOldValue = intNullValue Then
+        If strOldValue = strNullValue Then
             strReturn += "<null>"
         Else
             strReturn += strOldValue
         End If
         strReturn += " to "
-        If strNewValue = intNullValue Then
+        If strNewValue = strNullValue Then
             strReturn += "<null>"
         Else
             strReturn += strNewValue
@@ -2522,7 +2522,7 @@ Public Class Vehicle
 
         Dim rdrVehicle As SqlDataReader
         Dim strWholeVIN As String
-        Dim intCurrentCrId As Integer
+        Dim intCurrentCarrierID As Integer
         Dim strCurrentDateTime As String
         Dim strChangeString As String
         Dim intCarrierEventID As Integer
@@ -2538,7 +2538,7 @@ Public Class Vehicle
             End If
 
             strWholeVIN = rdrVehicle("fdWholeVIN")
-            intCurrentCrId = DeNullLong(rdrVehicle("fdCarrierID"), 0)
+            intCurrentCarrierID = DeNullLong(rdrVehicle("fdCarrierID"), 0)
             strCurrentDateTime = rdrVehicle("fdEventDate")
 
             'translate incoming data to consistent values (nothing missing)
@@ -2548,10 +2548,10 @@ Public Class Vehicle
             End If
 
             'Re-process results
-            strChangeString = GetIntValueChangedString("CarrierID", intCurrentCrId, intCarrierID) & " ; EventDate" & strCurrentDateTime & " : " & strEventDate
+            strChangeString = GetIntValueChangedString("CarrierID", intCurrentCarrierID, intCarrierID) & " ; EventDate" & strCurrentDateTime & " : " & strEventDate
 
             'Store carrier info in audit table and return event id
-            If intCarrierID <> intCurrentCrId AndAlso intCarrierID > 0 Then
+            If intCarrierID <> intCurrentCarrierID AndAlso intCarrierID > 0 Then
 
                 'Add the carrier info into current carrier table
 
@@ -2566,7 +2566,7 @@ Public Class Vehicle
 
 
                     RALDERIA.DA.VehicleCarrier.Insert(intVehicleID, intCarrierEventID, _
-                        intCarrierID, intCurrentCrId, intTransportationModeID)
+                        intCarrierID, intCurrentCarrierID, intTransportationModeID)
 
                     scope.Complete()
 
@@ -2605,7 +2605,7 @@ Public Class Vehicle
         ' vehicle's current location and an empty carrier row are written in one TxScope.
         Dim rdrVehicle As SqlDataReader
         Dim strWholeVIN As String
-        Dim intCurrentCrId As Integer
+        Dim intCurrentCarrierID As Integer
         Dim strCurrentDateTime As String
         Dim strChangeString As String
         Dim intCarrierEventID As Integer
@@ -2619,7 +2619,7 @@ Public Class Vehicle
             End If
 
             strWholeVIN = rdrVehicle("fdWholeVIN")
-            intCurrentCrId = DeNullLong(rdrVehicle("fdCarrierID"), 0)
+            intCurrentCarrierID = DeNullLong(rdrVehicle("fdCarrierID"), 0)
             strCurrentDateTime = rdrVehicle("fdEventDate")
 
             'translate incoming data to consistent values (nothing missing)
@@ -2629,12 +2629,12 @@ Public Class Vehicle
             End If
 
             'Re-process results
-            strChangeString = GetIntValueChangedString("CarrierID", intCurrentCrId, 0) & " ; EventDate" & strCurrentDateTime & " : " & strEventDate
+            strChangeString = GetIntValueChangedString("CarrierID", intCurrentCarrierID, 0) & " ; EventDate" & strCurrentDateTime & " : " & strEventDate
 
             intLocationID = VehicleLocation.GetCurrentLocationIDByVehicleID(intVehicleID)
 
             'Store carrier info in audit table and return event id
-            If intCurrentCrId <> 0 Then
+            If intCurrentCarrierID <> 0 Then
 
                 'Add the carrier info into current carrier table
 
