@@ -169,8 +169,6 @@ Public Class ClaimsEDI
     ''' </summary>
     Private Function GetPartNumberID(ByVal intCustomerID As Integer, ByVal strPartNumber As String, ByVal strPartDescription As String) As Integer
 
-        Dim intPartNumberID As Integer
-
         Dim dstPartNumber As DataSet
 
         If strPartNumber = "" Then
@@ -193,9 +191,7 @@ Public Class ClaimsEDI
 
         Dim clsClaims As New Claims()
 
-        intPartNumberID = clsClaims.PartNumberInsert(intCustomerID, strPartNumber, strPartDescription)
-
-        Return intPartNumberID
+        Return clsClaims.PartNumberInsert(intCustomerID, strPartNumber, strPartDescription)
 
     End Function
 
@@ -204,8 +200,6 @@ Public Class ClaimsEDI
     ''' code gives 0.
     ''' </summary>
     Private Function GetLaborID(ByVal intCustomerID As Integer, ByVal strLaborCode As String, ByVal strLaborDescription As String) As Integer
-
-        Dim intLaborID As Integer
 
         Dim dstLabor As DataSet
 
@@ -229,9 +223,7 @@ Public Class ClaimsEDI
 
         Dim clsClaims As New Claims()
 
-        intLaborID = clsClaims.LaborInsert(intCustomerID, strLaborCode, strLaborDescription)
-
-        Return intLaborID
+        Return clsClaims.LaborInsert(intCustomerID, strLaborCode, strLaborDescription)
 
     End Function
 

@@ -399,17 +399,12 @@ Public Class Vehicle
 
     Public Shared Function LogEvent(ByVal intEventID As EnumEvent, ByVal intVehicleID As Integer, ByVal intUserID As Integer, Optional ByVal intShift As Integer = 0, Optional ByVal strWorkDate As String = "", Optional ByVal strOperator As String = "", Optional ByVal strDriver As String = "", Optional ByVal strComment As String = "", Optional ByVal intLocationID As Integer = 0, Optional ByVal intEventSourceID As Integer = 0, Optional ByVal intEventSourceRecordID As Integer = 0, Optional ByVal strEventDate As String = "") As Long
 
-        Dim lngVehicleEventID As Long
-
         ' A blank work date becomes Now, formatted as a string in the current culture. The result
         ' is a Long, and callers here store it in an Integer.
-        lngVehicleEventID = VehicleEvent.Insert(intVehicleID, intEventID, _
+        Return VehicleEvent.Insert(intVehicleID, intEventID, _
                         CStr(IIf(Len(strWorkDate) = 0, Now, strWorkDate)), intShift, intUserID, _
                     strOperator, strDriver, intEventSourceRecordID, strEventDate, _
                     intEventSourceID, strComment, intLocationID)
-
-
-        Return lngVehicleEventID
 
     End Function
 
