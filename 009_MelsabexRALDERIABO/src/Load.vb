@@ -905,7 +905,7 @@ Public Class Load
                         ' Only dummy loads take each vehicle off the load before departing it. On
                         ' other loads the vehicle keeps its load link after departure. The current
                         ' time, held as a string, is used as the end date.
-                        objLoad.RemoveVehicleFromLoad(drwVehicleInLoad("fdVehicleID"), lngLoadID, lngUserID, strWorkDate, strOperator, CStr(strNowDate))
+                        objLoad.RemoveVehicleFromLoad(drwVehicleInLoad("fdVehicleID"), lngLoadID, lngUserID, strWorkDate, strOperator, strNowDate)
                     End If
 
                     'Depart Vehicle
