@@ -127,9 +127,9 @@ Public Class CasperWebService : Inherits WebService
                     strDataFilePath = dfdDataFileDir & System.IO.Path.DirectorySeparatorChar & strDataFileName
                 End While
                 lstWrittenFiles.Add(strDataFilePath)
-                Using fr As TextWriter = File.CreateText(strDataFilePath)
-                    fr.Write(dfrDataFileRow("fdContent"))
-                    fr.Close()
+                Using objWriter As TextWriter = File.CreateText(strDataFilePath)
+                    objWriter.Write(dfrDataFileRow("fdContent"))
+                    objWriter.Close()
                 End Using
             Next
 

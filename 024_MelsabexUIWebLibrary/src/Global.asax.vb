@@ -73,9 +73,9 @@ Public Class [Global]
 
     Sub HandleException(ByRef ex As System.Exception, ByVal SendMail As Boolean, Optional ByVal strErrorNotificationList As String = "")
         Dim er As New Melsabex.EnterpriseOptions.Library.SysError(ex)
-        Dim ErrorNotificationList As String = ""
+        Dim strSessionID As String = ""
 
-        er.Log("Global.asax", "System", Nothing, "", "", SendMail, ErrorNotificationList)
+        er.Log("Global.asax", "System", Nothing, "", "", SendMail, strSessionID)
     End Sub
 
 End Class

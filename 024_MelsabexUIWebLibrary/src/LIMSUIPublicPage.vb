@@ -44,10 +44,10 @@ Partial Public Class LIMSUIPublicPage
 
     Protected Sub HandleException(ByRef ex As System.Exception, ByVal SendMail As Boolean, Optional ByVal ErrorNotificationList As String = "")
         Dim er As New Melsabex.EnterpriseOptions.Library.SysError(ex)
-        Dim strDescription As String = ""
-        Dim strActionCode As String = ""
+        Dim strLoginName As String = ""
+        Dim strSessionID As String = ""
 
-        er.Log(ApplicationCode, strDescription, Me, ErrorLogPath, IIf(String.IsNullOrEmpty(ErrorNotificationList), Me.ErrorNotificationList, ErrorNotificationList), SendMail, strActionCode)
+        er.Log(ApplicationCode, strLoginName, Me, ErrorLogPath, IIf(String.IsNullOrEmpty(ErrorNotificationList), Me.ErrorNotificationList, ErrorNotificationList), SendMail, strSessionID)
         MsgBox(ex.Message & "vbCrLf vbCrLf If you need help, please contact our Help Desk at 555-555-0100 ext. 100", MsgBoxStyle.Critical, ApplicationCode, False)
     End Sub
 

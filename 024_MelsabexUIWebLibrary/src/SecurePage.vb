@@ -390,7 +390,7 @@ Public Class SecurePage : Inherits ViewStatePage
 
     Public Overridable Overloads Sub HandleException(ByRef ex As Exception, ByVal SendMail As Boolean, ByVal strErrorNotificationList As String)
         'Objects
-        Dim error1 As New Melsabex.EnterpriseOptions.Library.SysError(ex)
+        Dim objSysError As New Melsabex.EnterpriseOptions.Library.SysError(ex)
         Dim strEmployeeName As String
 
         'First, get the login information such as the username.
@@ -408,7 +408,7 @@ Public Class SecurePage : Inherits ViewStatePage
         End If
 
         'Log the error.
-        error1.Log(ApplicationCode, strEmployeeName, Me, LogPath, IIf(String.IsNullOrEmpty(strErrorNotificationList), ErrorNotificationList, strErrorNotificationList), SendMail, strLogonSession)
+        objSysError.Log(ApplicationCode, strEmployeeName, Me, LogPath, IIf(String.IsNullOrEmpty(strErrorNotificationList), ErrorNotificationList, strErrorNotificationList), SendMail, strLogonSession)
         MsgBox(ex.Message() & "vbCrLf vbCrLf vbCrLfIf you need help, please contact our Help Desk at 555-555-0100 ext. 100", vbCritical, ApplicationCode)
         If Not IsNothing(ex.InnerException) Then HandleException(ex.InnerException, SendMail, strErrorNotificationList)
     End Sub
@@ -481,14 +481,14 @@ Public Class SecurePage : Inherits ViewStatePage
     End Function
 
     Public Function FetchPersistedDataSet(ByVal strKey As String) As DataSet
-        Dim dsd As New DataSet
+        Dim dstData As New DataSet
         Dim filepath As String
         filepath = Config.GetConfig("MELSABEX/Melsabex.Enterprise", "DataSetFilePath", False)
         strKey = strKey.Replace("/", "").Replace(" ", "")
 
         If System.IO.File.Exists(filepath & strKey) Then
-            dsd.ReadXml(filepath & strKey)
-            Return dsd
+            dstData.ReadXml(filepath & strKey)
+            Return dstData
         Else
             Return Nothing
         End If

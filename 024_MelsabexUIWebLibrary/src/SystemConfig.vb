@@ -14,13 +14,13 @@ Public Class SystemConfig
     Private ApplicationID As Integer = 2
 
     Public Function ApplicationSetting(ByVal SettingName As String) As String
-        Dim ht As New Hashtable, d As New Data.SqlData
+        Dim ht As New Hashtable, objSqlData As New Data.SqlData
         Try
             If ApplicationSettings.Count = 0 Then
                 Dim sdr As System.Data.SqlClient.SqlDataReader = Nothing
                 Try
                     ht.Add("@applicationID", ApplicationID)
-                    sdr = d.GetDataReader("SecurityBase", "GetApplicationSettings", ht, CommandType.StoredProcedure)
+                    sdr = objSqlData.GetDataReader("SecurityBase", "GetApplicationSettings", ht, CommandType.StoredProcedure)
                     While sdr.Read
                         ApplicationSettings.Add(sdr("name").ToString, sdr("value").ToString)
                     End While
