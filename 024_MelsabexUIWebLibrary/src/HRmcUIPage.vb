@@ -248,7 +248,6 @@ Protected Overrides Sub VisitorRequiresAuthentication(ByVal sessionTimedOut As B
         ' create a cookie based on the session
         ' set the cookie domain to the host
         Response.Cookies("MelsabexLogonSession").Value = sessionId.ToString("B").ToUpper
-        Dim sessionCookie As String = sessionId.ToString("B").ToUpper
         Response.Cookies("MelsabexLogonSession").Domain = hostDomain
 
         Dim melsabexCookie As New HttpCookie("Melsabex")
@@ -276,10 +275,8 @@ Protected Overrides Sub VisitorRequiresAuthentication(ByVal sessionTimedOut As B
 End Sub
 
 Private Function GetIP4Address() As String
-    Dim strIP4Address As String = String.Empty
     Dim strIPHost As String = Net.Dns.GetHostName
-    strIP4Address = Net.Dns.GetHostByName(strIPHost).AddressList(0).ToString
-    Return strIP4Address
+    Return Net.Dns.GetHostByName(strIPHost).AddressList(0).ToString
 End Function
 
 Private Function ValidateSession(ByVal sessionId As Guid) As MelsabexPrincipal
@@ -291,9 +288,7 @@ Private Function ValidateSession(ByVal sessionId As Guid) As MelsabexPrincipal
     End If
 
     ' add the principal to the Page context
-    Dim melsabexUser As New MelsabexPrincipal(melsabexIdent)
-
-    Return melsabexUser
+    Return New MelsabexPrincipal(melsabexIdent)
 
 End Function
 

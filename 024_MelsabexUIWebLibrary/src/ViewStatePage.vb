@@ -93,9 +93,7 @@ Public Class ViewStatePage
                 objReader = New StreamReader(Me.ViewStateFullFileName)
 
                 Dim objFomatter As LosFormatter = New LosFormatter
-                Dim objState As Object = objFomatter.Deserialize(objReader.ReadToEnd)
-
-                Return objState
+                Return objFomatter.Deserialize(objReader.ReadToEnd)
             Else
                 Return MyBase.LoadPageStateFromPersistenceMedium
             End If
