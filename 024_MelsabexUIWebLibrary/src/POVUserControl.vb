@@ -11,7 +11,7 @@ Public Class POVUserControl
 
     Public ReadOnly Property BasePath() As String
         Get
-            Return Melsabex.Library.Config.AppSettingsEx("POV_link", False).ToString()
+            Return Melsabex.Library.Config.AppSettingsEx("POV_link", False)
         End Get
     End Property
 

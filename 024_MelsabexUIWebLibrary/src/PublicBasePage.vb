@@ -122,12 +122,12 @@ Public Class PublicBasePage
             Dim objCookie As HttpCookie = Request.Cookies("Melsabex")
             If Not objCookie Is Nothing Then
                 m_lngUserID = CLng(objCookie.Item("UserID"))
-                m_strLoginName = CStr(objCookie.Item("LoginName"))
+                m_strLoginName = objCookie.Item("LoginName")
             End If
 
             objCookie = Request.Cookies("Browser")
             If Not objCookie Is Nothing Then
-                m_strBrowserName = CStr(objCookie.Item("Name"))
+                m_strBrowserName = objCookie.Item("Name")
                 m_dblBrowserVersion = Val(objCookie.Item("Version"))
             Else
                 DetectBrowser()
@@ -208,7 +208,7 @@ Public Class PublicBasePage
         If BrowserName = "IE" And Me.Page.IsPostBack Then
             MsgBox(ex.Message & vbCrLf & vbCrLf & " If you need help, please contact our Help Desk at 555-0100 ext. 100", MsgBoxStyle.Critical, ApplicationCode)
         End If
-        objException.Log("Security", Request, Config.AppSettings("ERROR_LOG_PATH", False).ToString, SendMail, ErrorNotificationList)
+        objException.Log("Security", Request, Config.AppSettings("ERROR_LOG_PATH", False), SendMail, ErrorNotificationList)
     End Sub
 
     Protected Sub HideButton(ByRef objButton As Button)

@@ -15,7 +15,7 @@ Public Class RALDERIAUserControl
 
     Public ReadOnly Property BasePath() As String
         Get
-            Return Config.AppSettingsEx("RALDERIA_link", False).ToString
+            Return Config.AppSettingsEx("RALDERIA_link", False)
         End Get
     End Property
 End Class

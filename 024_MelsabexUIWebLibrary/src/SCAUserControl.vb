@@ -12,7 +12,7 @@ Public Class SCAUserControl
 
     Public ReadOnly Property BasePath() As String
         Get
-            Return AppSettingsEx("SCA_link", False).ToString
+            Return AppSettingsEx("SCA_link", False)
         End Get
     End Property
 
