@@ -49,7 +49,7 @@ Public Class CustomerOptionBillRate
             ByVal intLocationID As Integer, _
             ByVal intVINModelNameID As Integer, _
             ByVal intCustomerOptionActionID As Integer, _
-            ByVal intStandardHours As Double, _
+            ByVal dblStandardHours As Double, _
             ByVal strBeginDate As String, _
             ByVal intCurrencyID As Integer, _
             Optional ByVal strEndDate As String = "", _
@@ -62,7 +62,7 @@ Public Class CustomerOptionBillRate
             .Add("@CustomerOptionActionID", intCustomerOptionActionID)
             ' A currency ID of 0 is replaced with 1; for example, 0 sends 1 and 3 sends 3.
             .Add("@CurrencyID", IIf(intCurrencyID = 0, 1, intCurrencyID))
-            .Add("@StandardHours", intStandardHours)
+            .Add("@StandardHours", dblStandardHours)
             .Add("@BeginDate", strBeginDate)
             ' strEndDate must not be Nothing, since Trim is called on it. An empty or
             ' whitespace-only value such as "  " is sent as DBNull. IIf evaluates both
@@ -88,7 +88,7 @@ Public Class CustomerOptionBillRate
             ByVal intLocationID As Integer, _
             ByVal intVINModelNameID As Integer, _
             ByVal intCustomerOptionActionID As Integer, _
-            ByVal intStandardHours As Double, _
+            ByVal dblStandardHours As Double, _
             ByVal strBeginDate As String, _
             ByVal intCurrencyID As Integer, _
             Optional ByVal strEndDate As String = "", _
@@ -100,7 +100,7 @@ Public Class CustomerOptionBillRate
             .Add("@VINModelNameID", intVINModelNameID)
             .Add("@CustomerOptionActionID", intCustomerOptionActionID)
             .Add("@CurrencyID", IIf(intCurrencyID = 0, 1, intCurrencyID))
-            .Add("@StandardHours", intStandardHours)
+            .Add("@StandardHours", dblStandardHours)
             .Add("@BeginDate", strBeginDate)
             .Add("@EndDate", IIf(strEndDate.Trim.Length = 0, DBNull.Value, strEndDate))
             .Add("@BillRate", dblBillRate)
@@ -126,7 +126,7 @@ Public Class CustomerOptionBillRate
             ByVal intLocationID As Integer, _
             ByVal intVINModelNameID As Integer, _
             ByVal intCustomerOptionActionID As Integer, _
-            ByVal intStandardHours As Double, _
+            ByVal dblStandardHours As Double, _
             ByVal strBeginDate As String, _
             ByVal intCurrencyID As Integer, _
             Optional ByVal strEndDate As String = "", _
@@ -140,7 +140,7 @@ Public Class CustomerOptionBillRate
             .Add("@VINModelNameID", intVINModelNameID)
             .Add("@CustomerOptionActionID", intCustomerOptionActionID)
             .Add("@CurrencyID", IIf(intCurrencyID = 0, 1, intCurrencyID))
-            .Add("@StandardHours", intStandardHours)
+            .Add("@StandardHours", dblStandardHours)
             .Add("@BeginDate", strBeginDate)
             .Add("@EndDate", IIf(strEndDate.Trim.Length = 0, DBNull.Value, strEndDate))
             .Add("@BillRate", IIf(dblBillRate >= 0, dblBillRate, DBNull.Value))

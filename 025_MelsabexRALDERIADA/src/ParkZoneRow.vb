@@ -305,7 +305,7 @@ Public Class ParkZoneRow
         Return GetData(App_RALDERIA, "spParkZoneRowTypeFetchAll", ht, ResultSetType, CommandType.StoredProcedure)
     End Function
 
-    Public Shared Function FetchAvailableByPrebayRuleID(ByVal intPrebayRuleID As Integer, ByVal dataSet As ResultSetType) As DataSet
+    Public Shared Function FetchAvailableByPrebayRuleID(ByVal intPrebayRuleID As Integer, ByVal ResultSetType As ResultSetType) As DataSet
         Dim ht As New Hashtable
         With ht
             .Add("@PrebayRuleID", intPrebayRuleID)

@@ -122,7 +122,7 @@ Public Class ProductionStatus
 
     End Function
 
-    Public Shared Function VehicleProductionStatusInsert(ByVal intVehicleID As String, ByVal intVehicleEventID As Integer, ByVal lngProductionStatusID As Long, ByVal strProductionStatusDate As String) As Integer
+    Public Shared Function VehicleProductionStatusInsert(ByVal strVehicleID As String, ByVal intVehicleEventID As Integer, ByVal lngProductionStatusID As Long, ByVal strProductionStatusDate As String) As Integer
 
         ' The status ID arrives as a Long while the result is cast with CInt. The status date is
         ' sent as the string given, unparsed, so its format must be one the procedure accepts.
@@ -131,7 +131,7 @@ Public Class ProductionStatus
 
         'set the arguments
         With htParams
-            .Add("@VehicleID", intVehicleID)
+            .Add("@VehicleID", strVehicleID)
             .Add("@VehicleEventID", intVehicleEventID)
             .Add("@ProductionStatusID", lngProductionStatusID)
             .Add("@ProductionStatusDate", strProductionStatusDate)

@@ -13,13 +13,13 @@ Public Class Region
 
    End Function
 
-   Public Shared Function GetRegionsByManufacturerIDList(ByVal intManufacturerIDList As String) As SqlClient.SqlDataReader
+   Public Shared Function GetRegionsByManufacturerIDList(ByVal strManufacturerIDList As String) As SqlClient.SqlDataReader
 
 	  ' The list is a single String sent as one parameter. Its format is whatever
 	  ' spRegionsGetByManufacturerIDList parses.
 	  Dim ht As New Hashtable
 
-	  ht.Add("@ManufacturerIDList", intManufacturerIDList)
+	  ht.Add("@ManufacturerIDList", strManufacturerIDList)
 
 	  Return SqlData.GetDataReader("RALDERIA", "spRegionsGetByManufacturerIDList", ht, CommandType.StoredProcedure)
 

@@ -368,11 +368,11 @@ Public Class RemarketedVehicle
     ''' <summary>
     ''' Same lookup as FetchRejects but keyed on location ID, and it uses a separate procedure.
     ''' </summary>
-    Shared Function FetchRejectsByLocationID(ByVal intLocationID As String, Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader)
+    Shared Function FetchRejectsByLocationID(ByVal strLocationID As String, Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader)
 
         Dim ht As New Hashtable
         With ht
-            .Add("@LocationID", intLocationID)
+            .Add("@LocationID", strLocationID)
         End With
 
         Return SqlData.GetData(APP_EDIFVSCMS2005, "remarketing.spVehicleFetchRejectsByLocationID", ht, ResultSetType, CommandType.StoredProcedure)

@@ -425,10 +425,10 @@ Public Class Reports
 
     End Function
 
-    Public Shared Function ProductionStatusKZAgingDetailReportMultiManufacturerSelect(ByVal intManufacturerIDList As String, ByVal intLocationID As Integer, ByVal intAgeDays As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader)
+    Public Shared Function ProductionStatusKZAgingDetailReportMultiManufacturerSelect(ByVal strManufacturerIDList As String, ByVal intLocationID As Integer, ByVal intAgeDays As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader)
         Dim objHash As New Hashtable
         With objHash
-            .Add("@ManufacturerIDList", intManufacturerIDList)
+            .Add("@ManufacturerIDList", strManufacturerIDList)
             .Add("@LocationID", intLocationID)
             .Add("@Age", intAgeDays)
         End With
@@ -441,10 +441,10 @@ Public Class Reports
     ''' <summary>
     ''' This is the summary counterpart of the multi-manufacturer detail method. It takes no age.
     ''' </summary>
-    Public Shared Function ProductionStatusKZAgingSummaryReportMultiSelectManufacturer(ByVal intManufacturerIDList As String, ByVal intLocationID As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader)
+    Public Shared Function ProductionStatusKZAgingSummaryReportMultiSelectManufacturer(ByVal strManufacturerIDList As String, ByVal intLocationID As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader)
         Dim objHash As New Hashtable
         With objHash
-            .Add("@ManufacturerIDList", intManufacturerIDList)
+            .Add("@ManufacturerIDList", strManufacturerIDList)
             .Add("@LocationID", intLocationID)
 
         End With
@@ -1494,14 +1494,11 @@ Public Class Reports
     End Function
 
 
-    ''' <summary>
-    ''' intManufacturerID is declared as a String and is added as a String.
-    ''' </summary>
-    Public Shared Function CustomerOptionPickList(ByVal intManufacturerID As String) As DataSet
+    Public Shared Function CustomerOptionPickList(ByVal strManufacturerID As String) As DataSet
 
         Dim objHash As New Hashtable
 
-        objHash.Add("@ManufacturerID", intManufacturerID)
+        objHash.Add("@ManufacturerID", strManufacturerID)
 
 
         Return CType(GetData("RALDERIA", "spRPTCustomerOptionPickList", objHash), DataSet)
@@ -1515,14 +1512,14 @@ Public Class Reports
     End Function
 
     ''' <summary>
-    ''' strStartDate and strEndDate are Date values, sent with the time of day.
+    ''' The dates are sent with the time of day.
     ''' </summary>
-    Public Shared Function LocationVolumeReport(ByVal intLocationID As Integer, ByVal strStartDate As Date, ByVal strEndDate As Date) As DataSet
+    Public Shared Function LocationVolumeReport(ByVal intLocationID As Integer, ByVal dteStartDate As Date, ByVal dteEndDate As Date) As DataSet
 
         Dim objHash As New Hashtable
         objHash.Add("@LocationID", intLocationID)
-        objHash.Add("@StartDate", strStartDate)
-        objHash.Add("@EndDate", strEndDate)
+        objHash.Add("@StartDate", dteStartDate)
+        objHash.Add("@EndDate", dteEndDate)
 
         Return GetDataSet("RALDERIA", "spRPTLocationVolumeByDay", objHash)
     End Function
@@ -1778,7 +1775,7 @@ Public Class Reports
     ''' <summary>
     ''' Staged For Shipment Detail Report
     ''' </summary>
-    Public Shared Function StagedForShipmentDetailReportMultiSelectManufacturer(ByVal intManufacturerIDList As String, ByVal intRegionID As Integer, ByVal intOriginLocationID As Integer, ByVal intDestinationLocationID As Integer, ByVal strVinModelName As String, ByVal blnViewVINWithHold As Boolean, ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType, ByVal intCarrierID As Integer) As Object
+    Public Shared Function StagedForShipmentDetailReportMultiSelectManufacturer(ByVal strManufacturerIDList As String, ByVal intRegionID As Integer, ByVal intOriginLocationID As Integer, ByVal intDestinationLocationID As Integer, ByVal strVinModelName As String, ByVal blnViewVINWithHold As Boolean, ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType, ByVal intCarrierID As Integer) As Object
 
 
         ' This has the same parameters as StagedForShipmentDetailReport, plus a manufacturer list
@@ -1786,7 +1783,7 @@ Public Class Reports
         Dim objHash As New Hashtable
 
         With objHash
-            .Add("@ManufacturerIDList", intManufacturerIDList)
+            .Add("@ManufacturerIDList", strManufacturerIDList)
             .Add("@RegionID", intRegionID)
             .Add("@OriginLocationID", intOriginLocationID.ToDBNull)
             .Add("@DestinationLocationID", intDestinationLocationID.ToDBNull)

@@ -26,10 +26,9 @@ Public Class VehicleEvent
 #Region " Shared Methods "
 
     ''' <summary>
-    ''' Looks for existing events that match these values. strStatusID is an Integer despite its
-    ''' prefix. The caller closes the returned reader.
+    ''' Looks for existing events that match these values. The caller closes the returned reader.
     ''' </summary>
-    Public Shared Function CheckDuplicates(ByVal strWholeVIN As String, ByVal intEventID As Integer, ByVal strEventDate As String, ByVal intLocationID As Integer, ByVal intParkZoneID As Integer, ByVal strBayLocation As String, ByVal strStatusID As Integer) As SqlDataReader
+    Public Shared Function CheckDuplicates(ByVal strWholeVIN As String, ByVal intEventID As Integer, ByVal strEventDate As String, ByVal intLocationID As Integer, ByVal intParkZoneID As Integer, ByVal strBayLocation As String, ByVal intStatusID As Integer) As SqlDataReader
         Dim objParams As New Hashtable
 
         With objParams
@@ -42,7 +41,7 @@ Public Class VehicleEvent
             ' either one sends a NULL bay location.
             .Add("@ParkZoneID", IIf(intParkZoneID = 0, DBNull.Value, intParkZoneID))
             .Add("@BayLocation", IIf(Len(strBayLocation) = 0, DBNull.Value, strBayLocation))
-            .Add("@StatusID", strStatusID)
+            .Add("@StatusID", intStatusID)
         End With
 
         '** Execute the stored procedure.

@@ -34,16 +34,16 @@ Public Class VehicleHoldDetails
     End Function
 
     ''' <summary>
-    ''' The user ID is declared as String and sent to the procedure as a string. The result is the
-    ''' procedure's return value.
+    ''' The user ID is sent to the procedure as a string. The result is the procedure's return
+    ''' value.
     ''' </summary>
-    Public Shared Function InsertHolds(ByVal intVehicleID As Integer, ByVal intUserID As String, ByVal intVehicleEventID As Integer, ByVal intLocationID As Integer, ByVal intManfacturerID As Integer) As Integer
+    Public Shared Function InsertHolds(ByVal intVehicleID As Integer, ByVal strUserID As String, ByVal intVehicleEventID As Integer, ByVal intLocationID As Integer, ByVal intManfacturerID As Integer) As Integer
         Dim intReturnValue As Integer
 
         Dim htbParams As New Hashtable
         With htbParams
             .Add("@VehicleID", intVehicleID)
-            .Add("@UserID", intUserID)
+            .Add("@UserID", strUserID)
             .Add("@VehicleEventID", intVehicleEventID)
             .Add("@LocationID", intLocationID)
             .Add("@ManufacturerID", intManfacturerID)

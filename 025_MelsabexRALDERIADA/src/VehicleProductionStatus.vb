@@ -79,10 +79,7 @@ Public Class VehicleProductionStatus
 
     End Function
 
-    ''' <summary>
-    ''' intVehicleID is declared as a String despite its prefix.
-    ''' </summary>
-    Public Shared Function Action(ByVal intVehicleID As String, _
+    Public Shared Function Action(ByVal strVehicleID As String, _
                                   ByVal strVINNumber As String, _
                                   ByVal intVehicleEventID As Integer, _
                                   ByVal intProductionStatusID As Integer, _
@@ -94,7 +91,7 @@ Public Class VehicleProductionStatus
         With arParams
             ' Comparing the String VehicleID with 0 converts it to a number. "0" is sent as NULL,
             ' and a non-numeric value throws instead of reaching the procedure.
-            .Add("@VehicleID", IIf(intVehicleID = 0, DBNull.Value, intVehicleID))
+            .Add("@VehicleID", IIf(strVehicleID = 0, DBNull.Value, strVehicleID))
             .Add("@VINNUmber", strVINNumber)
             .Add("@VehicleEventID", intVehicleEventID)
             .Add("@ProductionStatusID", intProductionStatusID)
@@ -113,7 +110,7 @@ Public Class VehicleProductionStatus
     End Function
 
     '-----------------------------------------------------------------------------------
-    Public Shared Function Insert(ByVal intVehicleID As String, _
+    Public Shared Function Insert(ByVal strVehicleID As String, _
                                   ByVal intVehicleEventID As Integer, _
                                   ByVal lngProductionStatusID As Long, _
                                   ByVal strProductionStatusDate As String) As Integer
@@ -123,7 +120,7 @@ Public Class VehicleProductionStatus
 
         With arParams
             ' VehicleID goes through as the given string with no NULL mapping, unlike Action.
-            .Add("@VehicleID", intVehicleID)
+            .Add("@VehicleID", strVehicleID)
             .Add("@VehicleEventID", intVehicleEventID)
             ' The status ID is a Long here but an Integer in Action.
             .Add("@ProductionStatusID", lngProductionStatusID)
