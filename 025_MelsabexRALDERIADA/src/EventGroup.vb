@@ -44,9 +44,9 @@ Public Class EventGroup
     Public Shared Function DeleteGroup(ByVal intGroupID As Integer) As Integer
         ' FetchGroupMembers returns Object, so only ResultSetType.DataSet fits this variable.
         ' Tables(0) is read as the member list.
-        Dim dtMembers As DataSet = FetchGroupMembers(intGroupID, ResultSetType.DataSet)
+        Dim dsMembers As DataSet = FetchGroupMembers(intGroupID, ResultSetType.DataSet)
         ' if there are members of the group, then we cannot delete it!
-        If dtMembers.Tables(0).Rows.Count > 0 Then
+        If dsMembers.Tables(0).Rows.Count > 0 Then
             ' Any member row blocks the delete before the delete procedure runs. An empty group
             ' falls through to the delete.
             Throw New Exception("Cannot remove a group that contains events. Please remove all events from group and try again.")

@@ -10,15 +10,14 @@ Public Class LocationAlert
     Private Const App_RALDERIA = "RALDERIA"
 
     ''' <summary>
-    ''' Returns the procedure's return value. The local is named lng but is declared Integer, so
-    ''' nothing is widened to Long.
+    ''' Returns the procedure's return value.
     ''' </summary>
     Public Shared Function Insert(ByVal intAlertTypeID As Integer, _
                                   ByVal intLocationID As Integer, _
                                   ByVal intCustomerID As Integer, _
                                   ByVal strDistributionList As String) As Integer
 
-        Dim lngReturnValue As Integer
+        Dim intReturnValue As Integer
         Dim hshParams As New Hashtable
 
         ' Add parameters
@@ -32,9 +31,9 @@ Public Class LocationAlert
         End With
 
         ' Execute the Command object
-        lngReturnValue = CType(SqlData.RunSql(App_RALDERIA, "spLocationAlertInsert", hshParams, CommandType.StoredProcedure)("@RETURN_VALUE"), Integer)
+        intReturnValue = CType(SqlData.RunSql(App_RALDERIA, "spLocationAlertInsert", hshParams, CommandType.StoredProcedure)("@RETURN_VALUE"), Integer)
 
-        Return lngReturnValue
+        Return intReturnValue
     End Function
 
     ''' <summary>
@@ -47,7 +46,7 @@ Public Class LocationAlert
                          ByVal intCustomerID As Integer, _
                          ByVal strDistributionList As String) As Integer
 
-        Dim lngReturnValue As Integer
+        Dim intReturnValue As Integer
         Dim hshParams As New Hashtable
 
         ' Add parameters
@@ -60,14 +59,14 @@ Public Class LocationAlert
         End With
 
         ' Execute the Command object
-        lngReturnValue = CType(SqlData.RunSql(App_RALDERIA, "spLocationAlertUpdate", hshParams, CommandType.StoredProcedure)("@RETURN_VALUE"), Integer)
+        intReturnValue = CType(SqlData.RunSql(App_RALDERIA, "spLocationAlertUpdate", hshParams, CommandType.StoredProcedure)("@RETURN_VALUE"), Integer)
 
-        Return lngReturnValue
+        Return intReturnValue
     End Function
 
     Public Shared Function Delete(ByVal intLocationAlertID As Integer) As Integer
 
-        Dim lngReturnValue As Integer
+        Dim intReturnValue As Integer
         Dim hshParams As New Hashtable
 
         ' Add parameters
@@ -76,9 +75,9 @@ Public Class LocationAlert
         End With
 
         ' Execute the Command object
-        lngReturnValue = CType(SqlData.RunSql(App_RALDERIA, "spLocationAlertDelete", hshParams, CommandType.StoredProcedure)("@RETURN_VALUE"), Integer)
+        intReturnValue = CType(SqlData.RunSql(App_RALDERIA, "spLocationAlertDelete", hshParams, CommandType.StoredProcedure)("@RETURN_VALUE"), Integer)
 
-        Return lngReturnValue
+        Return intReturnValue
     End Function
 
 

@@ -785,15 +785,15 @@ Public Class Reports
     Public Shared Function YardInventoryByRegion(ByVal intCustomerID As Integer, ByVal intRegionID As Integer, ByVal intManufacturerID As Integer, ByVal intUserID As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader) As Object
 
 
-        Dim ojbHASH As New Hashtable
-        With ojbHASH
+        Dim objHash As New Hashtable
+        With objHash
             .Add("@CustomerID", intCustomerID)
             .Add("@RegionID", intRegionID)
             .Add("@ManufacturerID", intManufacturerID)
             .Add("@UserID", intUserID)
         End With
 
-        Return GetData("RALDERIA", "spYardGetInventoryByRegion", ojbHASH, ResultSetType)
+        Return GetData("RALDERIA", "spYardGetInventoryByRegion", objHash, ResultSetType)
 
     End Function
 
@@ -801,15 +801,15 @@ Public Class Reports
     Public Shared Function YardInventoryByRegionStatus(ByVal intLocationID As Integer, ByVal intCustomerID As Integer, ByVal intManufacturerID As Integer, ByVal intUserID As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader) As Object
 
 
-        Dim ojbHASH As New Hashtable
-        With ojbHASH
+        Dim objHash As New Hashtable
+        With objHash
             .Add("@LocationID", intLocationID)
             .Add("@CustomerID", intCustomerID)
             .Add("@ManufacturerID", intManufacturerID)
             .Add("@UserID", intUserID)
         End With
 
-        Return GetData("RALDERIA", "spYardInventoryByRegionStatus", ojbHASH, ResultSetType)
+        Return GetData("RALDERIA", "spYardInventoryByRegionStatus", objHash, ResultSetType)
 
     End Function
 
@@ -819,8 +819,8 @@ Public Class Reports
     Public Shared Function YardInventoryByRegionManufactured(ByVal intLocationID As Integer, ByVal intStatusID As Integer, ByVal intCustomerID As Integer, ByVal intUserID As Integer, ByVal intManufacturerID As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader) As Object
 
 
-        Dim ojbHASH As New Hashtable
-        With ojbHASH
+        Dim objHash As New Hashtable
+        With objHash
             .Add("@LocationID", intLocationID)
             .Add("@StatusID", intStatusID)
             .Add("@CustomerID", intCustomerID)
@@ -829,15 +829,15 @@ Public Class Reports
 
         End With
 
-        Return GetData("RALDERIA", "spYardInventoryByRegionManufacturedCount", ojbHASH, ResultSetType)
+        Return GetData("RALDERIA", "spYardInventoryByRegionManufacturedCount", objHash, ResultSetType)
 
     End Function
 
     Public Shared Function YardInventoryByRegionPlants(ByVal intLocationID As Integer, ByVal intStatusID As Integer, ByVal intCustomerID As Integer, ByVal intManufacturerID As Integer, ByVal intUserID As Integer, ByVal intVINPlantID As Integer, Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader) As Object
 
 
-        Dim ojbHASH As New Hashtable
-        With ojbHASH
+        Dim objHash As New Hashtable
+        With objHash
             .Add("@LocationID", intLocationID)
             .Add("@StatusID", intStatusID)
             .Add("@CustomerID", intCustomerID)
@@ -846,7 +846,7 @@ Public Class Reports
             .Add("@VINPlantID", intVINPlantID)
         End With
 
-        Return GetData("RALDERIA", "spYardInventoryByRegionManufacturedDetail", ojbHASH, ResultSetType)
+        Return GetData("RALDERIA", "spYardInventoryByRegionManufacturedDetail", objHash, ResultSetType)
 
     End Function
 

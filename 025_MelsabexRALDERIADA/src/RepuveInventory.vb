@@ -104,27 +104,27 @@ Public Class RepuveInventory
     ''' </summary>
     Public Shared Function GetEDISentDate(ByVal intTagInventoryID As Integer) As DateTime
 
-        Dim val As Object
-        Dim dtm As DateTime
+        Dim objEDISentDate As Object
+        Dim dtmEDISentDate As DateTime
 
         Dim ht As New Hashtable
         With ht
             .Add("@TagInventoryID", intTagInventoryID)
         End With
-        val = SqlData.RunSql(APP_RALDERIA _
+        objEDISentDate = SqlData.RunSql(APP_RALDERIA _
                              , "Repuve.fnGetEDISentDate" _
                              , ht _
                              , CommandType.StoredProcedure _
                              ).Item("@RETURN_VALUE")
 
-        If IsDBNull(val) Then
+        If IsDBNull(objEDISentDate) Then
             ' Assigning Nothing to a DateTime sets it to DateTime.MinValue.
-            dtm = Nothing
+            dtmEDISentDate = Nothing
         Else
-            dtm = CDate(val)
+            dtmEDISentDate = CDate(objEDISentDate)
         End If
 
-        Return dtm
+        Return dtmEDISentDate
 
     End Function
 

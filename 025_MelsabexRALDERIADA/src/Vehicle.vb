@@ -229,7 +229,7 @@ Public Class Vehicle
         dtmPlannedProduction = IIf(dtmPlannedProduction = #12:00:00 AM#, Date.MinValue, dtmPlannedProduction)
 
         Dim Parms As New Hashtable
-        Dim intReturnValue As Long
+        Dim lngReturnValue As Long
 
         With Parms
 
@@ -258,8 +258,8 @@ Public Class Vehicle
         End With
         ' The new record's result is the procedure's return value. It is read as Long and
         ' narrowed, so a value outside the Integer range throws OverflowException at CInt.
-        intReturnValue = CLng(SqlData.RunSql(APP_RALDERIA, "spVehicleInsert", Parms, CommandType.StoredProcedure)("@RETURN_VALUE"))
-        Return CInt(intReturnValue)
+        lngReturnValue = CLng(SqlData.RunSql(APP_RALDERIA, "spVehicleInsert", Parms, CommandType.StoredProcedure)("@RETURN_VALUE"))
+        Return CInt(lngReturnValue)
 
     End Function
     Public Shared Function LocationIDFetchByLocationNameAddress( _
@@ -271,7 +271,7 @@ Public Class Vehicle
             As Integer
 
         Dim Parms As New Hashtable
-        Dim lValue As Long
+        Dim lngLocationID As Long
 
         With Parms
             .Add("@LocationName", locationName)
@@ -281,9 +281,9 @@ Public Class Vehicle
         End With
         ' The location ID comes back as the procedure's return value, not a result set, and is
         ' narrowed to Integer.
-        lValue = CLng(SqlData.RunSql(APP_RALDERIA, "spLocationIDFetchByLocationNameAddress", Parms, CommandType.StoredProcedure)("@RETURN_VALUE"))
+        lngLocationID = CLng(SqlData.RunSql(APP_RALDERIA, "spLocationIDFetchByLocationNameAddress", Parms, CommandType.StoredProcedure)("@RETURN_VALUE"))
 
-        Return CInt(lValue)
+        Return CInt(lngLocationID)
 
     End Function
     ''' <summary>
