@@ -645,7 +645,6 @@ Public Class Location
     ''' </summary>
     Public Shared Function FetchByLocationTypeNotDealer(Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
         Dim Recs As Object
-        Dim ht As New Hashtable
 
         Recs = SqlData.GetData(APP_NAME, _
                               "spLocationSelectByLocationTypeNotDealer", _

@@ -471,8 +471,6 @@ Public Class Reports
     End Function
 
     Public Shared Function TotalInventoryByLocationReport(Optional ByVal ResultSetType As Melsabex.RALDERIA.DA.ResultSetType = RALDERIA.DA.ResultSetType.SqlDataReader)
-        Dim objHash As New Hashtable
-
 
         ' Nothing is passed in place of a parameter table, so no filter reaches the procedure.
         Return GetData("RALDERIA", "spRPTCurrentMelsabexInventory", Nothing, ResultSetType)

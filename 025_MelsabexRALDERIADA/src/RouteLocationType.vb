@@ -11,7 +11,6 @@ Public Class RouteLocationType
     ''' close the returned reader.
     ''' </summary>
     Public Shared Function GetRouteLocationType(Optional ByVal ResultSetType As ResultSetType = ResultSetType.SqlDataReader) As Object
-        Dim ht As New Hashtable
         Return SqlData.GetData(APP_RALDERIA, "spRouteLocationTypeFetch", Nothing, ResultSetType, CommandType.StoredProcedure)
     End Function
 End Class
