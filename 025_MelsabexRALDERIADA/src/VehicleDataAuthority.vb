@@ -156,17 +156,17 @@ Public Class VehicleDataAuthority
 
         ' The Using block disposes the reader on every return path, including the Returns inside
         ' it.
-        Using r As SqlDataReader = CType(SqlData.GetData(App_RALDERIA, "spVehicleDataAuthorityFetchWritable", _
+        Using drWritable As SqlDataReader = CType(SqlData.GetData(App_RALDERIA, "spVehicleDataAuthorityFetchWritable", _
             objParams, ResultSetType.SqlDataReader, CommandType.StoredProcedure), SqlDataReader)
             ' The result of Read is not checked. HasRows below decides whether a row came back.
-            r.Read()
+            drWritable.Read()
             ' The default is permissive: no row, or a NULL fdWritable, means writable. Only a
             ' stored false makes the field read-only.
-            If r.HasRows Then
-                If IsDBNull(r("fdWritable")) Then
+            If drWritable.HasRows Then
+                If IsDBNull(drWritable("fdWritable")) Then
                     Return True
                 End If
-                Return CBool(r("fdWritable"))
+                Return CBool(drWritable("fdWritable"))
             Else
                 Return True
             End If
