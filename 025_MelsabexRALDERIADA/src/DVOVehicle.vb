@@ -93,8 +93,7 @@ Public Class DVOVehicle
 
         ' The procedure's return value is read from the "@RETURN_VALUE" item and implicitly
         ' converted to Integer. What the number means is set by DVO.spDVOVehicleInsert.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleInsert", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
-        Return id
+        Return SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleInsert", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
     End Function
 #End Region
 
@@ -178,8 +177,7 @@ Public Class DVOVehicle
         End With
 
         ' The return value is defined by DVO.spDVOVehicleUpdate, and the caller gets it unchanged.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleUpdate", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
-        Return id
+        Return SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleUpdate", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
     End Function
 #End Region
 
@@ -236,8 +234,7 @@ Public Class DVOVehicle
         End With
 
         ' The return value comes from DVO.spDVOVehicleDelete and is passed back as given.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleDelete", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
-        Return id
+        Return SqlData.RunSql(App_RALDERIA, "DVO.spDVOVehicleDelete", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
     End Function
 #End Region
 
@@ -256,8 +253,7 @@ Public Class DVOVehicle
 
         ' In SQL Server, a bracketed and a plain schema-qualified name resolve to the same
         ' procedure.
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateBeginVehicleEvent]", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
-        Return id
+        Return SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateBeginVehicleEvent]", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
     End Function
 #End Region
 #Region "Update End Vehicle Event"
@@ -273,8 +269,7 @@ Public Class DVOVehicle
             .Add("@EndVehicleEventID", ToDBNull(intEndVehicleEventID))
         End With
 
-        Dim id As Integer = SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateEndVehicleEvent]", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
-        Return id
+        Return SqlData.RunSql(App_RALDERIA, "[DVO].[spDVOVehicleUpdateEndVehicleEvent]", hshTable, CommandType.StoredProcedure).Item("@RETURN_VALUE")
     End Function
 #End Region
 
