@@ -56,7 +56,7 @@ Public NotInheritable Class TxScope
                 '###########################################################################
                 Dim strDisposeError As String = String.Empty
 
-                ' In some cases, 'Disposing' is called on a Txeonnection scope which is higher
+                ' In some cases, 'Disposing' is called on a TxScope which is higher
                 ' in the hierarchy. We check to see if 'Me'<Current scope. 
                 'If not this throws an exception.
                 ' This completely backs out the current transaction.
@@ -273,7 +273,7 @@ Public NotInheritable Class TxScope
     Public Sub New(ByVal objScopeOption As TransactionScopeOption, ByVal intScopeTimeout As Integer, _
             ByVal objIsolationLevel As System.Transactions.IsolationLevel)
 
-        ' Creating a new Txeonnection scope in a certain context
+        ' Creating a new TxScope in a certain context
         m_objContext = Context.Current
 
         ' Save the scope option for later use
@@ -373,7 +373,7 @@ Public NotInheritable Class TxScope
         Me.IsDistributed = Me.CheckIfDistributed()
 
 
-        ' Handle scenario wherein you do not have a Txeonnectionscope running above you
+        ' Handle scenario wherein you do not have a TxScope running above you
         ' Create a defualt one to manage the connections better
         If CnScope.Current Is Nothing Then ' Create a connection scope by default
 
