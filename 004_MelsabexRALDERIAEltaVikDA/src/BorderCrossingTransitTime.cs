@@ -124,7 +124,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             // GetData mode 1 yields a DataSet, unlike the mode 2 readers in the other classes.
             if (m_htbSelectParams.ContainsKey("@BorderCrossingTransitTimeID"))
-                return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spBorderCrossingTransitTimeSelect]", m_htbSelectParams, 1, CommandType.StoredProcedure, "");
+                return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spBorderCrossingTransitTimeSelect]", m_htbSelectParams, (int)Melsabex.RALDERIA.DA.ResultSetType.DataSet, CommandType.StoredProcedure, "");
             else
                 throw new Exception("Select() procedure requires BorderCrossingTransitTimeID which was not provided");
         }
@@ -135,7 +135,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         public static DataSet GetBorderCrossingTransitTimes()
         {
             Hashtable htbParms = new Hashtable();
-            return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spBorderCrossingTransitTimeSelectAll]", htbParms, 1, CommandType.StoredProcedure, "");
+            return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spBorderCrossingTransitTimeSelectAll]", htbParms, (int)Melsabex.RALDERIA.DA.ResultSetType.DataSet, CommandType.StoredProcedure, "");
         }
 
         /// <summary>

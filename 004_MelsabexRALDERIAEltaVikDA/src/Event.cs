@@ -104,7 +104,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         {
             if (m_htbSelectParams.ContainsKey("@EventName"))
             {
-                return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spEventSearch]", m_htbSelectParams, 1, System.Data.CommandType.StoredProcedure, "");
+                return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spEventSearch]", m_htbSelectParams, (int)Melsabex.RALDERIA.DA.ResultSetType.DataSet, System.Data.CommandType.StoredProcedure, "");
             }
             throw new Exception("Select() procedure requires eventName which was not provided");
         }

@@ -276,7 +276,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 
         private DataSet Select()
         {
-            return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spLoadSelect]", m_htbSelectParams, 1, CommandType.StoredProcedure, "tbLoad");
+            return (DataSet)SqlData.GetData("RALDERIA", "[dbo].[spLoadSelect]", m_htbSelectParams, (int)Melsabex.RALDERIA.DA.ResultSetType.DataSet, CommandType.StoredProcedure, "tbLoad");
         }
 
         private int SelectSelrozoDeMexico()

@@ -227,7 +227,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 		}
 		private System.Data.DataSet Select() {
 			if(m_htbSelectParams.ContainsKey("@LoadVehicleID")){
-				return (System.Data.DataSet)SqlData.GetData("RALDERIA","[dbo].[spLoadVehicleSelect]", m_htbSelectParams,1,CommandType.StoredProcedure,"tbLoadVehicle");
+				return (System.Data.DataSet)SqlData.GetData("RALDERIA","[dbo].[spLoadVehicleSelect]", m_htbSelectParams,(int)Melsabex.RALDERIA.DA.ResultSetType.DataSet,CommandType.StoredProcedure,"tbLoadVehicle");
 			}
 			throw new Exception("LoadVehicleDA Select() procedure requires @LoadVehicleID which was not provided");
 		}
@@ -246,7 +246,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 			m_htbSelectParams.Add("@DestinationID", Properties.DestinationLocationID);
 			m_htbSelectParams.Add("@DepartureDate", Properties.EstimatedDepartureDate);
 			m_htbSelectParams.Add("@TransportationModeID", intLoadTransportationModeID);
-			DataSet dstEstimate = (DataSet)SqlData.GetData("RALDERIA" ,"[dbo].[spLoadVehicleComputeEstimatedArrival]",m_htbSelectParams,1,CommandType.StoredProcedure,"tbLoadVehicle");
+			DataSet dstEstimate = (DataSet)SqlData.GetData("RALDERIA" ,"[dbo].[spLoadVehicleComputeEstimatedArrival]",m_htbSelectParams,(int)Melsabex.RALDERIA.DA.ResultSetType.DataSet,CommandType.StoredProcedure,"tbLoadVehicle");
             // With no data set, no table or no row, the method returns DateTime.MinValue as "no
             // estimate".
             if(dstEstimate != null && dstEstimate.Tables.Count > 0 && dstEstimate.Tables[0].Rows.Count > 0){

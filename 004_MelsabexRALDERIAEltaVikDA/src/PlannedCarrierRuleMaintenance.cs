@@ -208,7 +208,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     "RALDERIA",
                     "[dbo].[spPlannedCarrierRuleSelectByID]",
                     m_htbSelectParams,
-                    1,
+                    (int)Melsabex.RALDERIA.DA.ResultSetType.DataSet,
                     CommandType.StoredProcedure, "");
             }
             else

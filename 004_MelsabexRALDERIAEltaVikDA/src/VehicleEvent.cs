@@ -144,7 +144,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                         "RALDERIA",
                         "[dbo].[spVehicleEventSelectByID]",
                         m_htbSelectParams,
-                        1,
+                        (int)Melsabex.RALDERIA.DA.ResultSetType.DataSet,
                         CommandType.StoredProcedure, "");
             }
             else
