@@ -194,14 +194,14 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 		/// the current culture and throws FormatException on a bad string even though the database
 		/// call has already run.
 		/// </summary>
-		public void CloseVehicleOnLoad(Melsabex.RALDERIA.EltaVik.BusinessEntity.LoadVehicle objLV, int intVehicleEventID, string dtmEndDate){
+		public void CloseVehicleOnLoad(Melsabex.RALDERIA.EltaVik.BusinessEntity.LoadVehicle objLV, int intVehicleEventID, string strEndDate){
 			Hashtable htb = new Hashtable();
 			htb.Add("@VehicleID", objLV.VehicleID);
 			htb.Add("@LoadID", objLV.LoadID);
 			htb.Add("@VehicleEventID", intVehicleEventID);
-			htb.Add("@EndDate", dtmEndDate);
+			htb.Add("@EndDate", strEndDate);
 			SqlData.RunSql("RALDERIA","[dbo].[spLoadVehicleRemoveVINFromLoad]",htb,CommandType.StoredProcedure);
-			objLV.EndDate = DateTime.Parse(dtmEndDate);
+			objLV.EndDate = DateTime.Parse(strEndDate);
 		}
 
 		public int FetchLoadVehicleIdByLoadIDVehicleID(int intLoadID, int intVehicleID) {

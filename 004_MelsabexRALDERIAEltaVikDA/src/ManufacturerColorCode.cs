@@ -47,14 +47,14 @@ namespace Melsabex.RALDERIA.EltaVik.DA
 
             // A return value of 0 means no matching row. Any other value is the matching
             // ManufacturerColorCodeID.
-            int intnew = SelectByManufacturerIDYearCodeColorCodeManufacturerColorCodeID();
-            if (intnew != 0)
+            int intManufacturerColorCodeID = SelectByManufacturerIDYearCodeColorCodeManufacturerColorCodeID();
+            if (intManufacturerColorCodeID != 0)
             {
                 //found it, set the ID and then call select based on ID (easier since we want to do the same things)
-                objManufacturerColorCode.ManufacturerColorCodeID = intnew;
+                objManufacturerColorCode.ManufacturerColorCodeID = intManufacturerColorCodeID;
                 // Select by ID clears the lookup parameters, so they do not go to the
                 // by-ID procedure.
-                Select(intnew, objManufacturerColorCode);
+                Select(intManufacturerColorCodeID, objManufacturerColorCode);
             }
             else
             {

@@ -32,12 +32,12 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             { setPropertiesBasic(dstInfo, objBE); }
         }
 
-        public void getObjectInfo(int intVehicleEventID, BusinessEntity.PendingLoadAssignment m_objProperties)
+        public void getObjectInfo(int intVehicleEventID, BusinessEntity.PendingLoadAssignment objBE)
         {
             m_htbSelectParams.Add("@VehicleEventID", intVehicleEventID);
 
             using (DataSet dstInfo = SelectByVehicleEventID())
-            { setPropertiesBasic(dstInfo, m_objProperties); }
+            { setPropertiesBasic(dstInfo, objBE); }
         }
 
         /// <summary>

@@ -135,12 +135,12 @@ namespace Melsabex.RALDERIA.EltaVik.DA
         /// <summary>
         /// Deletes a Planned Carrier Rule from the database.
         /// </summary>
-        /// <param name="intPlannedCarrierID">Planned Carrier Rule ID.</param>
-        public void Delete(int intPlannedCarrierID)
+        /// <param name="intPlannedCarrierRuleID">Planned Carrier Rule ID.</param>
+        public void Delete(int intPlannedCarrierRuleID)
         {
             // Deletion uses the separate remove table, so it doesn't collide with update or insert
             // parameters on the same instance.
-            m_htbRemoveParams.Add("@PlannedCarrierRuleID", intPlannedCarrierID);
+            m_htbRemoveParams.Add("@PlannedCarrierRuleID", intPlannedCarrierRuleID);
 
             Delete();
         }

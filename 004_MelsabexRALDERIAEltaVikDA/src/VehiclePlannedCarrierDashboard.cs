@@ -56,11 +56,11 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     });
         }
 
-        private static IDataReader Select(Hashtable m_htbSelectParameters)
+        private static IDataReader Select(Hashtable htbSelectParameters)
         {
             // The location is the one parameter required before the query runs. Both callers
             // always supply it.
-            if (m_htbSelectParameters.ContainsKey("@LocationID"))
+            if (htbSelectParameters.ContainsKey("@LocationID"))
             {
                 // Mode 2 is paired with an IDataReader cast, so results stream over a live
                 // connection.
@@ -68,7 +68,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
                     (IDataReader)SqlData.GetData(
                         "RALDERIA",
                         "[dbo].[spVehiclePlannedCarrierDashboardSelect]",
-                        m_htbSelectParameters,
+                        htbSelectParameters,
                         (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                         CommandType.StoredProcedure, "");
             }
@@ -79,15 +79,15 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             }
         }
 
-        private static IDataReader SelectTalvedex(Hashtable m_htbSelectParameters)
+        private static IDataReader SelectTalvedex(Hashtable htbSelectParameters)
         {
-            if (m_htbSelectParameters.ContainsKey("@LocationID"))
+            if (htbSelectParameters.ContainsKey("@LocationID"))
             {
                 return
                     (IDataReader)SqlData.GetData(
                         "RALDERIA",
                         "[dbo].[spVehiclePlannedCarrierDashboardTalvedexSelect]",
-                        m_htbSelectParameters,
+                        htbSelectParameters,
                         (int)SqlData.ACTION_OPTIONS.RETURN_DR,
                         CommandType.StoredProcedure, "");
             }
