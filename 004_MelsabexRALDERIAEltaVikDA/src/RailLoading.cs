@@ -318,7 +318,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             htbParams.Add("@RailStringLoadingReservationID", railStringLoadingReservationID);
             htbParams.Add("@ConfirmDate", confirmationDate);
 
-            Hashtable hashReturn = SqlData.RunSql("RALDERIA", "[railLoading].[spRailStringLoadingReservation_Confirm]", htbParams, CommandType.StoredProcedure);
+            SqlData.RunSql("RALDERIA", "[railLoading].[spRailStringLoadingReservation_Confirm]", htbParams, CommandType.StoredProcedure);
         }
 
         /// <summary>
@@ -332,7 +332,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             htbParams.Add("@RailStringLoadingReservationID", railStringLoadingReservationID);
             htbParams.Add("@CancellationDate", cancellationDate);
 
-            Hashtable hashReturn = SqlData.RunSql("RALDERIA", "[railLoading].[spRailStringLoadingReservation_Cancel]", htbParams, CommandType.StoredProcedure);
+            SqlData.RunSql("RALDERIA", "[railLoading].[spRailStringLoadingReservation_Cancel]", htbParams, CommandType.StoredProcedure);
         }
 
         /// <summary>
@@ -401,7 +401,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             Hashtable htbParams = new Hashtable();
             htbParams.Add("@RailCarNumber", railCarNumber);
             htbParams.Add("@RailEquipmentID", railEquipmentID);
-            Hashtable hashReturn = SqlData.RunSql("RALDERIA", "[railLoading].[spEquipmentDetailsInsert]", htbParams, CommandType.StoredProcedure);
+            SqlData.RunSql("RALDERIA", "[railLoading].[spEquipmentDetailsInsert]", htbParams, CommandType.StoredProcedure);
         }
 
         /// <summary>
@@ -431,7 +431,7 @@ namespace Melsabex.RALDERIA.EltaVik.DA
             Hashtable htbParams = new Hashtable();
             htbParams.Add("@RailLoadID", railLoadID);
             htbParams.Add("@UserID", userID);
-            Hashtable hashReturn = SqlData.RunSql("RALDERIA", "[railLoading].[spRailLoadDelete]", htbParams, CommandType.StoredProcedure);
+            SqlData.RunSql("RALDERIA", "[railLoading].[spRailLoadDelete]", htbParams, CommandType.StoredProcedure);
         }
 
         /// <summary>
