@@ -53,8 +53,6 @@ namespace Melsabex.RALDERIA.DA
 		/// </summary>
 		public static void Update(int intNotificationID, int intCustomerID, int intAlertTypeID, string strFromEmail, string strReplyToEmail)
 		{
-			String tables = string.Empty;
-
 			Hashtable ht = new Hashtable();
 
 			ht.Add("@NotificationID",intNotificationID);	

@@ -21,8 +21,6 @@ namespace Melsabex.RALDERIA.DA
 		public static int Insert(string strCode, string strDescription)
 		{
 		
-			String tables = string.Empty;
-
 			Hashtable ht = new Hashtable();
 
 			ht.Add("@AlertTypeCode",strCode);	
@@ -70,8 +68,6 @@ namespace Melsabex.RALDERIA.DA
 		/// </summary>
 		public static int Update(int intAlertTypeID, string strCode, string strDescription)
 		{
-			String tables = string.Empty;
-			
 			Hashtable ht = new Hashtable();
 
 			ht.Add("@AlertTypeID",intAlertTypeID);	
@@ -92,8 +88,6 @@ namespace Melsabex.RALDERIA.DA
 		/// </summary>
 		public static int Delete(int intAlertTypeID)
 		{
-			String tables = string.Empty;
-			
 			Hashtable ht = new Hashtable();
 
 			ht.Add("@AlertTypeID",intAlertTypeID);	
