@@ -648,7 +648,7 @@ namespace ICMSInterfaceLib
                     
                     // An id of -1 asks Save to create a new damage record, and its return value is
                     // used as the new record id for the GUID update and the reload.
-                    int Ret = dvoVehicle.Save(
+                    int dvoVehicleID = dvoVehicle.Save(
                         -1,
                         location.fdLocationID,
                         vehicle.fdVehicleID,
@@ -705,12 +705,12 @@ namespace ICMSInterfaceLib
                         -1); //tracking id
                 // The external GUID is stored in a separate call after the Save, so it is linked
                 // to the record Save just created.
-                dbEntity.dvo_spUpdateDVOVehicleExternalAssignmentGuid(Ret, ExternalAssignmentGuid);
+                dbEntity.dvo_spUpdateDVOVehicleExternalAssignmentGuid(dvoVehicleID, ExternalAssignmentGuid);
 
                     VinData tracking = new VinData();
                     // The response carries the record as reloaded from the database rather than
                     // the values passed in.
-                    tracking.loadVin(Ret);
+                    tracking.loadVin(dvoVehicleID);
 
 
                     return new GenericPayload<VinData> { Status = ReturnCode.OK, Value = tracking };
@@ -753,10 +753,10 @@ namespace ICMSInterfaceLib
                 return new GenericPayload<bool> { Value = false, Status = ReturnCode.COULD_NOT_LOCATE_RECORD, Message = "Close was denied because the specified record was not found. Please recheck the DVOVehicleID and try again." };
             }
 
-            Melsabex.RALDERIA.BO.DVOVehicle v = new Melsabex.RALDERIA.BO.DVOVehicle();
+            Melsabex.RALDERIA.BO.DVOVehicle dvoVehicle = new Melsabex.RALDERIA.BO.DVOVehicle();
             // The close is recorded with the server's local time and with this service's fixed
             // event source id.
-            v.Close(vehicle.DVOVehicleID, vehicle.VehicleID, vehicle.VehicleLocationID, activeUser.UserID, System.DateTime.Now, strComment, DVO_MAINTENANCE_EVENT_SOURCE_ID);
+            dvoVehicle.Close(vehicle.DVOVehicleID, vehicle.VehicleID, vehicle.VehicleLocationID, activeUser.UserID, System.DateTime.Now, strComment, DVO_MAINTENANCE_EVENT_SOURCE_ID);
             return new GenericPayload<bool> { Status = ReturnCode.OK, Value = true };
         }
 

@@ -94,9 +94,9 @@ namespace ICMSInterfaceLib
                 // Access needs at least one matching privilege plus at least one web service
                 // privilege. A duplicate entry for either, such as the same privilege granted
                 // through two groups, still grants access.
-                var privi = Privileges.Where(i => i.PrivilegeName.ToUpper() == privilege.ToString().ToUpper().Replace('_', ' '));
-                var webp = Privileges.Where(i => i.PrivilegeName.ToUpper() == UserPrivileges.FVS_Intransit_Claims_Web_Service.ToString().ToUpper().Replace('_', ' '));
-                if (privi.Any() && webp.Any())
+                var matchingPrivileges = Privileges.Where(i => i.PrivilegeName.ToUpper() == privilege.ToString().ToUpper().Replace('_', ' '));
+                var webServicePrivileges = Privileges.Where(i => i.PrivilegeName.ToUpper() == UserPrivileges.FVS_Intransit_Claims_Web_Service.ToString().ToUpper().Replace('_', ' '));
+                if (matchingPrivileges.Any() && webServicePrivileges.Any())
                 {
                     return true;
                 }
