@@ -604,7 +604,7 @@ namespace ICMSInterfaceLib
                         //The web service call will not be allowed to create a new model, that is an internal function to support new vins being scanned in 
                         if (vehicleID < 1)
                         {
-                            if (vehicleID == -2)
+                            if (vehicleID == (int)Melsabex.RALDERIA.DA.ErrorCode.VINModelInvalid)
                             {
                                 writeExceptionDetailsToLog(logID, "Invalid VIN Model.", null);
                                 return new GenericPayload<VinData> { Status = ReturnCode.INVALID_PARAMETERS, Message = "Invalid VIN Model."};
