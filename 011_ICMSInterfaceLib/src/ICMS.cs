@@ -597,7 +597,7 @@ namespace ICMSInterfaceLib
                         if (getVehicle.Properties.VehicleID == 0)
                         {
                             getVehicle.Properties.ManufacturerID = manufacturerID;
-                            vehicleID = ((Melsabex.RALDERIA.BO.Vehicle)getVehicle).Insert(VIN, 0, true, true, "", 0, "", "", "", "", "", "", 0, 0, "", "", "", DateTime.MinValue, 0, 0);
+                            vehicleID = getVehicle.Insert(VIN, 0, true, true, "", 0, "", "", "", "", "", "", 0, 0, "", "", "", DateTime.MinValue, 0, 0);
                             getVehicle.Properties.SetVehicleID(vehicleID);
                         }
                         vehicleID = getVehicle.Properties.VehicleID;
