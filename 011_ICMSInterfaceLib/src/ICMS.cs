@@ -246,7 +246,7 @@ namespace ICMSInterfaceLib
                     System.IO.File.WriteAllBytes(path, data);
                     try
                     {
-                        int Ret = Melsabex.RALDERIA.DA.DVOVehicleFilePath.Insert(vehicle.DVOVehicleID, filePathID, description);
+                        Melsabex.RALDERIA.DA.DVOVehicleFilePath.Insert(vehicle.DVOVehicleID, filePathID, description);
                     }
                     catch
                     {
@@ -392,7 +392,6 @@ namespace ICMSInterfaceLib
                         return new GenericPayload<bool> { Value = false, Status = ReturnCode.ERROR_RETURNED_FROM_SQL, Message = "Unable to determine location information from ramp code" };
                     }
 
-                    Melsabex.RALDERIA.DA.DVOVehicle da = new Melsabex.RALDERIA.DA.DVOVehicle();
                     Melsabex.RALDERIA.BO.DVOVehicle dvoVehicle = new Melsabex.RALDERIA.BO.DVOVehicle();
                     // Update the tracking info
                     dvoMatch.fdRampLocationID = location.fdLocationID;
@@ -464,7 +463,7 @@ namespace ICMSInterfaceLib
                         // Every field the call does not supply is copied from the fetched record,
                         // with a fixed default when the column is null, so a save rewrites the
                         // whole row rather than only the passed fields.
-                        int Ret = dvoVehicle.Save(
+                        dvoVehicle.Save(
                              dvoMatch.fdDVOVehicleID,
                             dvoMatch.fdRampLocationID ?? 0,
                              (int)(ICMSUtilities.SafeGetObj(record, "fdVehicleID") ?? 0),
