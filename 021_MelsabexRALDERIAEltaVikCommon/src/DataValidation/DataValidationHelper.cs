@@ -29,11 +29,11 @@ namespace Melsabex.RALDERIA.EltaVik.Common.DataValidation {
             // With throwException set, every failure message goes into one exception, one message
             // per line.
             if (throwException && errorDescriptors != null && errorDescriptors.Count() > 0) {
-                StringBuilder b = new StringBuilder();
+                StringBuilder errorMessages = new StringBuilder();
                 foreach (var error in errorDescriptors) {
-                    b.AppendLine(error.ErrorMessage);
+                    errorMessages.AppendLine(error.ErrorMessage);
                 }
-                throw new Melsabex.Library.ValidationException(b.ToString());
+                throw new Melsabex.Library.ValidationException(errorMessages.ToString());
             }
 
             return errorDescriptors;
