@@ -392,7 +392,6 @@ Public Class Accessorization
 
 
         Dim objVehicle As New Vehicle
-        Dim intNewWorkOrderItemID As Integer
         Dim intVehicleID As Integer
         Dim intCustomerOptionID As Integer
         Dim intWorkOrderItemID As Integer

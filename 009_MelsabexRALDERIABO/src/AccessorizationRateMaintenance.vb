@@ -31,7 +31,7 @@ Public Class AccessorizationRateMaintenance
                 " and (fdEndDate >= '" & CDate(drwBillRates("fdBeginDate")) & "' or fdEndDate IS NULL)" & _
                 " and fdBeginDate <= '" & CDate(drwBillRates("fdBeginDate")) & "'" _
                 )
-                If drwOverlaps.Length - CInt(IIf(Array.IndexOf(drwOverlaps, drwBillRates) >= 0, 1, 0)) > 0 Then
+                If Array.Exists(drwOverlaps, Function(drwOverlap) drwOverlap IsNot drwBillRates) Then
                     ' Throwing skips Complete, so the scope is left uncompleted for rows already
                     ' written.
                     Throw New Melsabex.Library.ValidationException(drwBillRates("fdDescription") & ": Begin & End Date must not overlap with an existing date range.")

@@ -354,7 +354,6 @@ Public Class LoadVehicle
                             drwList("fdEventDate") = CDate(strArrivalDate)
                             drwList("fdWorkDate") = objCurrentWorkDate
                             drwList("fdComment") = strCurrentComment
-                            strWorkDate = drwList("fdWorkDate")
                         Else
                             If dstCurrentLocation.Tables(0).Rows(0)("fdLocationID") = intLocationID Then
                                 Dim strMessage As String = drwList("fdWholeVIN") & " has already arrived at this location."
@@ -423,7 +422,7 @@ Public Class LoadVehicle
                             ' The vehicle is arrived before it is removed from the load, so the
                             ' arrival still records against intLoadID. The current row's work date
                             ' is used for the removal.
-                            objLoad.RemoveVehicleFromLoad(intVehicleID, intLoadID, intUserID, CStr(drwList("fdWorkDate")), strOperator, strNowDate)
+                            objLoad.RemoveVehicleFromLoad(intVehicleID, intLoadID, intUserID, strWorkDate, strOperator, strNowDate)
 
                         Else
                             ' The old load is bound elsewhere, so the vehicle is unloaded from it
@@ -456,7 +455,6 @@ Public Class LoadVehicle
                         objLoad.RemoveVehicleFromLoad(intVehicleID, intLoadCreated, intUserID, strWorkDate, strOperator, strNowDate)
                     End If
                     intVehicleID = Nothing
-                    strWorkDate = drwList("fdWorkDate")
                     Dim intManufacturerID As Integer = drwList("fdManufacturerID")
                     strOperator = drwList("fdOperator")
                 Next
