@@ -81,12 +81,14 @@ Public Class FVSCMSUIPage : Inherits SecurePage
     End Sub
 #End Region
     ''' <summary>
-    ''' Outside production, every request appends the environment name to the title. The
-    ''' Contains check stops it being added twice.
+    ''' Outside production, the first request appends the environment name to the title;
+    ''' SecurePage.Page_Init does so on every request. The Contains check stops it being added twice.
     ''' </summary>
     Private Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Init
-        If Not HostEnvironment.ToUpper = "PRODUCTION" Then
-            If Not Me.Page.Title.Contains(HostEnvironment) Then Me.Page.Title = Me.Page.Title & " - " & HostEnvironment
+        If Not Me.Page.IsPostBack Then
+            If Not HostEnvironment.ToUpper = "PRODUCTION" Then
+                If Not Me.Page.Title.Contains(HostEnvironment) Then Me.Page.Title = Me.Page.Title & " - " & HostEnvironment
+            End If
         End If
     End Sub
     Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
