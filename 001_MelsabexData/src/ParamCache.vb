@@ -100,9 +100,9 @@ Public Class ParamCache
         Dim HashKey As String = ConfigCache.GetConStr(ApplicationName) & "|" & StoredProcedure
         Dim aryRet(,) As String
         Dim i As Integer
-        ' The procedure must already be cached, for example by a prior GetSpParameters or Refresh
-        ' call.
+        ' A procedure not yet cached (by GetSpParameters or Refresh) lists nothing.
         Dim aryParams() As SqlParameter = GetCachedParams(HashKey)
+        If aryParams Is Nothing Then Return Nothing
 
         ' For a procedure with no parameters the loop never runs, and Nothing is returned.
         For i = 0 To aryParams.GetUpperBound(0)

@@ -17,6 +17,11 @@ Public Class P001_DataTests
     End Sub
 
     <Fact>
+    Public Sub ProcedureNotYetCachedListsNoParameters()
+        Assert.Null(ParamCache.GetSpParametersInCache("PlainApp", "spNotCached"))
+    End Sub
+
+    <Fact>
     Public Sub UnreachableServerSurfacesAsSqlException()
         Using New CnScope()
             Assert.ThrowsAny(Of Data.SqlClient.SqlException)(Function() SqlData.GetDataSet("Unreachable", "spNothing"))
