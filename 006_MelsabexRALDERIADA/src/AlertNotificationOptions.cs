@@ -14,10 +14,6 @@ namespace Melsabex.RALDERIA.DA
 	{
 		private const string APP_RALDERIA = "RALDERIA";
 
-		/// <summary>
-		/// objResultSetType is ignored; the result is always requested as DataSetODS, so callers
-		/// must treat it as that type.
-		/// </summary>
 		public static object Fetch(int customerID, string AlertTypeCode, ResultSetType objResultSetType)
 		{
 			Hashtable ht = new Hashtable();
@@ -29,7 +25,7 @@ namespace Melsabex.RALDERIA.DA
 			ht.Add("@alertTypeCode",AlertTypeCode);	
 			ht.Add("@CustomerID", customerID);
 			return SqlData.GetData(APP_RALDERIA, "[dbo].[spAlertTypeNotificationOptionFetchByAlertType]", 
-				ht, (int)ResultSetType.DataSetODS, System.Data.CommandType.StoredProcedure, tables);
+				ht, (int)objResultSetType, System.Data.CommandType.StoredProcedure, tables);
 		}
 
 		public static DataSet SelectODS(int intCustomerID)
