@@ -155,7 +155,7 @@ Partial Public Class Location
             ' fdHoldCodeID, fdScheduledStartDate and fdScheduledEndDate.
             If lockDownCodesTable.Rows.Count > 0 Then
                 'log event
-                eventID = LogEvent(DA.EnumEvent.Location_HoldCodes_Released, userID)
+                eventID = LogEvent(DA.EnumEvent.PutHoldOnYard, userID)
                 'apply holds to location
                 For index As Integer = 0 To lockDownCodesTable.Rows.Count - 1
                     With lockDownCodesTable.Rows(index)
