@@ -379,7 +379,7 @@ namespace Melsabex.Common
                 foreach (DataColumn myColumn in table.Columns)
                 {
                     htmlStr.Append(@"<td align='left' valign='top'>");
-                    htmlStr.Append(myColumn.ColumnName);
+                    htmlStr.Append(System.Net.WebUtility.HtmlEncode(myColumn.ColumnName));
                     htmlStr.Append(@"</td>");
                 }
                 htmlStr.Append(@"</tr>");
@@ -389,9 +389,7 @@ namespace Melsabex.Common
                     foreach (DataColumn myColumn in table.Columns)
                     {
                         htmlStr.Append(@"<td align='left' valign='top'>");
-                        // Cell text and column names are written without HTML encoding, so markup
-                        // in the data passes into the output.
-                        htmlStr.Append(myRow[myColumn.ColumnName].ToString());
+                        htmlStr.Append(System.Net.WebUtility.HtmlEncode(myRow[myColumn.ColumnName].ToString()));
                         htmlStr.Append(@"</td>");
                     }
                     htmlStr.Append(@"</tr>");

@@ -58,6 +58,8 @@ namespace Backend.Tests
             t.AddToDictionary(d, "k", "v");
             Assert.Equal("2", d["b"]);
             Assert.Contains("valign='top'>a</td>", t.ToHtmlTable());
+            t.Rows.Add("c", "x < y & z");
+            Assert.Contains("valign='top'>x &lt; y &amp; z</td>", t.ToHtmlTable());
             Assert.Equal("", new DataTable().ToHtmlTable());
             Assert.Equal("AB12", "a-b 1_2!".RemoveNonAlphaNumericCharacters().ToUpper());
         }
