@@ -201,7 +201,7 @@ Public Class RemarketedVehicle
                                                           ByVal sngPaintCost As Single, _
                                                           ByVal blnPrevRepair As Boolean, _
                                                           ByVal intRemarketedVehicleRateID As Integer, _
-                                                          ByVal sngPhysicalPartCost As Integer) As Integer
+                                                          ByVal sngPhysicalPartCost As Single) As Integer
 
         Dim ht As New Hashtable
         With ht
