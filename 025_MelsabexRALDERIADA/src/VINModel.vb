@@ -17,7 +17,7 @@ Public Class VINModel
             hshItemParam.Add("@VINModelID", intVINModelID)
         End If
 
-        Return Melsabex.Data.SqlData.GetData(APP_RALDERIA, "spManufacturerSelectAllActiveByManufacturerID", hshItemParam, intResultSetType, CommandType.StoredProcedure, "")
+        Return Melsabex.Data.SqlData.GetData(APP_RALDERIA, "spVINModelSelectByVINModelID", hshItemParam, intResultSetType, CommandType.StoredProcedure, "")
     End Function
 
     Public Shared Function FetchByVINModel(ByVal strVINModel As String, ByVal intResultSetType As ResultSetType, _
