@@ -1,19 +1,23 @@
 Imports System.Data.SqlClient
 Imports Melsabex.Data
 ''' <summary>
-''' Links DVO locations to carriers. Fetch and Delete identify a link by the DVO location ID and the
-''' carrier ID together.
+''' Links DVO locations to carriers. Insert, Fetch and Delete identify a link by the DVO location ID
+''' and the carrier ID together.
 ''' </summary>
 Public Class DVOLocationCarrierXRef
 
     Private Const App_RALDERIA = "RALDERIA"
 
-    ''' <summary>
-    ''' Sends no parameters, so the procedure alone decides what is inserted.
-    ''' </summary>
-    Public Shared Function Insert() As Integer
+    Public Shared Function Insert(intDVOLocationID As Integer, intCarrierID As Integer) As Integer
 
-        Insert = SqlData.RunSql(App_RALDERIA, "DVO.spDVOLocationCarrierXRefInsert", Nothing, CommandType.StoredProcedure)("@RETURN_VALUE")
+        Dim hshTable As New Hashtable
+
+        With hshTable
+            .Add("@DVOLocationID", intDVOLocationID)
+            .Add("@CarrierID", intCarrierID)
+        End With
+
+        Insert = SqlData.RunSql(App_RALDERIA, "DVO.spDVOLocationCarrierXRefInsert", hshTable, CommandType.StoredProcedure)("@RETURN_VALUE")
 
     End Function
 
