@@ -981,9 +981,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             using (var ralderia = new RALDERIAEntities())
             {
                 int? location = ralderia.spLocationSelectByIDMLocationRailEDICode(railEDICode, manufacturerCode).FirstOrDefault();
-                // FirstOrDefault gives null when no row matches. .Value then throws
-                // InvalidOperationException instead of returning 0.
-                return location.Value;
+                // FirstOrDefault gives null when no row matches, and that returns 0, the
+                // LocationID SelectByIDMLocationID also gives when nothing matches.
+                return location ?? 0;
             }
         }
 
