@@ -161,9 +161,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             // throws if the file has no staged rows, and FileFields is filled only once per
             // instance.
             PopulateUserFileFieldMapppings(recordsToProcess.First(), customerID);
-            // Rows run in parallel, and each one has its own transaction and contexts. A row that
-            // fails records its own error and does not stop the others.
-            var results = recordsToProcess.AsParallel().Select(stageRow => ProcessRowAsync(stageRow, customerID, userID, manufacturerID));
+            // The rows after the header run in parallel, and each one has its own transaction and
+            // contexts. A row that fails records its own error and does not stop the others.
+            var results = recordsToProcess.Skip(1).AsParallel().Select(stageRow => ProcessRowAsync(stageRow, customerID, userID, manufacturerID));
 
 
 
@@ -176,7 +176,8 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
                 int? upd = fvs.spManualASNUserFileUpdateProcessedDateByID(fileID, System.DateTime.Now).FirstOrDefault();
             }
 
-            return recordsToProcess.Count();
+            // The header row is not a vehicle record, so it is not counted.
+            return recordsToProcess.Count() - 1;
         }
 
         private async Task ProcessRowAsync(spManualASNPreUploadFetchByUserFileID_Result stageRow, int customerID, int userID, int manufacturerID)
