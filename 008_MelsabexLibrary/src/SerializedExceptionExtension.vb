@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Web.Services
 Imports System.Diagnostics
 Imports System.Web.Services.Protocols
+Imports System.Runtime.Serialization
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Xml
 
@@ -49,7 +50,7 @@ Public Class MelsabexSoapException
         Dim strSerialized As String = GetNodeText(objDetailNode, "Serialized")
 
         If Not IsNothing(strSerialized) AndAlso strSerialized.Length > 0 Then
-            Dim objFormatter As New BinaryFormatter
+            Dim objFormatter As New BinaryFormatter With {.Binder = New ExceptionBinder}
             Dim bytes() As Byte = Convert.FromBase64String(strSerialized)
             Dim stm As New MemoryStream(bytes)
 
@@ -58,6 +59,31 @@ Public Class MelsabexSoapException
 
         Return Nothing
     End Function
+
+    ''' <summary>
+    ''' Admits only what AddDetail's serialized exception holds: exceptions, the dictionary behind
+    ''' Exception.Data, a ValidationException's DataSet and plain values. Any other type is refused
+    ''' with a SerializationException before it is built.
+    ''' </summary>
+    Private Class ExceptionBinder
+        Inherits SerializationBinder
+
+        Private Shared ReadOnly m_arrTypes() As Type = {GetType(String), GetType(Decimal), GetType(DateTime), GetType(TimeSpan), GetType(Guid), GetType(Version), _
+            GetType(Exception).Assembly.GetType("System.Collections.ListDictionaryInternal"), GetType(Exception).Assembly.GetType("System.Collections.ListDictionaryInternal+DictionaryNode")}
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim objType As Type = System.Type.GetType(typeName & ", " & assemblyName)
+            Do While objType IsNot Nothing AndAlso objType.IsArray
+                objType = objType.GetElementType
+            Loop
+            If objType Is Nothing OrElse Not (Array.IndexOf(m_arrTypes, objType) >= 0 OrElse objType.IsPrimitive OrElse objType.IsEnum OrElse _
+                    GetType(Exception).IsAssignableFrom(objType) OrElse GetType(DataSet).IsAssignableFrom(objType)) Then
+                Throw New SerializationException("Type " & typeName & " is not part of a serialized exception.")
+            End If
+            ' Nothing leaves the binding to the formatter, as without a binder.
+            Return Nothing
+        End Function
+    End Class
 End Class
 
 <AttributeUsage(AttributeTargets.Method)> _

@@ -210,6 +210,10 @@ Public Class P008_LibraryTests
         Assert.Equal("bad arg", objEx.Message)
         Assert.Equal("System.ArgumentException", objEx.Type)
         Assert.IsType(Of ArgumentException)(objEx.InnerException)
+        Dim stm As New MemoryStream
+        Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(stm, New List(Of String) From {"x"})
+        objDoc.LoadXml("<detail><Serialized>" & Convert.ToBase64String(stm.ToArray) & "</Serialized></detail>")
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Function() MelsabexSoapException.DeserializeException(objDoc.DocumentElement))
     End Sub
 
     <Fact>
