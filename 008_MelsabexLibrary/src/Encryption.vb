@@ -47,13 +47,9 @@ Public Class Encryption
 
 
     Private Function DatabaseEncryptionKey() As Byte()
-        '-- Placeholder key: replace with the real 24-byte key
-        Return New Byte() {Convert.ToByte("01", 16), Convert.ToByte("23", 16), Convert.ToByte("45", 16), Convert.ToByte("67", 16), _
-                           Convert.ToByte("89", 16), Convert.ToByte("AB", 16), Convert.ToByte("CD", 16), Convert.ToByte("EF", 16), _
-                           Convert.ToByte("FE", 16), Convert.ToByte("DC", 16), Convert.ToByte("BA", 16), Convert.ToByte("98", 16), _
-                           Convert.ToByte("76", 16), Convert.ToByte("54", 16), Convert.ToByte("32", 16), Convert.ToByte("10", 16), _
-                           Convert.ToByte("0F", 16), Convert.ToByte("1E", 16), Convert.ToByte("2D", 16), Convert.ToByte("3C", 16), _
-                           Convert.ToByte("4B", 16), Convert.ToByte("5A", 16), Convert.ToByte("69", 16), Convert.ToByte("78", 16)}
+        '-- The 24-byte key, as 48 hex digits in the setting MELSABEX/Melsabex.Data->DatabaseEncryptionKey
+        Dim strKey As String = Config.GetConfigEx("MELSABEX/Melsabex.Data", "DatabaseEncryptionKey")
+        Return Enumerable.Range(0, strKey.Length \ 2).Select(Function(i) Convert.ToByte(strKey.Substring(i * 2, 2), 16)).ToArray
     End Function
 
 #End Region
