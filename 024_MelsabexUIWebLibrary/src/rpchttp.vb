@@ -40,6 +40,9 @@ Public Class RpcHttp
                 If strMethod = "" Then ReturnError("Method name is missing.")
                 Dim objMethod As System.Reflection.MethodInfo = _
                     objTarget.GetType().GetMethod(strMethod)
+                ' Only methods the application's own classes declare are offered; those of
+                ' System.Web.UI.Page and its bases (also when overridden) are refused.
+                If objMethod IsNot Nothing AndAlso objMethod.GetBaseDefinition().DeclaringType.IsAssignableFrom(GetType(System.Web.UI.Page)) Then objMethod = Nothing
                 If objMethod Is Nothing Then _
                     ReturnError(strMethod & " is not a Public method of " & _
                         objTarget.GetType().FullName)

@@ -8,6 +8,22 @@ Public Class P024_WebLibraryTests
     Private Class CasperService : Inherits CasperWebService
     End Class
 
+    Private Class RpcPage : Inherits System.Web.UI.Page
+        Public Function Twice(ByVal n As Integer) As Integer
+            Return n * 2
+        End Function
+    End Class
+
+    ' Under Mono, System.Web's runtime, which these request objects start, replaces the domain's
+    ' configuration, so the calls run in a domain of their own.
+    Public Class RpcRunner : Inherits MarshalByRefObject
+        Public Function Reply(ByVal strMethod As String) As String
+            Dim sw As New StringWriter
+            Call New RpcHttp().Dispatch(New RpcPage, New System.Web.HttpRequest("", "http://localhost/p.aspx", "RPC=Y&O=&A=&C=1&P0='21'&M=" & strMethod), New System.Web.HttpResponse(sw))
+            Return sw.ToString
+        End Function
+    End Class
+
     <Fact>
     Public Sub URLBuilderBuildsTheVINDetailAndLoadLinks()
         Assert.Equal("http://fvs.test/VINDetail/VINDetail.aspx?VIN=V1&Mode=0&PageURL=/back.aspx", URLBuilder.VINDetailGetURL("V1", PageMode.View, "/back.aspx"))
@@ -31,6 +47,20 @@ Public Class P024_WebLibraryTests
         Assert.Equal("old", File.ReadAllText(Path.Combine(strDir, "scan.txt")))
         Assert.Equal("one", File.ReadAllText(Path.Combine(strDir, "scan(1).txt")))
         Assert.Equal("two", File.ReadAllText(Path.Combine(strDir, "scan(2).txt")))
+    End Sub
+
+    <Fact>
+    Public Sub RpcRunsThePagesOwnMethodButNoFrameworkMethod()
+        Dim domRpc As AppDomain = AppDomain.CreateDomain("P024Rpc", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            Dim objRunner As RpcRunner = domRpc.CreateInstanceAndUnwrap(GetType(RpcRunner).Assembly.FullName, GetType(RpcRunner).FullName)
+            Assert.Contains("data = '42'", objRunner.Reply("Twice"))
+            Dim strReply As String = objRunner.Reply("ToString")
+            Assert.Contains("RpcHttpError('1'", strReply)
+            Assert.DoesNotContain("data = ", strReply)
+        Finally
+            AppDomain.Unload(domRpc)
+        End Try
     End Sub
 
     <Fact>
