@@ -80,7 +80,7 @@ Public Overrides Sub HandleException(ByRef ex As System.Exception, ByVal SendMai
     If TypeOf ex Is ThreadAbortException Then
         Debug.WriteLine(ex.Message & ex.StackTrace)
     Else
-        Alert(ex.Message & ex.StackTrace)
+        Alert(ex.Message)
         MyBase.HandleException(ex, SendMail, strErrorNotificationList)
     End If
 End Sub
@@ -89,12 +89,14 @@ Public Overrides Sub HandleException(ByVal ex As System.Exception, ByVal SendMai
         Debug.WriteLine(ex.Message & ex.StackTrace)
     Else
         If Not ex.InnerException Is Nothing Then
-            Dim exNew As New Exception(ex.Message & ex.InnerException.Message & ex.InnerException.StackTrace)
+            ' The inner stack trace goes to the log in Data; the message is shown to the user.
+            Dim exNew As New Exception(ex.Message & ex.InnerException.Message)
+            exNew.Data("StackTrace") = ex.InnerException.StackTrace
             MyBase.HandleException(exNew, SendMail)
         Else
             MyBase.HandleException(ex, SendMail)
         End If
-        Alert(ex.Message & ex.StackTrace)
+        Alert(ex.Message)
     End If
 End Sub
 #End Region
