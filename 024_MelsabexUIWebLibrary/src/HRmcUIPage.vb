@@ -343,7 +343,7 @@ Protected Overrides Sub OnInit(ByVal e As System.EventArgs)
         ' Ignore, these occur when a response.redirect is issued.
     Catch ex As Exception
         Dim objException As New Melsabex.Library.ExceptionInfo(ex)
-        objException.MachineName = "User: " & muserAccount.Username & ", IP address: " & Request.UserHostAddress
+        objException.MachineName = "User: " & If(muserAccount Is Nothing, "No Login", muserAccount.Username) & ", IP address: " & Request.UserHostAddress
         objException.AddInfo("ServerVariables", Request.ServerVariables)
         objException.AddInfo("QueryString", Request.QueryString)
         objException.AddInfo("Form", Request.Form)
