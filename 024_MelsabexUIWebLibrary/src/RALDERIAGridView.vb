@@ -9,7 +9,8 @@ Public Class RALDERIAGridView : Inherits GridView
 
 	''' <summary>
 	''' Provides control over the application of prdefined stylesheet classes vs custom style definitions.
-	''' Control of this value is in the RALDERIAGridView Sub
+	''' Setting it True applies the constructor's custom defaults in place of the CSS classes; set it
+	''' before the grid's own style properties (first in the markup), as these defaults replace them.
 	''' </summary>
 	''' <value></value>
 	''' <returns></returns>
@@ -26,6 +27,25 @@ Public Class RALDERIAGridView : Inherits GridView
 		End Get
 		Set(ByVal value As Boolean)
 			ViewState.Item("AllowCustomStyles") = value
+			' The constructor ran before a page can set this, so True applies here what its Else branch applies.
+			If value Then
+				For Each objStyle As Style In New Style() {RowStyle, AlternatingRowStyle, SelectedRowStyle, EditRowStyle, EmptyDataRowStyle, HeaderStyle, FooterStyle, PagerStyle}
+					objStyle.CssClass = ""
+				Next
+				BorderColor() = Drawing.Color.Silver
+				BackColor = Color.Silver
+				BorderStyle() = BorderStyle.Solid
+				BorderWidth() = 1
+				ForeColor() = Color.Black
+				Font.Size() = FontUnit.Small
+				Font.Name() = "Arial"
+				RowStyle.BackColor() = Color.OldLace
+				AlternatingRowStyle.BackColor() = Color.FloralWhite
+				HeaderStyle.Font.Bold() = True
+				HeaderStyle.BackColor() = Color.Navy
+				HeaderStyle.ForeColor() = Color.White
+				HeaderStyle.HorizontalAlign() = HorizontalAlign.Center
+			End If
 		End Set
 	End Property
 
@@ -287,7 +307,7 @@ Public Class RALDERIAGridView : Inherits GridView
 		Me.CssClass = "RALDERIAGrid"
 
 		' At construction nothing is stored yet, so AllowCustomStyles reads False here and the CSS
-		' classes are applied. Setting it later does not rerun this branch.
+		' classes are applied. Its setter applies the Else branch when a page sets it True.
 		If Not (AllowCustomStyles) Then
 			RowStyle.CssClass = "GridRow"
 			AlternatingRowStyle.CssClass = "GridRowAlt"

@@ -85,6 +85,15 @@ Public Class P024_WebLibraryTests
     End Sub
 
     <Fact>
+    Public Sub GridViewSetToCustomStylesTakesTheCustomLook()
+        Dim grd As New RALDERIAGridView
+        grd.AllowCustomStyles = True
+        Assert.Equal("", grd.HeaderStyle.CssClass)
+        Assert.Equal(System.Drawing.Color.Navy, grd.HeaderStyle.BackColor)
+        Assert.Equal(System.Drawing.Color.Silver, grd.BackColor)
+    End Sub
+
+    <Fact>
     Public Sub WebServiceHelpersVersionAndExceptionTable()
         Dim objService As New RALDERIAWebService
         Assert.Equal("unknown", objService.Version())
