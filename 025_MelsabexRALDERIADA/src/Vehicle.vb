@@ -508,6 +508,7 @@ Public Class Vehicle
             Parms.Add("@RowCount", 26)
             Parms.Add("@ShowInactive", ShowInactive)
             Parms.Add("@UserID", intUserID)
+            If ManufacturerID > 0 Then Parms.Add("@ManufacturerID", ManufacturerID)
         Else
             Return Nothing
         End If
