@@ -541,9 +541,9 @@ namespace Melsabex.RALDERIA.EltaVik.BO.CS
             if (i != 0)
             {
                 // Builds the property name from the mapped column number, so an index of 3 reads
-                // fdUserCol3Value. GetValue returns null for an empty cell, and ToString on it
-                // throws; that exception is caught per row and stored as the row's error.
-                var v = typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperty("fdUserCol" + i + "Value").GetValue(stageRow, null).ToString();
+                // fdUserCol3Value. GetValue returns null for an empty cell, which reads as an
+                // empty string, as an unmapped field does.
+                var v = (typeof(spManualASNPreUploadFetchByUserFileID_Result).GetProperty("fdUserCol" + i + "Value").GetValue(stageRow, null) ?? "").ToString();
                 return v;
             }
             else

@@ -51,15 +51,17 @@ namespace Backend.Tests
         }
 
         [Theory]
-        [InlineData(true, true)]
-        [InlineData(false, false)]
-        [InlineData(null, false)]
-        public void ManualASNFieldMissingFromTheFileFailsOnlyWhenRequired(bool? required, bool fails)
+        [InlineData(true, true, 0)]
+        [InlineData(false, false, 0)]
+        [InlineData(null, false, 0)]
+        [InlineData(true, true, 3)]
+        [InlineData(false, false, 3)]
+        public void ManualASNFieldMissingOrEmptyFailsOnlyWhenRequired(bool? required, bool fails, int column)
         {
             var upload = new ManualASNUpload();
             var fields = (Dictionary<string, spManualASNFieldConfigurationFetchByCustomerID_Result>)typeof(ManualASNUpload).GetField("FileFields", Any).GetValue(upload);
-            // Index 0: the header row of the file has no column for this field.
-            fields.Add("DRIVER", new spManualASNFieldConfigurationFetchByCustomerID_Result { fdFieldCode = "DRIVER", fdFieldName = "Driver", fdRequired = required, fdFieldMaxLength = 5 });
+            // Column 0: the header row of the file has no column for this field; column 3: the row's cell there is empty.
+            fields.Add("DRIVER", new spManualASNFieldConfigurationFetchByCustomerID_Result { fdFieldCode = "DRIVER", fdFieldName = "Driver", fdRequired = required, fdFieldMaxLength = 5, fdFieldDefaultUploadIndex = column });
 
             var error = Call(upload, "CheckRequiredAndFieldLengths", new spManualASNPreUploadFetchByUserFileID_Result(), "DRIVER");
 
