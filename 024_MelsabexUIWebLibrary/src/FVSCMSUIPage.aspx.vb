@@ -254,11 +254,12 @@ Public Class FVSCMSUIPage : Inherits SecurePage
         strFormName = Me.Form.ClientID
         'Sanitize Dialog with a script tag, breaks the function, and ampersands will cause the querystring values to jump the track and wreck a postback
         Prompt = Prompt.Replace("&", "")
-        ' Backslashes and quotes are escaped and CRLF or LF becomes \n, so the prompt stays one
+        ' Backslashes and quotes are escaped and CRLF, CR or LF becomes \n, so the prompt stays one
         ' single-quoted literal. Ampersands are dropped outright.
         Prompt = Prompt.Replace("\", "\\")
         Prompt = Prompt.Replace("'", "\'")
         Prompt = Prompt.Replace(vbCrLf, "\n")
+        Prompt = Prompt.Replace(vbCr, "\n")
         Prompt = Prompt.Replace(vbLf, "\n")
         strFunc = ConvertVBStyleToJS(Style)
 

@@ -34,7 +34,7 @@ Partial Public Class LIMSUIPublicPage
 
         Prompt = Prompt.Replace("""", "'")
         Prompt = Prompt.Replace("vbCrLf", """ & vbCrLf &""")
-        Prompt = Prompt.Replace(vbCrLf, """ & vbCrLf &""")
+        Prompt = Prompt.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Replace(vbLf, """ & vbCrLf &""")
         Dim Script As String = "msgbox """ & Prompt & """, " & Style & ",""" & Title & """" & ""
         If DoPostBack = True Then
             Script += vbCrLf & "Button1_Click""" & vbCrLf & strFormName & ".submit()"

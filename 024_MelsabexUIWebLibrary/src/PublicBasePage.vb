@@ -171,7 +171,7 @@ Public Class PublicBasePage
     End Sub
 
     Protected Sub Alert(ByVal strText As String)
-        Dim strFunction As String = "alert('" & strText & "');"
+        Dim strFunction As String = "alert(unescape('" & JScript.Escape(strText) & "'));"
         RunJavaScript(strFunction, strFunction)
     End Sub
 

@@ -24,6 +24,48 @@ Public Class P024_WebLibraryTests
         End Function
     End Class
 
+    ' These pages register each dialog script under the escaped prompt (MsgBox) or under the
+    ' script itself (Alert), so the key shows what reached the script's string.
+    Private Class ServerForm : Inherits System.Web.UI.HtmlControls.HtmlForm
+        Public Sub Register(ByVal pag As System.Web.UI.Page)
+            pag.Controls.Add(Me)
+            OnInit(EventArgs.Empty)
+        End Sub
+    End Class
+
+    Private Class FVSCMSPage : Inherits FVSCMSUIPage
+        Public Function Shown(ByVal strPrompt As String, ByVal strKey As String) As Boolean
+            Call New ServerForm().Register(Me)
+            MsgBox(strPrompt, MsgBoxStyle.OkOnly, "")
+            Return ClientScript.IsStartupScriptRegistered(Me.GetType, strKey)
+        End Function
+    End Class
+
+    Private Class LIMSPage : Inherits LIMSUIPublicPage
+        Public Function Shown(ByVal strPrompt As String, ByVal strKey As String) As Boolean
+            Call New ServerForm().Register(Me)
+            MsgBox(strPrompt, MsgBoxStyle.OkOnly, "T", False)
+            Return ClientScript.IsStartupScriptRegistered(Me.GetType, strKey)
+        End Function
+        Public Function Alerted(ByVal strText As String, ByVal strScript As String) As Boolean
+            Alert(strText)
+            Return ClientScript.IsStartupScriptRegistered(Me.GetType, strScript)
+        End Function
+    End Class
+
+    ' Like RpcRunner, it runs the pages in a domain of their own.
+    Public Class DialogRunner : Inherits MarshalByRefObject
+        Public Function FVSCMSMsgBox(ByVal strPrompt As String, ByVal strKey As String) As Boolean
+            Return New FVSCMSPage().Shown(strPrompt, strKey)
+        End Function
+        Public Function LIMSMsgBox(ByVal strPrompt As String, ByVal strKey As String) As Boolean
+            Return New LIMSPage().Shown(strPrompt, strKey)
+        End Function
+        Public Function LIMSAlert(ByVal strText As String, ByVal strScript As String) As Boolean
+            Return New LIMSPage().Alerted(strText, strScript)
+        End Function
+    End Class
+
     <Fact>
     Public Sub URLBuilderBuildsTheVINDetailAndLoadLinks()
         Assert.Equal("http://fvs.test/VINDetail/VINDetail.aspx?VIN=V1&Mode=0&PageURL=/back.aspx", URLBuilder.VINDetailGetURL("V1", PageMode.View, "/back.aspx"))
@@ -106,6 +148,19 @@ Public Class P024_WebLibraryTests
         Assert.Equal(2, dst.Tables("Exception").Rows.Count)
         Assert.Equal("second", dst.Tables("Exception").Rows(1)("ExceptionMessage"))
         Assert.Throws(Of NullReferenceException)(Sub() objService.AppendExceptionToDataSet("", Nothing, dst))
+    End Sub
+
+    <Fact>
+    Public Sub DialogScriptsKeepLineBreaksInsideTheirStrings()
+        Dim domDialog As AppDomain = AppDomain.CreateDomain("P024Dialog", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            Dim objRunner As DialogRunner = domDialog.CreateInstanceAndUnwrap(GetType(DialogRunner).Assembly.FullName, GetType(DialogRunner).FullName)
+            Assert.True(objRunner.FVSCMSMsgBox("one" & vbCr & "two" & vbLf & "three", "one\ntwo\nthree"))
+            Assert.True(objRunner.LIMSMsgBox("one" & vbLf & "two", "one"" & vbCrLf &""two"))
+            Assert.True(objRunner.LIMSAlert("one" & vbLf & "it's", "alert(unescape('one%0Ait%27s'));"))
+        Finally
+            AppDomain.Unload(domDialog)
+        End Try
     End Sub
 
 End Class
