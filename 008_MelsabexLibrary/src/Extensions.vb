@@ -190,9 +190,10 @@ Public Module Extensions
     End Function
 
 
-    <Extension()> Public Function ToDBNull(Of T)(ByVal drwSource As DataRow, ByVal strColumnName As String) As T
+    <Extension()> Public Function ToDBNull(Of T)(ByVal drwSource As DataRow, ByVal strColumnName As String) As Object
 
         'return
+        If IsDBNull(drwSource(strColumnName)) Then Return DBNull.Value
         Return CType(drwSource(strColumnName), T).ToDBNull()
 
     End Function

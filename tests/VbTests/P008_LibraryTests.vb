@@ -231,4 +231,14 @@ Public Class P008_LibraryTests
         Assert.Null(New MelsabexSoapException(New SoapException("x", SoapException.ClientFaultCode)).InnerException)
     End Sub
 
+    <Fact>
+    Public Sub ToDBNullOnARowColumnMapsNullDefaultAndComparisonValueToDBNull()
+        Dim dtb As New DataTable
+        dtb.Columns.Add("Id", GetType(Integer)) : dtb.Columns.Add("Code")
+        dtb.Rows.Add(DBNull.Value, DBNull.Value) : dtb.Rows.Add(0, "") : dtb.Rows.Add(5, "y")
+        Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(0).ToDBNull(Of Integer)("Id"))
+        Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(1).ToDBNull(Of Integer)("Id"))
+        Assert.Equal(Of Object)(5, dtb.Rows(2).ToDBNull(Of Integer)("Id"))
+    End Sub
+
 End Class
