@@ -198,9 +198,10 @@ Public Module Extensions
 
     End Function
 
-    <Extension()> Public Function ToDBNull(Of T)(ByVal drwSource As DataRow, ByVal strColumnName As String, ByVal objNullComparisonValue As T) As T
+    <Extension()> Public Function ToDBNull(Of T)(ByVal drwSource As DataRow, ByVal strColumnName As String, ByVal objNullComparisonValue As T) As Object
 
         'return
+        If IsDBNull(drwSource(strColumnName)) Then Return DBNull.Value
         Return CType(drwSource(strColumnName), T).ToDBNull(objNullComparisonValue)
 
     End Function

@@ -239,6 +239,10 @@ Public Class P008_LibraryTests
         Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(0).ToDBNull(Of Integer)("Id"))
         Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(1).ToDBNull(Of Integer)("Id"))
         Assert.Equal(Of Object)(5, dtb.Rows(2).ToDBNull(Of Integer)("Id"))
+        Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(0).ToDBNull("Code", ""))
+        Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(1).ToDBNull("Code", ""))
+        Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(2).ToDBNull("Id", 5))
+        Assert.Equal(Of Object)("y", dtb.Rows(2).ToDBNull("Code", ""))
     End Sub
 
 End Class
