@@ -802,7 +802,10 @@ Public Class Utility
                                                 ByVal strMatchFormatString As String) As String
         ' Marks matching keywords. The regex Replace function finds all the matching keywords
         ' and passes each match to the MatchEvaluator function for a replacement string. 
-        Dim rgexKeywordReplace As New Regex(strKeywords.Replace(" ", "|").Trim, RegexOptions.IgnoreCase)
+        ' Each keyword is matched literally; empty ones from doubled or trailing spaces are left out.
+        Dim strPattern As String = String.Join("|", Array.ConvertAll(strKeywords.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries), AddressOf Regex.Escape))
+        If strPattern = "" Then Return strSearchSourceText
+        Dim rgexKeywordReplace As New Regex(strPattern, RegexOptions.IgnoreCase)
         Dim smtMatchMarker As New StringMatchingUtility(strMatchFormatString)
         Return rgexKeywordReplace.Replace(strSearchSourceText, AddressOf smtMatchMarker.MarkStringMatch)
     End Function

@@ -245,4 +245,11 @@ Public Class P008_LibraryTests
         Assert.Equal(Of Object)("y", dtb.Rows(2).ToDBNull("Code", ""))
     End Sub
 
+    <Fact>
+    Public Sub MarkMatchingKeywordsMarksEachKeywordOnlyAndTakesItLiterally()
+        Assert.Equal("a <b>Car</b> and a <b>van</b>.", Utility.MarkMatchingKeywords("a Car and a van.", "car  van ", "<b>{0}</b>"))
+        Assert.Equal("<b>C++</b> (c)", Utility.MarkMatchingKeywords("C++ (c)", "c++", "<b>{0}</b>"))
+        Assert.Equal("no keywords", Utility.MarkMatchingKeywords("no keywords", " ", "<b>{0}</b>"))
+    End Sub
+
 End Class
