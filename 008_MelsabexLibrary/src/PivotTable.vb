@@ -98,9 +98,10 @@ Public Class PivotTable
         tblPivot.Columns.Add("< Total >", tblSource.Columns(strColumnOfData).DataType)
         'Add the total column to the table if requested
         If blnIncludeColumnTotal = True Then
+            ' Item(0) is the anchor column and takes the label, so an anchor column of another type
+            ' than String becomes an Object column, which holds both the anchor values and the label.
+            If Not tblPivot.Columns(0).DataType Is System.Type.GetType("System.String") Then tblPivot.Columns(0).DataType = System.Type.GetType("System.Object")
             rowTotal = tblPivot.NewRow
-            ' Item(0) is the anchor column, so this label needs an anchor column that can hold a
-            ' string.
             rowTotal.Item(0) = m_strTotalHeader
             ' Starts at intFirstDataColumn so the label in column 0 is kept. The count includes "<
             ' Total >", which gets the grand total.
@@ -228,8 +229,12 @@ Public Class PivotTable
         Next
         'Add row total
         tblPivot.Columns.Add("< Total >", tblSource.Columns(strColumnOfData).DataType)
+        ' The anchor columns that take the sub-total or total label become Object columns unless
+        ' they hold strings, as in the single-anchor pivot.
+        If blnIncludeSubTotal AndAlso Not tblPivot.Columns(intFirstDataColumn - 1).DataType Is System.Type.GetType("System.String") Then tblPivot.Columns(intFirstDataColumn - 1).DataType = System.Type.GetType("System.Object")
         'Added total colum totals if specified
         If blnIncludeColumnTotal Then
+            If Not tblPivot.Columns(0).DataType Is System.Type.GetType("System.String") Then tblPivot.Columns(0).DataType = System.Type.GetType("System.Object")
             rowTotal = tblPivot.NewRow
             rowTotal.Item(0) = m_strTotalHeader
             For intColumnNumber = intFirstDataColumn To rowTotal.Table.Columns.Count - 1
@@ -258,8 +263,8 @@ Public Class PivotTable
                 For intColumnNumber = intFirstDataColumn To rowSubTotal.Table.Columns.Count - 1
                     rowSubTotal.Item(intColumnNumber) = 0
                 Next
-                ' The label goes in the last anchor column, so that column must hold a string.
-                ' With a secondary anchor, column 0 stays DBNull.
+                ' The label goes in the last anchor column. With a secondary anchor, column 0 stays
+                ' DBNull.
                 rowSubTotal.Item(intFirstDataColumn - 1) = m_strSubTotalHeader
             End If
             ' The distinct secondary values come only from rows of the current main anchor, so

@@ -252,4 +252,18 @@ Public Class P008_LibraryTests
         Assert.Equal("no keywords", Utility.MarkMatchingKeywords("no keywords", " ", "<b>{0}</b>"))
     End Sub
 
+    <Fact>
+    Public Sub PivotTableLabelsTotalsBesideANumericAnchor()
+        Dim dtb As New DataTable
+        dtb.Columns.Add("DealerID", GetType(Integer)) : dtb.Columns.Add("Month") : dtb.Columns.Add("Amount", GetType(Integer))
+        dtb.Rows.Add(7, "Jan", 3) : dtb.Rows.Add(7, "Feb", 1) : dtb.Rows.Add(9, "Jan", 2)
+        Dim objPivot As New PivotTable
+        objPivot.CreatePivotTable(dtb, "Month", "DealerID", "Amount", True, True)
+        Assert.Equal("7,1,3,4| 9,0,2,2|  < TOTAL > ,1,5,6",
+                     String.Join("| ", objPivot.PivotTableResults.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
+        objPivot.CreatePivotTable(dtb, "Month", "DealerID", "Amount", "", True, False, True)
+        Assert.Equal("7,1,3|  < SUB-TOTAL > ,1,3| 9,0,2|  < SUB-TOTAL > ,0,2|  < TOTAL > ,1,5",
+                     String.Join("| ", objPivot.PivotTableResults.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
+    End Sub
+
 End Class
