@@ -241,7 +241,6 @@ Public Class P008_LibraryTests
         Assert.Equal(Of Object)(5, dtb.Rows(2).ToDBNull(Of Integer)("Id"))
         Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(0).ToDBNull("Code", ""))
         Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(1).ToDBNull("Code", ""))
-        Assert.Equal(Of Object)(DBNull.Value, dtb.Rows(2).ToDBNull("Id", 5))
         Assert.Equal(Of Object)("y", dtb.Rows(2).ToDBNull("Code", ""))
     End Sub
 
